@@ -1,0 +1,4 @@
+Partial Class Home
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class RegNrlT
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GB1 As System.Windows.Forms.GroupBox
+    Friend WithEvents optReprint As System.Windows.Forms.RadioButton
+    Friend WithEvents btnGo As System.Windows.Forms.Button
+    Friend WithEvents txtStatus As System.Windows.Forms.TextBox
+    Friend WithEvents optEMail As System.Windows.Forms.RadioButton
+    Friend WithEvents optMobile As System.Windows.Forms.RadioButton
+    Friend WithEvents optRID As System.Windows.Forms.RadioButton
+    Friend WithEvents optSID As System.Windows.Forms.RadioButton
+    Friend WithEvents optENo As System.Windows.Forms.RadioButton
+    Friend WithEvents optRNo As System.Windows.Forms.RadioButton
+    Friend WithEvents optFresh As System.Windows.Forms.RadioButton
+    Friend WithEvents GB2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbPrefMob As System.Windows.Forms.ComboBox
+    Friend WithEvents txtPrefMail As System.Windows.Forms.TextBox
+    Friend WithEvents txtPrefMob As System.Windows.Forms.TextBox
+    Friend WithEvents txtMEM As System.Windows.Forms.TextBox
+    Friend WithEvents txtFEM As System.Windows.Forms.TextBox
+    Friend WithEvents txtMLN As System.Windows.Forms.TextBox
+    Friend WithEvents txtFLN As System.Windows.Forms.TextBox
+    Friend WithEvents txtMMN As System.Windows.Forms.TextBox
+    Friend WithEvents txtFMN As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtMFN As System.Windows.Forms.TextBox
+    Friend WithEvents txtFFN As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtSEM As System.Windows.Forms.TextBox
+    Friend WithEvents txtLN As System.Windows.Forms.TextBox
+    Friend WithEvents txtMN As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmbGender As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblGender As System.Windows.Forms.Label
+    Friend WithEvents lblDOBM As System.Windows.Forms.Label
+    Friend WithEvents txtDOB As System.Windows.Forms.TextBox
+    Friend WithEvents lblDOB As System.Windows.Forms.Label
+    Friend WithEvents optNoPreOTP As System.Windows.Forms.RadioButton
+    Friend WithEvents txtPreOTP As System.Windows.Forms.TextBox
+    Friend WithEvents optPreOTP As System.Windows.Forms.RadioButton
+    Friend WithEvents GB3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+End Class
