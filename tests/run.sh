@@ -1,0 +1,34 @@
+#!/usr/bin/env bash
+# Builds every part, the stand-ins and the tests (Project.sln), starts the stand-ins the tests need,
+# runs every test assembly under Mono with xunit's console runner, and ends with "N passed, N failed".
+set -u
+cd "$(dirname "$0")/.."
+root=$PWD
+export MONO_IOMAP=all
+dotnet build Project.sln -nologo -v q || exit 1
+
+# A display for the tests that open forms or message boxes.
+if [ -z "${DISPLAY:-}" ]; then
+  Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  xvfb=$!
+  export DISPLAY=:97
+  trap 'kill $xvfb 2>/dev/null' EXIT
+  sleep 1
+fi
+
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+out=$(mktemp -d)
+status=0
+for dll in tests/CsTests/bin/Debug/net48/CsTests.dll tests/VbTests/bin/Debug/net48/VbTests.dll; do
+  name=$(basename "$dll" .dll)
+  (cd "$(dirname "$dll")" && mono "$runner" "$name.dll" -noshadow -parallel none -xml "$out/$name.xml") || status=1
+done
+python3 - "$out" <<'PY'
+import glob, sys, xml.etree.ElementTree as ET
+passed = failed = skipped = 0
+for f in glob.glob(sys.argv[1] + '/*.xml'):
+    for a in ET.parse(f).getroot().iter('assembly'):
+        passed += int(a.get('passed', 0)); failed += int(a.get('failed', 0)) + int(a.get('errors', 0)); skipped += int(a.get('skipped', 0))
+print(f'{passed} passed, {failed} failed' + (f', {skipped} skipped' if skipped else ''))
+PY
+exit $status
