@@ -16,6 +16,10 @@ if [ -z "${DISPLAY:-}" ]; then
   sleep 1
 fi
 
+# The SQL Server stand-in, started afresh (a fresh database from its schema files), stopped after the tests.
+bash stubs/SqlServer/stop.sh >/dev/null
+bash stubs/SqlServer/start.sh || exit 1
+
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 out=$(mktemp -d)
 status=0
@@ -23,6 +27,7 @@ for dll in tests/CsTests/bin/Debug/net48/CsTests.dll tests/VbTests/bin/Debug/net
   name=$(basename "$dll" .dll)
   (cd "$(dirname "$dll")" && mono "$runner" "$name.dll" -noshadow -parallel none -xml "$out/$name.xml") || status=1
 done
+bash stubs/SqlServer/stop.sh >/dev/null
 python3 - "$out" <<'PY'
 import glob, sys, xml.etree.ElementTree as ET
 passed = failed = skipped = 0

@@ -155,6 +155,7 @@ Partial Public Class Editresponse
     ''' name, and that column's value from the selected row.
     ''' </summary>
     Private Sub datagridview1_CellEditEnding(sender As Object, e As Microsoft.Windows.Controls.DataGridCellEditEndingEventArgs) Handles datagridview1.CellEditEnding
+        editnow = True
 
         Dim sqlconn As New SqlConnection(ScienceConnection)
         Dim cmd As New SqlCommand()
