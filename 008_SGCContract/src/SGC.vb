@@ -823,9 +823,11 @@ Public Class SGC
         ' Close completes the PDF before it is opened below. Starting the viewer earlier would
         ' show an incomplete file.
         doc.Close()
-        ' Starts the file by its path, so the program associated with .pdf opens it.
+        ' Starts the file by its path, so the program associated with .pdf opens it. On Linux through
+        ' xdg-open: Mono 6.8's shell-execute of a non-executable file stops with "Access denied".
         Dim oProcess As New Process()
         oProcess.StartInfo.FileName = outputFilePath
+        If Environment.OSVersion.Platform = PlatformID.Unix Then oProcess.StartInfo.Arguments = """" & outputFilePath & """" : oProcess.StartInfo.FileName = "xdg-open"
         oProcess.StartInfo.CreateNoWindow = True
         oProcess.Start()
 
@@ -841,7 +843,7 @@ Enders:
     ''' </summary>
     Private Shared Sub Addimagefl(table As PdfPTable)
 
-        Dim path As String = System.IO.Path.GetDirectoryName(Assembly.GetExecutingAssembly().CodeBase)
+        Dim path As String = System.IO.Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
         Dim innerFilepath As String = Replace(Replace(path, "file:\", ""), "bin\Debug\", "").ToString
         ' Adding an image
         Dim logo As Image = Image.GetInstance(innerFilepath + "\flogo.png")
