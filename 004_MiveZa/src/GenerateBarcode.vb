@@ -131,7 +131,7 @@ Public Class GenerateBarcode
         bc.Code = barcodeText
         bc.BarHeight = 10.0F
         ' The bitmap goes through GIF bytes so iTextSharp can load it as an image.
-        Dim drawing As New System.Drawing.Bitmap(bc.CreateDrawingImage(System.Drawing.Color.Black, System.Drawing.Color.White))
+        Dim drawing As New System.Drawing.Bitmap(bc.CreateDrawingImage(System.Drawing.Color.Black, System.Drawing.Color.White).Encode(SkiaSharp.SKEncodedImageFormat.Png, 100).AsStream())
 
 
         Dim ms As New IO.MemoryStream()

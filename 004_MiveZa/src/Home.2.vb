@@ -472,7 +472,7 @@ Partial Public Class Home
         Admin.Show()
     End Sub
     'CHANGE THE NAME ON THE SCREEN
-    Private Sub NameChangeToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub NameChangeToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles NameCorrectionToolStripMenuItem.Click
         Try
             Panel7.Controls(0).Dispose()
         Catch ex As Exception

@@ -103,7 +103,7 @@ Partial Public Class Home
     ''' nav_login. Row 0, column 0 holds either the centre list or a message that starts with
     ''' "Error:".
     ''' </summary>
-    Private Sub GetCentre()
+    Friend Sub GetCentre()
         Dim dt As New DataTable
         Dim cmd As New SqlCommand
         Dim con As New SqlConnection
@@ -129,6 +129,9 @@ Partial Public Class Home
                 Exit Sub
             End If
             CENTRES = dt.Rows(0)(0).ToString
+            ' Columns 1 and 2: the user as the program names it ("id-name") and the user's centre.
+            DEFAULTUSER = dt.Rows(0)(1).ToString
+            DEFAULTRCCODE = dt.Rows(0)(2).ToString
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally

@@ -432,6 +432,7 @@ Public Class ImportAndSendEMail
 
         btnGoNext.Enabled = True
         LinkLabel2.Visible = False
+        getEligibleCentre()
 
 
     End Sub

@@ -79,7 +79,7 @@ Public Class LinkPay
         End Try
     End Function
 
-    Private Function finday() As String
+    Friend Shared Function finday() As String
         Dim acyear As String = ""
         ' The academic year starts in April. Months 4 to 12 of year Y give "Y-" plus the last two
         ' digits of Y+1. Months 1 to 3 give "(Y-1)-" plus the last two digits of Y.
@@ -144,7 +144,7 @@ Public Class LinkPay
         End If
     End Sub
 
-    Private Function IsValidEmail1(ByVal strIn As String) As [Boolean]
+    Friend Shared Function IsValidEmail1(ByVal strIn As String) As [Boolean]
         'email validation
         Return Regex.IsMatch(strIn, "^(?("")("".+?""@)|(([0-9a-zA-Z]((\.(?!\.))|[-!#\$%&'\*\+/=\?\^`\{\}\|~\w])*)(?<=[0-9a-zA-Z])@))" & "(?(\[)(\[(\d{1,3}\.){3}\d{1,3}\])|(([0-9a-zA-Z][-\w]*[0-9a-zA-Z]\.)+[a-zA-Z]{2,6}))$")
     End Function

@@ -148,8 +148,8 @@ Public Class Lockdown_ExcessFeedues
                         totsum = totsum + dg.Item(5, i).Value
                     Next
 
-                    ls1.Text = "Total rows " & dg.Rows.Count
-                    ls2.Text = "Total amount (WO tax) " & totsum
+                    lsc.Text = "Total rows " & dg.Rows.Count
+                    lfp.Text = "Total amount (WO tax) " & totsum
                     Me.Close()
                     ClearAll()
                 End If

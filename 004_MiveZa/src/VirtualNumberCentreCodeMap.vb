@@ -42,7 +42,7 @@ Public Class VirtualNumberCentreCodeMap
         End If
     End Sub
 
-    Private Sub txtNumbers_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtNumbers_LostFocus(sender As Object, e As EventArgs) Handles txtNumbers.LostFocus
         If txtNumbers.Text.ToString = "" Then
             MsgBox("Enter comma separated numbers only")
         End If

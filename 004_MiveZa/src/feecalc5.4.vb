@@ -680,6 +680,7 @@ Partial Public Class feecalc5
         ' with .pdf.
         Dim p As New Process
         p.StartInfo.FileName = (dest)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then p.StartInfo.Arguments = """" & dest & """" : p.StartInfo.FileName = "xdg-open"
         p.StartInfo.CreateNoWindow = True
         p.Start()
 

@@ -396,6 +396,7 @@ Partial Module global1
         ' With the default shell execute, starting a .pdf path opens it in the associated viewer.
         Dim prc As New Process()
         prc.StartInfo.FileName = filepath
+        If Environment.OSVersion.Platform = PlatformID.Unix Then prc.StartInfo.Arguments = """" & filepath & """" : prc.StartInfo.FileName = "xdg-open"
         prc.StartInfo.CreateNoWindow = True
         prc.Start()
     End Sub

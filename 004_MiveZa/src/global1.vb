@@ -66,7 +66,7 @@ Partial Module global1
             cmd.Parameters.Add(r)
         Next
         adp = New SqlClient.SqlDataAdapter(cmd)
-        cmd.Connection = OpenConnectionSA()
+        cmd.Connection = OpenConnectionR()
 
         Try
 
@@ -94,7 +94,7 @@ Partial Module global1
             cmd.Parameters.Add(r)
         Next
         adp = New SqlClient.SqlDataAdapter(cmd)
-        cmd.Connection = OpenConnectionRF()
+        cmd.Connection = OpenConnectionR()
 
         Try
 
@@ -674,7 +674,7 @@ Partial Module global1
         Return cn5
     End Function
 
-    Function OpenConnectionCNR() As SqlConnection
+    Function OpenConnectionR() As SqlConnection
         Dim cn5 As New SqlConnection(CNR)
         Try
             cn5.Open()

@@ -1,0 +1,13 @@
+Option Strict Off
+Option Explicit On
+
+' Generated parts of the web reference that Reference.vb lacks: the completed-event delegates
+' and argument classes the service description tool writes beside the client class.
+
+Namespace sovereignpayrequest
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3761.0")>  _
+    Public Delegate Sub Sovereign_PaymentRequestCompletedEventHandler(ByVal sender As Object, ByVal e As Sovereign_PaymentRequestCompletedEventArgs)
+    
+End Namespace
