@@ -346,7 +346,8 @@ Public Class Eform2
 
             ' Opens the file with whatever program Windows associates with .xlsx. A missing
             ' association shows up as an "Exc:" message, just like an export failure.
-            System.Diagnostics.Process.Start(sFileName)
+            ' On Linux through xdg-open: Mono 6.8's shell-execute of a non-executable file stops with "Access denied".
+            If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", """" & sFileName & """") Else System.Diagnostics.Process.Start(sFileName)
         Catch ex As Exception
             MsgBox("Exc:" & ex.Message.ToString)
         Finally

@@ -344,7 +344,7 @@ Partial Public Class Home
                         If ed = 6 Then
                             ' Process.Start returns at once. Home does not wait for the module or
                             ' watch its exit, so several copies can be started by repeated clicks.
-                            Process.Start(Application.StartupPath + "\hallticketModule\SovHallTicketNew.exe")
+                            Process.Start(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe"))
                         End If
                     Else
                         MsgBox("Print Hallticket Error: Can not find HallTicket Module.")

@@ -8,10 +8,10 @@ Imports VB = Microsoft.VisualBasic
 Public Class ImportAndSendEMail
     Dim strfilename = ""
     Dim dsClientt As New DataSet()
-    Dim conClientt As New OleDb.OleDbConnection
-    Dim daClientt As New OleDbDataAdapter
-    Dim cmdBuilderClientt As New OleDb.OleDbCommandBuilder
-    Dim sqlClientt As New OleDbCommand
+    Dim conClientt As OleDb.OleDbConnection
+    Dim daClientt As OleDbDataAdapter
+    Dim cmdBuilderClientt As OleDb.OleDbCommandBuilder
+    Dim sqlClientt As OleDbCommand
     Dim conString As String = CN1
     Dim cmd As New SqlCommand
     Dim sqlCon As New SqlConnection
@@ -190,6 +190,7 @@ Public Class ImportAndSendEMail
             Else
                 MachineType = "32"
             End If
+            If conClientt Is Nothing Then conClientt = New OleDb.OleDbConnection
             If conClientt.State = ConnectionState.Open Then conClientt.Close()
             ' HDR=YES makes the first sheet row the column names. SqlBulkCopy below has no column
             ' mappings, so it matches by position: the sheet columns must line up with

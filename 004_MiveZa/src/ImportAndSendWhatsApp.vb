@@ -5,10 +5,10 @@ Imports System.Data.OleDb
 Public Class ImportAndSendWhatsApp
     Dim strfilename = ""
     Dim dsClientt As New DataSet
-    Dim conClientt As New OleDbConnection
-    Dim daClientt As New OleDbDataAdapter
-    Dim cmdBuilderClientt As New OleDbCommandBuilder
-    Dim sqlClientt As New OleDbCommand
+    Dim conClientt As OleDbConnection
+    Dim daClientt As OleDbDataAdapter
+    Dim cmdBuilderClientt As OleDbCommandBuilder
+    Dim sqlClientt As OleDbCommand
     Dim conString As String = CN1
 
     Dim cmd As New SqlClient.SqlCommand
@@ -282,6 +282,7 @@ Public Class ImportAndSendWhatsApp
                 MachineType = "32"
             End If
 
+            If conClientt Is Nothing Then conClientt = New OleDbConnection
             If conClientt.State = ConnectionState.Open Then
                 conClientt.Close()
             End If

@@ -149,7 +149,7 @@ Partial Public Class RegNrlT
         End If
     End Sub
 
-    Private Sub txtFMob_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtFMob_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFMob.KeyDown
         ' Allows top-row and keypad digits, Back and Delete, and caps input at 10 characters.
         txtFMob.MaxLength = 10
         If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And

@@ -352,6 +352,7 @@ Partial Public Class RegNrlT
                         btnPrint.Enabled = True
                         Dim htdata = New DataTable
                         Dim rnos As String = txtStatus.Text
+                        DisableAllStudentStatus()
                         htdata = ReprintHallticket(rnos)
                         ' A first cell of "2" means the ticket cannot be reprinted. An empty
                         ' result throws here and is reported by the outer Catch.
@@ -369,7 +370,7 @@ Partial Public Class RegNrlT
                                             If count = 6 Then
                                                 ' The module is started without arguments. This form
                                                 ' does not wait for it or check its result.
-                                                Process.Start(Application.StartupPath & "\hallticketModule\SovHallTicketNew.exe")
+                                                Process.Start(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe"))
                                             End If
                                         Else
                                             MsgBox("Reprint Error: Can not find HallTicket Module.", MsgBoxStyle.OkOnly)
@@ -588,7 +589,7 @@ Partial Public Class RegNrlT
         Return dt
     End Function
 #Region "Name Keypress events"
-    Private Sub txtFN_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtFN_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtFN.KeyPress
 
         ' Only ASCII letters, period and space are accepted, plus Backspace. Anything else is
         ' swallowed with a beep. Text pasted through the context menu does not pass through this
@@ -603,7 +604,7 @@ Partial Public Class RegNrlT
             End If
         End If
     End Sub
-    Private Sub txtFN_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtFN_LostFocus(sender As Object, e As EventArgs) Handles txtFN.LostFocus
 
         ' A blank field gets its placeholder back, so the lookup and the placeholder checks never
         ' see an empty name box.

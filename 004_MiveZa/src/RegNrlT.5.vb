@@ -32,7 +32,7 @@ Partial Public Class RegNrlT
     Private Sub txtMLN_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMLN.LostFocus
         If Trim(txtMLN.Text) = "" Then txtMLN.Text = "Last Name"
     End Sub
-    Private Sub txtSMN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtSMN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSMN.KeyDown
         ' Re-applied on each key; it caps the box at 10 digits.
         txtSMN.MaxLength = 10
 
@@ -112,7 +112,7 @@ Partial Public Class RegNrlT
     Private Sub txtMMN_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMMN.LostFocus
         If Trim(txtMMN.Text) = "" Then txtMMN.Text = "Middle Name"
     End Sub
-    Private Sub txtMMob_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtMMob_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMMob.KeyDown
         txtMMob.MaxLength = 10
 
         If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> 8 And e.KeyCode <> 46 Then
@@ -188,6 +188,8 @@ Partial Public Class RegNrlT
         If Trim(txtSchName.Text) = "" Then txtSchName.Text = "School name to search"
     End Sub
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
+        EnableAllStudentStatus()
+        EnableStatus()
         DoNext()
     End Sub
     Private Function DoNext()

@@ -53,7 +53,7 @@ Partial Public Class RegNrlT
                 WalletVal = PayTMWalid
                 WalletTxnID = txtRegID.Text.ToString()
                 SingleOrderId = txtTF.Text.ToString()
-                Dim tbl As DataTable = CheckPayTMPayment(PaytmMobNos, PaytmMobNos1, PaytmMobNos2, PaytmMobNos3, PayTMWalid, WalletTxnID, SingleOrderId)
+                Dim tbl As DataTable = CheckPayTMPayment(PaytmMobNos, PaytmMobNos1, PaytmMobNos2, PaytmMobNos3, txtInsNo.Text, WalletTxnID, SingleOrderId)
                 If (tbl.Rows.Count > 0) Then
                     PayTmStatus = tbl.Rows(0)(0).ToString()
                 Else
@@ -122,7 +122,7 @@ Partial Public Class RegNrlT
             Dim DTgenRegNoAndInvoice As New DataTable()
             DTgenRegNoAndInvoice = GenerateRegNoAndInvoice()
 
-            If (DTgenRegNoAndInvoice.Rows.Count > 0) Then
+            If (DTgenRegNoAndInvoice IsNot Nothing AndAlso DTgenRegNoAndInvoice.Rows.Count > 0) Then
                 txtRegNo.Text = ""
                 txtInsNo.Enabled = False
                 txtInsDate.Enabled = False
@@ -146,6 +146,7 @@ Partial Public Class RegNrlT
                     txtInvoiceNo.Text = DTgenRegNoAndInvoice.Rows(0)(2).ToString.Trim()
                     btnPrint.Enabled = True
                     btnEMail.Enabled = True
+                    DisableStatus()
 
                     Dim RegNr, TC, SC, SCID, TD, FN, MN, LN, DOB, GCN, Eco, R, AN, ASM, ASPIN, SCN, SchoolName, ASCT, ASSTT, ASCNT, INEW, PSM, CADDL1, CADDL2, CCJ, CSTT, CCNT, CPIN, AADL1, AADL2, ACT, ASTT, ACNT, APIN, ACAT, MYRC, AADNO, ENA, APD, AED, AMD, ACF, ATD, PM, AADH, JFR, CFD, DBYC, TF, CFA, CMS, tch, FSD, GEM, ANE, SID, SMSC, Rel, AYr
 

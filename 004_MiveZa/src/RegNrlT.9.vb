@@ -26,7 +26,7 @@ Partial Public Class RegNrlT
     Private Function GenerateRegNoAndInvoice() As DataTable
 
         If optQRCode.Checked Then
-            Dim CheckPayment As DataTable = CheckQRCodePayment(txtPrefMail.Text.ToString, txtRegID.Text.ToString, txtTF.Text.ToString)
+            Dim CheckPayment As DataTable = CheckQRCodePayment(txtPrefMob.Text.ToString, txtRegID.Text.ToString, txtTF.Text.ToString)
             ' Only a first cell containing "Error" blocks; an empty result from the QR check lets
             ' registration continue.
             If CheckPayment.Rows.Count > 0 Then
@@ -244,7 +244,7 @@ Partial Public Class RegNrlT
                         If app = 6 Then
                             ' Started with no arguments and not waited on; this form carries on at
                             ' once.
-                            System.Diagnostics.Process.Start(Application.StartupPath & "\hallticketModule\SovHallTicketNew.exe")
+                            System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe"))
                         End If
                     Else
                         MsgBox("Can not find HallTicket Module.")

@@ -575,6 +575,8 @@ Partial Public Class enrapp
             Catch ex As Exception
                 MsgBox("Exc1: " & ex.Message.ToString)
             End Try
+            printenrollmentreport()
+            refreshscreen()
         End If
 
     End Sub

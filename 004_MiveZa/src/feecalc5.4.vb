@@ -182,10 +182,9 @@ Partial Public Class feecalc5
             phone.DefaultCell.Border = 1
             phone.DefaultCell.BorderWidth = 0.25F
 
-            ' CodeBase is a "file:" URI. Stripping the prefix after GetDirectoryName leaves a
-            ' local folder, and includes\sqre.png is expected next to the executable.
-            Dim dirstring2 = Replace(System.IO.Path.GetDirectoryName(Assembly.GetExecutingAssembly().GetName().CodeBase), "file:\", "")
-            Dim imgFolder As String = dirstring2 + "\" + "includes" + "\" + "sqre.png"
+            ' includes/sqre.png is expected in the executable's folder.
+            Dim dirstring2 = System.IO.Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
+            Dim imgFolder As String = System.IO.Path.Combine(dirstring2, "includes", "sqre.png")
 
             Dim gif As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(imgFolder)
             Dim phone1 As New PdfPCell(gif, True)
@@ -583,8 +582,8 @@ Partial Public Class feecalc5
             sno1.DefaultCell.Border = 1
             sno1.DefaultCell.BorderWidth = 0.25F
 
-            Dim dirstring3 = Replace(System.IO.Path.GetDirectoryName(Assembly.GetExecutingAssembly().GetName().CodeBase), "file:\", "")
-            Dim imgFolder1 As String = dirstring3 + "\" + "includes" + "\" + "sqre.png"
+            Dim dirstring3 = System.IO.Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
+            Dim imgFolder1 As String = System.IO.Path.Combine(dirstring3, "includes", "sqre.png")
 
             Dim gif1 As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(imgFolder1)
             Dim phone2 As New PdfPCell(gif1, True)
@@ -680,6 +679,8 @@ Partial Public Class feecalc5
         ' with .pdf.
         Dim p As New Process
         p.StartInfo.FileName = (dest)
+        ' On Linux through xdg-open: Mono 6.8's shell-execute of a non-executable file stops with "Access denied".
+        If Environment.OSVersion.Platform = PlatformID.Unix Then p.StartInfo.Arguments = """" & dest & """" : p.StartInfo.FileName = "xdg-open"
         If Environment.OSVersion.Platform = PlatformID.Unix Then p.StartInfo.Arguments = """" & dest & """" : p.StartInfo.FileName = "xdg-open"
         p.StartInfo.CreateNoWindow = True
         p.Start()

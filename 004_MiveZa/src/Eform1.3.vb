@@ -1,0 +1,10 @@
+' Enrollment > New, pending form entry: the provisional ENo check list of the registration typed in
+' tr (frmProvsionalEnoCheckList, whose read-only number is set here) is asked for before the form entry.
+Partial Public Class Eform1
+    Private Sub btnEnrProceed_CheckList(sender As Object, e As EventArgs) Handles btnEnrProceed.Click
+        If Trim(tr.Text) = "" Then Exit Sub
+        Dim cl As New frmProvsionalEnoCheckList
+        cl.txtRegNo.Text = Trim(tr.Text)
+        cl.ShowDialog()
+    End Sub
+End Class

@@ -1,0 +1,35 @@
+Imports System.Data.SqlClient
+
+' The fee lines LinkPay's fee builder made for current_regno, in the grid that dg, lsc and lfp point
+' at while feecalc2A (more scholarship) and Lockdown_ExcessFeedues (excess fee due) add rows to it.
+Partial Public Class fcalc1LinkPay
+    Friend WithEvents btnExcessDue As Button
+
+    Private Sub fcalc1LinkPay_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim prm(0) As SqlParameter
+        prm(0) = New SqlParameter("@regno", SqlDbType.VarChar, 30)
+        prm(0).Value = current_regno
+        Dim dt As DataTable = enrcheck("sp_OL_get_FeeLines", prm)
+        dgschol.AllowUserToAddRows = False
+        For Each c As DataColumn In dt.Columns
+            dgschol.Columns.Add(c.ColumnName, c.ColumnName)
+        Next
+        Dim sum As Integer = 0
+        For Each r As DataRow In dt.Rows
+            dgschol.Rows.Add(r.ItemArray)
+            sum = sum + Val(r(5).ToString)
+        Next
+        lstat1.Text = "Total rows " & dgschol.Rows.Count
+        lstat2.Text = "Total amount (WO tax) " & sum
+        btnExcessDue = New Button With {.Text = "Excess fee due", .AutoSize = True, .Location = New Point(300, 12)}
+        Controls.Add(btnExcessDue)
+    End Sub
+
+    Private Sub btnExcessDue_Click(sender As Object, e As EventArgs) Handles btnExcessDue.Click
+        dg = dgschol
+        lsc = lstat1
+        lfp = lstat2
+        Dim ex As New Lockdown_ExcessFeedues
+        ex.ShowDialog()
+    End Sub
+End Class

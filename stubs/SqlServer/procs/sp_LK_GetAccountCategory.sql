@@ -1,0 +1,1 @@
+SELECT DISTINCT category FROM enr_lk_account ORDER BY category;

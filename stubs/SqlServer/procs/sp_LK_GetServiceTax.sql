@@ -1,0 +1,1 @@
+SELECT rate FROM enr_lk_stax;

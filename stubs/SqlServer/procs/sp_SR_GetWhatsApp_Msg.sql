@@ -1,0 +1,2 @@
+-- The text of template @TempName.
+SELECT message AS Message FROM wa_templates WHERE templatename = @TempName;

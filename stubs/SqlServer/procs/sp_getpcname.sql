@@ -1,0 +1,2 @@
+-- A program's name by its code (@pc).
+SELECT name FROM enr_program WHERE code = @pc;
