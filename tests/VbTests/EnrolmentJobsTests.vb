@@ -1,0 +1,278 @@
+' Part 004's enrolment and fee jobs through the forms' own handlers, against the SQL Server stand-in
+' (stubs/SqlServer/schema/004_enrolment.sql and its procs) and the web stand-in (exam portal, CRM).
+' Opens forms: needs a display. Message boxes and other dialogs are answered by EnrolDialogs below.
+Imports System.Reflection
+Imports System.Windows.Forms
+
+Public Class EnrolmentJobsTests
+    Implements IDisposable
+    Private Const Flags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+    Private ReadOnly Box As New EnrolDialogs()
+    Private Shared ReadOnly Asm As Assembly = GetType(MiveZa.login).Assembly
+
+    Public Sub New()
+        ' Signs in as the seeded approver 12001 (centres DL01, DL02) through login, then closes Home.
+        Dim f = MyForm("login")
+        Ctl(f, "t_username").Text = "12001"
+        Ctl(f, "t_password").Text = "ravi123"
+        Run(f, "b_login_Click", f, EventArgs.Empty)
+        Application.OpenForms.OfType(Of MiveZa.Home)().Single().Close()
+        Box.Shown.Clear()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Box.Dispose()
+    End Sub
+
+    Private Shared Function MyForm(name As String) As Form
+        Dim forms = Asm.GetType("MiveZa.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Return forms.GetType().GetProperty(name).GetValue(forms)
+    End Function
+
+    Private Shared Function Ctl(f As Object, name As String) As Object
+        Return f.GetType().GetProperty(name, Flags).GetValue(f)
+    End Function
+
+    Private Shared Function Run(f As Object, name As String, ParamArray args() As Object) As Object
+        Return f.GetType().GetMethod(name, Flags).Invoke(f, args)
+    End Function
+
+    Private Shared Sub Click(f As Object, name As String)
+        Run(f, name, f, EventArgs.Empty)
+    End Sub
+
+    Private Shared Function Glob(name As String) As Object
+        Return Asm.GetType("MiveZa.global1").GetField(name).GetValue(Nothing)
+    End Function
+
+    Private Shared Sub SetGlob(name As String, value As Object)
+        Asm.GetType("MiveZa.global1").GetField(name).SetValue(Nothing, value)
+    End Sub
+
+    Private Shared Function Sql(text As String) As DataTable
+        Dim t As New DataTable()
+        Using c As New SqlClient.SqlConnection(CStr(Glob("CN1")))
+            Call New SqlClient.SqlDataAdapter(text, c).Fill(t)
+        End Using
+        Return t
+    End Function
+
+    Private Shared Function Eform1() As Form
+        Return MyForm("Eform1")
+    End Function
+
+    Private Shared Function Docked(Of T As Form)(p As Control) As T
+        Return p.Controls.OfType(Of T)().Last()
+    End Function
+
+    ' Enrollment > New: the registration typed into tr/cc/pc, Proceed docks LinkPay.
+    Private Function OpenLinkPay(regno As String, centre As String, prog As String) As MiveZa.LinkPay
+        SetGlob("current_screen", "Enrollment")
+        SetGlob("current_regno", regno)
+        SetGlob("MailingSt", "Karnataka::KA")
+        Dim e1 = Eform1()
+        e1.Show()
+        CType(Glob("tr"), TextBox).Text = regno
+        CType(Glob("cc"), TextBox).Text = centre
+        CType(Glob("pc"), TextBox).Text = prog
+        CType(Ctl(e1, "btnEnrProceed"), Button).PerformClick()
+        Return Docked(Of MiveZa.LinkPay)(Ctl(e1, "SplitContainer1").Panel2)
+    End Function
+
+    Private Function ProceedLinkPay(regno As String, centre As String, prog As String) As MiveZa.fcalc1LinkPay
+        Dim lp = OpenLinkPay(regno, centre, prog)
+        Ctl(lp, "cmbFeePlan").Text = "LumpSum"
+        Ctl(lp, "cmbMega").Text = "LumpSum"
+        Ctl(lp, "cmbEdfora").Text = "LumpSum"
+        Click(lp, "btnProceed_Click")
+        Return CType(Ctl(Eform1(), "SplitContainer2"), SplitContainer).Panel1.Controls.OfType(Of MiveZa.fcalc1LinkPay)().LastOrDefault()
+    End Function
+
+    <Xunit.Fact>
+    Public Sub LinkPay_BuildsTheFeeSheetAndMoreScholarshipAddsANegativeRow()
+        Dim fc = ProceedLinkPay("26001", "BLR01", "JEE2Y")
+        Dim grid = CType(Ctl(fc, "dgschol"), DataGridView)
+        Xunit.Assert.Equal(3, grid.Rows.Count)
+        Xunit.Assert.Equal("Total amount (WO tax) 118000", CType(Ctl(fc, "lstat2"), Label).Text)
+
+        ' Apply more scholarship (feecalc2A): 10 percent on the tuition fee head.
+        Dim lp = Docked(Of MiveZa.LinkPay)(Ctl(Eform1(), "SplitContainer1").Panel2)
+        Click(lp, "btnMoreSchol_Click")
+        Dim f2 = Docked(Of MiveZa.feecalc2A)(Ctl(Eform1(), "SplitContainer2").Panel2)
+        Ctl(f2, "tscholname").Text = "Merit"
+        Ctl(f2, "theads").Text = "Tuition Fee"
+        Ctl(f2, "tvalues").Text = "10"
+        Ctl(f2, "rbpercent").Checked = True
+        Click(f2, "Button1_Click")
+        Xunit.Assert.Equal(4, grid.Rows.Count)
+        Xunit.Assert.Equal(-10000.0, CDbl(grid.Item(5, 3).Value))
+        Xunit.Assert.Equal(" - Merit", grid.Item(9, 3).Value)
+        Xunit.Assert.Equal("Total amount (WO tax) 108000", CType(Ctl(fc, "lstat2"), Label).Text)
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub LinkPay_WrongCentreIsRefusedByTheInsert()
+        Dim fc = ProceedLinkPay("26002", "BLR01", "JEE2Y")
+        Xunit.Assert.Contains("Error: registration 26002 is not for BLR01/JEE2Y", Box.Shown)
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub FeeCalc2A_BetiIsRefusedForABoyAndCountedOnceForAGirl()
+        OpenLinkPay("26002", "HYD02", "JEE2Y")
+        Dim f2 As New MiveZa.feecalc2A()
+        f2.Show()
+        CType(Ctl(f2, "cmbScholType"), ComboBox).SelectedItem = "Scholarship"
+        CType(Ctl(f2, "cmbScholName"), ComboBox).SelectedItem = "BETI Girl Child"
+        Xunit.Assert.Contains("This student is not a girl as per the registration data. Please contact corporate office.", Box.Shown)
+
+        OpenLinkPay("26001", "BLR01", "JEE2Y")
+        f2 = New MiveZa.feecalc2A()
+        f2.Show()
+        CType(Ctl(f2, "cmbScholType"), ComboBox).SelectedItem = "Scholarship"
+        CType(Ctl(f2, "cmbScholName"), ComboBox).SelectedItem = "BETI Girl Child"
+        Xunit.Assert.Equal("Tuition Fee", Ctl(f2, "TextBox2").Text)
+        Xunit.Assert.Equal("5", Ctl(f2, "TextBox1").Text)
+        Click(f2, "Button4_Click")
+        Xunit.Assert.Equal(1, Glob("BetiCnt"))
+        Xunit.Assert.Equal("Tuition Fee,", Glob("schol_head"))
+        Box.Shown.Clear()
+        Click(f2, "Button4_Click")
+        Xunit.Assert.Contains("Sorry, the number of scholarship is exceeded / Invalid Scholarship selected.", Box.Shown)
+    End Sub
+
+    Private Function ClickAction(regno As String) As MiveZa.enrapp
+        Dim a As New MiveZa.enrapp()
+        a.Show()
+        Dim g = CType(Ctl(a, "dgschol1"), DataGridView)
+        Dim row = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells(1).Value) = regno)?.Index
+        If row Is Nothing Then Console.WriteLine("DEBUG rows " & g.Rows.Count & " " & CStr(Glob("CENTRES")) & " " & String.Join(" | ", Box.Shown))
+        Run(a, "dgschol1_CellContentClick", g, New DataGridViewCellEventArgs(g.Columns("Action").Index, row))
+        Return a
+    End Function
+
+    <Xunit.Fact>
+    Public Sub Approval_FinaliseEnrolsRegistersWithMyPATSyncsTheCrmAndPrintsTheReport()
+        ClickAction("26011")
+        Dim r = Sql("SELECT eno, status FROM enr_registration WHERE regno = '26011'").Rows(0)
+        Xunit.Assert.Equal(13, CStr(r(0)).Length)
+        Xunit.Assert.Equal("Enrolled", r(1))
+        Xunit.Assert.Equal(1, Sql("SELECT * FROM enr_payment WHERE eno = '" & CStr(r(0)) & "' AND insid LIKE 'I%'").Rows.Count)
+        Xunit.Assert.StartsWith("job-", CStr(Sql("SELECT jobid FROM enr_mypat_log WHERE enrollmentno = '" & CStr(r(0)) & "'").Rows(0)(0)))
+        Xunit.Assert.Equal("Success", Sql("SELECT response_status FROM enr_crm_log WHERE registrationid = '26011'").Rows(0)(0))
+        Xunit.Assert.True(IO.File.Exists(IO.Path.Combine(IO.Path.GetTempPath(), "Enrollment_26011.pdf")))
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub Approval_UnpaidDeniedAndErrorRowsTakeTheirBranches()
+        ClickAction("26014")
+        Xunit.Assert.Equal("Notpaid", Glob("PayLinkStatus"))
+        Sql("DELETE FROM enr_instrument WHERE regno = '26016'")
+        ClickAction("26016")
+        Xunit.Assert.Contains("ERROR!!, The request is denied as no payment has been received.", Box.Shown)
+        Xunit.Assert.Equal("Denied", Sql("SELECT status FROM enr_feecalc WHERE regno = '26016'").Rows(0)(0))
+        ClickAction("26013")
+        Xunit.Assert.Equal("Fee calculation pending", Sql("SELECT status FROM enr_registration WHERE regno = '26013'").Rows(0)(0))
+        Xunit.Assert.Equal(0, Sql("SELECT * FROM enr_feeline WHERE regno = '26013' AND kind = 'eschedule'").Rows.Count)
+        ClickAction("26010")
+        Dim host = CType(Ctl(Eform1(), "SplitContainer2"), SplitContainer)
+        Xunit.Assert.IsType(Of MiveZa.App_exception)(host.Panel1.Controls(0))
+        Xunit.Assert.IsType(Of MiveZa.approvalscreen)(host.Panel2.Controls(0))
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub Eform2_ShowsTheEnrolmentAndExportsItsDues()
+        SetGlob("current_eno", "1250000000090")
+        Dim f As New MiveZa.Eform2()
+        f.Show()
+        Xunit.Assert.Equal(2, CType(Ctl(f, "dgFeeDue"), DataGridView).Rows.Count)
+        Click(f, "cmdFeedue_Click")
+        Dim x = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Feedue*.xlsx").OrderBy(Function(i) i.LastWriteTime).Last()
+        Dim ws = New ClosedXML.Excel.XLWorkbook(x.FullName).Worksheet(1)
+        Xunit.Assert.Equal(3, ws.LastRowUsed().RowNumber())
+        Xunit.Assert.Equal("Tuition", ws.Cell(2, 3).GetString())
+        SetGlob("current_eno", "1259999999999")
+        f = New MiveZa.Eform2()
+        f.Show()
+        Xunit.Assert.Equal("No data is found", Ctl(f, "lblPay").Text)
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub MapFgsENo_MailingStateAndExcessDue_UpdateThroughTheirForms()
+        Dim m As New MiveZa.MapFgsENo()
+        m.Show()
+        Click(m, "btnUpdate_Click")
+        Xunit.Assert.Contains("Please check both the values of FGS ENo and SOLRENOR ENo.", Box.Shown)
+        Ctl(m, "txtFGSENo").Text = "FGS123456"
+        Ctl(m, "txtSOLRENORENo").Text = "1250000000090"
+        Click(m, "btnUpdate_Click")
+        Xunit.Assert.Contains("FGS ENo FGS123456 mapped to 1250000000090", Box.Shown)
+
+        Dim s As New MiveZa.escreen1A2()
+        s.Show()
+        Ctl(s, "txtRegNo").Text = "26002"
+        Ctl(s, "txtAddL1").Text = "4 Banjara Hills"
+        Ctl(s, "txtAddL2").Text = "Road 2"
+        Ctl(s, "txtCity").Text = "Hyderabad"
+        Ctl(s, "txtPIN").Text = "500034"
+        CType(Ctl(s, "cmbstate"), ComboBox).SelectedItem = "Telangana::TS"
+        Click(s, "cmdProceed_Click")
+        Xunit.Assert.Equal("Telangana::TS", Glob("MailingSt"))
+        Xunit.Assert.Equal("Telangana::TS", Sql("SELECT mailing_state FROM enr_registration WHERE regno = '26002'").Rows(0)(0))
+
+        ' Excess fee due from the fee sheet's button, added to its grid.
+        Dim fc = ProceedLinkPay("25090", "BLR01", "JEE2Y")
+        SetGlob("current_eno", "1250000000090")
+        Dim grid = CType(Ctl(fc, "dgschol"), DataGridView)
+        SetGlob("dg", grid)
+        SetGlob("lsc", Ctl(fc, "lstat1"))
+        SetGlob("lfp", Ctl(fc, "lstat2"))
+        Dim lk As New MiveZa.Lockdown_ExcessFeedues()
+        lk.Show()
+        CType(Ctl(lk, "cmbMode"), ComboBox).SelectedItem = "DD"
+        Ctl(lk, "txtExcessAmt").Text = "5000"
+        CType(Ctl(lk, "cmbSTax"), ComboBox).SelectedItem = "18"
+        CType(Ctl(lk, "cmbAccCat"), ComboBox).SelectedItem = "Tuition Fee"
+        CType(Ctl(lk, "cmbAcName"), ComboBox).SelectedItem = "SOLRENOR Education Ltd"
+        Click(lk, "btnSaveExcessDue_Click")
+        Xunit.Assert.Equal(4, grid.Rows.Count)
+        Xunit.Assert.Equal("5000", grid.Item(5, 3).Value)
+        Xunit.Assert.Equal("Total amount (WO tax) 123000", CType(Ctl(fc, "lstat2"), Label).Text)
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub FeeCalc5_CreatePdfWritesTheFeeSheet()
+        ProceedLinkPay("26001", "BLR01", "JEE2Y")
+        Dim dest = IO.Path.Combine(IO.Path.GetTempPath(), "FeecalcSheet_test_26001.pdf")
+        SetGlob("current_regno", "26001")
+        Call New MiveZa.feecalc5().createPdf(dest)
+        Dim head(3) As Byte
+        Using fs As New IO.FileStream(dest, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
+            fs.Read(head, 0, 4)
+        End Using
+        Xunit.Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(head))
+    End Sub
+End Class
+
+' Answers each modal window on the test's thread: a message box with OK (Yes), another dialog by
+' closing it; records the message (or the window's title).
+Friend Class EnrolDialogs
+    Implements IDisposable
+    Public ReadOnly Shown As New List(Of String)
+    Private WithEvents Timer As New Timer With {.Interval = 50}
+
+    Public Sub New()
+        Timer.Start()
+    End Sub
+
+    Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+            Dim message = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Shown.Add(If(message IsNot Nothing, CStr(message.GetValue(f)), f.Text))
+            If message Is Nothing Then f.Close() Else f.DialogResult = DialogResult.OK
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Timer.Dispose()
+    End Sub
+End Class

@@ -1,0 +1,89 @@
+' Part 004 Home's menu items through Home's own handlers, signed in as the seeded users of
+' stubs/SqlServer/schema/004_home.sql and 004_menu.sql. Opens forms: needs a display.
+Public Class HomeMenuTests
+    Private Const Flags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static
+
+    Private Shared Function SignIn(user As String, pass As String) As MiveZa.Home
+        ' The sign-in form's default instance: Home's GetCentre reads login.t_username and t_password.
+        Dim forms = GetType(MiveZa.Home).Assembly.GetType("MiveZa.My.MyProject").GetProperty("Forms", Flags).GetValue(Nothing)
+        Dim f = CType(forms.GetType().GetProperty("login", Flags).GetValue(forms), MiveZa.login)
+        CType(f.GetType().GetProperty("t_username", Flags).GetValue(f), System.Windows.Forms.TextBox).Text = user
+        CType(f.GetType().GetProperty("t_password", Flags).GetValue(f), System.Windows.Forms.TextBox).Text = pass
+        f.GetType().GetMethod("b_login_Click", Flags).Invoke(f, {f, EventArgs.Empty})
+        Return System.Windows.Forms.Application.OpenForms.OfType(Of MiveZa.Home)().Single()
+    End Function
+
+    ' Clicks a Home item while answering its dialogs: an input box gets `answer`, a message box is
+    ' read and closed. Returns the messages shown.
+    Private Shared Function Click(home As MiveZa.Home, item As String, Optional answer As String = "") As String
+        Dim shown As String = ""
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+                                   Dim n = f.GetType().Name
+                                   IO.File.AppendAllText("/tmp/h10_dbg.txt", n & vbLf)
+                                   If n.Contains("InputBox") Then
+                                       AllControls(f).OfType(Of System.Windows.Forms.TextBox)().First().Text = answer
+                                       AllControls(f).OfType(Of System.Windows.Forms.Button)().First(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.OK OrElse b.Text = "OK").PerformClick()
+                                   ElseIf n.Contains("MessageBox") Then
+                                       For Each fld In f.GetType().GetFields(Flags).Where(Function(x) x.FieldType Is GetType(String))
+                                           shown &= CStr(fld.GetValue(f)) & "|"
+                                       Next
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            CType(home.GetType().GetProperty(item, Flags).GetValue(home), System.Windows.Forms.ToolStripMenuItem).PerformClick()
+        Finally
+            t.Stop()
+        End Try
+        Return shown
+    End Function
+
+    Private Shared Function AllControls(c As System.Windows.Forms.Control) As IEnumerable(Of System.Windows.Forms.Control)
+        Return c.Controls.Cast(Of System.Windows.Forms.Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    Private Shared Function Shown(home As MiveZa.Home) As String
+        Dim p7 = CType(home.GetType().GetProperty("Panel7", Flags).GetValue(home), System.Windows.Forms.Panel)
+        Return If(p7.Controls.OfType(Of System.Windows.Forms.Form)().FirstOrDefault()?.GetType().Name, "")
+    End Function
+
+    <Xunit.Fact>
+    Public Sub AGatedExportRefusesWithoutTheRightAndOpensWithIt()
+        Dim home = SignIn("12002", "meera123")
+        Try
+            Xunit.Assert.Contains("You are no authorised to access this option", Click(home, "PaymentsToolStripMenuItem"))
+            Xunit.Assert.Equal("", Shown(home))
+        Finally
+            home.Close()
+        End Try
+        home = SignIn("13983", "sunita123")
+        Try
+            Xunit.Assert.Equal("", Click(home, "PaymentsToolStripMenuItem"))
+            Xunit.Assert.Equal("PaymentsData", Shown(home))
+            ' Name Correction reaches the NameChange screen of the method that had no Handles clause.
+            Click(home, "NameCorrectionToolStripMenuItem")
+            Xunit.Assert.Equal("NameChange", Shown(home))
+            ' Both IAS items host one screen; the Corporate one sets the export's "For Corporate".
+            Click(home, "IASReportToolStripMenuItem")
+            Xunit.Assert.Equal("IASReport", Shown(home))
+            Xunit.Assert.Equal("For Corporate", GetType(MiveZa.Home).Assembly.GetType("MiveZa.global1").GetField("IASReportVar").GetValue(Nothing))
+        Finally
+            home.Close()
+        End Try
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub MissingHallticketAnswersFromHomesCheckHallTicket()
+        Dim home = SignIn("13983", "sunita123")
+        Try
+            Xunit.Assert.Contains("Hall ticket available: 1109029471107210004 ANITA SHARMA", Click(home, "MissingHallticketToolStripMenuItem", "1109029471107210004"))
+            Xunit.Assert.Contains("NA|", Click(home, "MissingHallticketToolStripMenuItem", "999"))
+        Finally
+            home.Close()
+        End Try
+    End Sub
+End Class
