@@ -8,6 +8,7 @@ hosts=(
   solrenor165.database.example sqlserver.example sqlserver01.example whatsappdb.example db.example
   # SMS gateways and the CRM (stubs/WebServer)
   digimate.airtel.in alerts.prioritysms.com promo.smsgateway.example api.leadsquared.com
+  exam-portal.example crm-instance.example crm.example
 )
 file=${HOSTS_FILE:-/etc/hosts}
 begin='# BEGIN stand-ins (stubs/setup-hosts.sh)'

@@ -19,15 +19,21 @@ fi
 # The SQL Server stand-in, started afresh (a fresh database from its schema files), stopped after the tests.
 bash stubs/SqlServer/stop.sh >/dev/null
 bash stubs/SqlServer/start.sh || exit 1
+# The web stand-in (SMS gateways, CRM; ports 80/443/15443 need root), stopped after the tests.
+bash stubs/WebServer/stop.sh >/dev/null
+bash stubs/WebServer/start.sh || exit 1
 
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 out=$(mktemp -d)
 status=0
-for dll in tests/CsTests/bin/Debug/net48/CsTests.dll tests/VbTests/bin/Debug/net48/VbTests.dll; do
-  name=$(basename "$dll" .dll)
-  (cd "$(dirname "$dll")" && mono "$runner" "$name.dll" -noshadow -parallel none -xml "$out/$name.xml") || status=1
+# One runner process a test class: forms that one class opens don't outlive it into the next.
+for dir in CsTests VbTests; do
+  for class in $(sed -nE 's/^\s*(public|Public) (sealed |NotInheritable )?(class|Class) (\w+Tests)\b.*/\4/p' tests/$dir/*.cs tests/$dir/*.vb 2>/dev/null); do
+    (cd tests/$dir/bin/Debug/net48 && timeout 900 mono "$runner" $dir.dll -noshadow -parallel none -class "$dir.$class" -xml "$out/$class.xml") || status=1
+  done
 done
 bash stubs/SqlServer/stop.sh >/dev/null
+bash stubs/WebServer/stop.sh >/dev/null
 python3 - "$out" <<'PY'
 import glob, sys, xml.etree.ElementTree as ET
 passed = failed = skipped = 0

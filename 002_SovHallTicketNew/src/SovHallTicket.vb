@@ -93,6 +93,8 @@ Public Class SovHallTicket
             End If
             ' The signed file is opened with its associated program.
             myProcess.StartInfo.FileName = path
+            ' On Linux through xdg-open: Mono 6.8's shell-execute of a non-executable file stops with "Access denied".
+            If Environment.OSVersion.Platform = PlatformID.Unix Then myProcess.StartInfo.Arguments = """" & path & """" : myProcess.StartInfo.FileName = "xdg-open"
             myProcess.StartInfo.CreateNoWindow = True
             myProcess.Start()
         Catch ex As Exception
@@ -112,6 +114,8 @@ Public Class SovHallTicket
                 File.Delete(TempPath + "\Copy.pdf")
             End If
             myProcess.StartInfo.FileName = path
+            ' On Linux through xdg-open: Mono 6.8's shell-execute of a non-executable file stops with "Access denied".
+            If Environment.OSVersion.Platform = PlatformID.Unix Then myProcess.StartInfo.Arguments = """" & path & """" : myProcess.StartInfo.FileName = "xdg-open"
             myProcess.StartInfo.CreateNoWindow = True
             myProcess.Start()
         Catch ex As Exception
@@ -129,6 +133,8 @@ Public Class SovHallTicket
                 File.Delete(TempPath + "\Copy.pdf")
             End If
             myProcess.StartInfo.FileName = path
+            ' On Linux through xdg-open: Mono 6.8's shell-execute of a non-executable file stops with "Access denied".
+            If Environment.OSVersion.Platform = PlatformID.Unix Then myProcess.StartInfo.Arguments = """" & path & """" : myProcess.StartInfo.FileName = "xdg-open"
             myProcess.StartInfo.CreateNoWindow = True
             myProcess.Start()
         Catch ex As Exception

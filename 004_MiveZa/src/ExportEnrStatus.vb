@@ -55,7 +55,7 @@ Public Class ExportEnrStatus
             'FOR multiple TABLES
             eXp.ExportToExcel(dss, sFileName)
 
-            System.Diagnostics.Process.Start(sFileName)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", """" & sFileName & """") Else System.Diagnostics.Process.Start(sFileName)
 
         Catch ex As Exception
             MsgBox("Exc:" & ex.Message.ToString)
@@ -194,7 +194,7 @@ Public Class ExportEnrStatus
             GC.Collect()
             GC.WaitForPendingFinalizers()
 
-            System.Diagnostics.Process.Start(outputPath)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", """" & outputPath & """") Else System.Diagnostics.Process.Start(outputPath)
             Me.UseWaitCursor = False
 
         Catch ex As Exception

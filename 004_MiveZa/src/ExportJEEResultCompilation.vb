@@ -80,7 +80,7 @@ Public Class ExportJEEResultCompilation
             End If
 
             bk.ExportToExcel(dss, path)
-            Process.Start(path)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & path & """") Else Process.Start(path)
 
             ' The list stays visible when the export fails.
             PlsWaitListBox.Visible = False

@@ -115,6 +115,7 @@ Public Class GenerateBarcode
         ' Each run opens its own PDF in the program Windows has set for that file type.
         Dim p_myProcess As New Process
         p_myProcess.StartInfo.FileName = FName
+        If Environment.OSVersion.Platform = PlatformID.Unix Then p_myProcess.StartInfo.Arguments = """" & FName & """" : p_myProcess.StartInfo.FileName = "xdg-open"
 
         p_myProcess.StartInfo.CreateNoWindow = True
         p_myProcess.Start()
@@ -272,6 +273,7 @@ Public Class GenerateBarcode
 
         Dim p_myProcess As New Process
         p_myProcess.StartInfo.FileName = FName
+        If Environment.OSVersion.Platform = PlatformID.Unix Then p_myProcess.StartInfo.Arguments = """" & FName & """" : p_myProcess.StartInfo.FileName = "xdg-open"
 
         p_myProcess.StartInfo.CreateNoWindow = True
         p_myProcess.Start()

@@ -233,7 +233,7 @@ Partial Public Class Home
         ShowScreen(RegnAnalysis)
     End Sub
     Private Sub CreateCouponsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CreateCouponsToolStripMenuItem.Click
-        ShowScreen(CreateCoupons)
+        ShowScreen(GenerateBarcode)
     End Sub
     Private Sub EditToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles EditToolStripMenuItem1.Click
         ShowScreen(ViewStopCoupons)

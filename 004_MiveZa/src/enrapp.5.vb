@@ -266,7 +266,7 @@ Partial Public Class enrapp
                     Dim path As String
                     path = System.IO.Path.GetTempPath
                     path = Replace(path, "file:\", "")
-                    Dim imgp2 As Object = path + "\" & current_regno & ".jpg"
+                    Dim imgp2 As Object = IO.Path.Combine(path, current_regno & ".jpg")
                     ' Writing the fetched photo to the temp folder is what lets later reports for
                     ' the same registration number skip the query.
                     img3.Save(imgp2)
@@ -320,7 +320,7 @@ Partial Public Class enrapp
                         Dim path As String
                         path = System.IO.Path.GetTempPath
                         path = Replace(path, "file:\", "")
-                        Dim imgp2 As Object = path + "\" & current_regno & ".jpg"
+                        Dim imgp2 As Object = IO.Path.Combine(path, current_regno & ".jpg")
                         img3.Save(imgp2)
                         Dim img2 As iTextSharp.text.Image
                         img2 = iTextSharp.text.Image.GetInstance(imgp2)

@@ -130,7 +130,7 @@ Public Class exportaxisb
                 System.IO.File.Delete(excelPath)
             End If
             ExcelExp.ExportToExcel(dss, excelPath)
-            Process.Start(excelPath)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & excelPath & """") Else Process.Start(excelPath)
             PlsWaitListBox.Visible = False
         Catch ex As Exception
             MsgBox("Exc:" & ex.Message.ToString)

@@ -5,7 +5,7 @@ Partial Public Class fcalc1LinkPay
     Friend WithEvents btnCollect As Button
 
     Private Sub fcalc1LinkPay_Collect(sender As Object, e As EventArgs) Handles MyBase.Load
-        btnCollect = New Button With {.Text = "Collect instruments", .AutoSize = True, .Location = New Point(450, 12)}
+        btnCollect = New Button With {.Text = "Collect instruments", .Dock = DockStyle.Bottom}
         Controls.Add(btnCollect)
     End Sub
 

@@ -303,7 +303,7 @@ Partial Public Class feecalc5
                     imagepath = System.IO.Path.GetTempPath()
                     imagepath = Replace(imagepath, "file:\", "")
                     Dim image As Object
-                    image = imagepath + "\" & current_regno & ".jpg"
+                    image = IO.Path.Combine(imagepath, current_regno & ".jpg")
                     bitmap.Save(image)
                     Dim gif As Object
                     gif = iTextSharp.text.Image.GetInstance(image)
@@ -680,7 +680,6 @@ Partial Public Class feecalc5
         Dim p As New Process
         p.StartInfo.FileName = (dest)
         ' On Linux through xdg-open: Mono 6.8's shell-execute of a non-executable file stops with "Access denied".
-        If Environment.OSVersion.Platform = PlatformID.Unix Then p.StartInfo.Arguments = """" & dest & """" : p.StartInfo.FileName = "xdg-open"
         If Environment.OSVersion.Platform = PlatformID.Unix Then p.StartInfo.Arguments = """" & dest & """" : p.StartInfo.FileName = "xdg-open"
         p.StartInfo.CreateNoWindow = True
         p.Start()

@@ -232,9 +232,7 @@ Partial Public Class testschedule
                 If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
                     cmd(16).Value = cmbtdate.Text.Substring(6, 4).ToString() + "-" + cmbtdate.Text.Substring(3, 2).ToString() + "-" + cmbtdate.Text.Substring(0, 2).ToString()
                 Else
-                    ' Convert.ToDateTime reads the text with the current culture, not the fixed
-                    ' day-month-year pattern used when fetching the set number.
-                    cmd(16).Value = Convert.ToDateTime(cmbtdate.Text).ToString("yyyy-MM-dd")
+                    cmd(16).Value = testdate
                 End If
 
                 cmd(17) = New SqlParameter("@testcentre", SqlDbType.NVarChar, 10)

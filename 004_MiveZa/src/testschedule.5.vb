@@ -98,7 +98,6 @@ Partial Public Class testschedule
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
                 viewrepl.current_testdate = Me.cmbtdate.Text.Substring(6, 4).ToString() & "-" & Me.cmbtdate.Text.Substring(3, 2).ToString() & "-" & Me.cmbtdate.Text.Substring(0, 2).ToString()
             Else
-                viewrepl.current_testdate = Convert.ToDateTime(Me.cmbtdate.Text).ToString("yyyy-MM-dd")
                 viewrepl.current_testdate = cmbtdates
             End If
 
@@ -191,9 +190,8 @@ Partial Public Class testschedule
         End If
     End Sub
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' Both Convert.ToDateTime, which uses the current culture, and the ParseExact below must
-        ' accept the date text, or an exception stops the handler.
-        Dim testdate As Date = Convert.ToDateTime(Me.cmbtdate.Text)
+        ' The date text must be dd-MM-yyyy, or ParseExact stops the handler with an exception.
+        Dim testdate As Date = DateTime.ParseExact(Me.cmbtdate.Text, "dd-MM-yyyy", CultureInfo.InvariantCulture)
         If Not (testdate.ToString("yyyy-MM-dd") = "") And Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "") Then
             Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
             Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)

@@ -102,7 +102,7 @@ Partial Public Class testschedule
                     wb.Close()
                     ex.Quit()
                     Try
-                        System.Diagnostics.Process.Start(strPath)
+                        If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", """" & strPath & """") Else System.Diagnostics.Process.Start(strPath)
                     Catch ex1 As Exception
                         MsgBox(ex1.ToString)
                         Exit Try

@@ -1,6 +1,8 @@
 // Stand-in web server for the outside services that parts 003, 005 and 006 call: the bulk SMS
 // gateway (digimate.airtel.in:15443, HTTPS), the SMS API v4 (alerts.prioritysms.com and
-// promo.smsgateway.example, HTTP) and the CRM's Lead.Capture (api.leadsquared.com, HTTPS).
+// promo.smsgateway.example, HTTP), the CRM's Lead.Capture (api.leadsquared.com, HTTPS), and for part 004
+// the exam portal (exam-portal.example), the CRM enrolment sync (crm-instance.example) and the CRM
+// registration push of RegNrlT (crm.example), HTTPS.
 // /etc/hosts points those names at 127.0.0.1 (stubs/setup-hosts.sh); setup-certs.sh makes the
 // certificate. Every request is appended as one JSON line to $WEB_STUB_LOG
 // (default /tmp/webstub/requests.jsonl); each reply is computed from the request.
@@ -17,6 +19,7 @@ var cert = X509Certificate2.CreateFromPemFile(Path.Combine(certDir, "server.crt"
 var json = new JsonSerializerOptions { Encoder = JavaScriptEncoder.UnsafeRelaxedJsonEscaping };
 var leads = new Dictionary<string, string>();   // CRM leads: search key (email or mobile) -> lead id
 long nextId = 1000;
+var tokens = new HashSet<string>();             // tokens handed out by the exam portal and the CRM
 
 var builder = WebApplication.CreateBuilder(args);
 builder.Logging.SetMinimumLevel(LogLevel.Warning);
@@ -45,6 +48,16 @@ app.Run(async ctx =>
         reply = ApiV4();
     else if (host == "api.leadsquared.com" && req.Path == "/v2/LeadManagement.svc/Lead.Capture")
         reply = LeadCapture();
+    else if (host == "exam-portal.example" && req.Path == "/organization/generate-auth")
+        reply = ExamAuth();
+    else if (host == "exam-portal.example" && req.Path == "/users/register-async")
+        reply = ExamRegister();
+    else if ((host == "crm-instance.example" || host == "crm.example") && req.Path == "/services/oauth2/token")
+        reply = CrmToken();
+    else if (host == "crm.example" && req.Path.Value.TrimEnd('/') == "/services/apexrest/student/registration/new")
+        reply = CrmRegistration();
+    else if (host == "crm-instance.example" && req.Path.Value.TrimEnd('/') == "/services/apexrest/student/enrollment/new")
+        reply = CrmEnrollment();
     else
         reply = (404, "{\"error\":\"no such service on the stand-in\"}");
     ctx.Response.StatusCode = reply.Item1;
@@ -97,6 +110,74 @@ app.Run(async ctx =>
             if (created) leads[key] = leadId = Guid.NewGuid().ToString();
         }
         return (200, JsonSerializer.Serialize(new { Status = "Success", Message = new { Id = leadId, AffectedRows = 1, IsCreated = created } }, json));
+    }
+
+    // Exam portal (part 004's MyPAT registration): a token for an institute id and API key, then
+    // students registered with that token (a job id per request).
+    (int, string) ExamAuth()
+    {
+        try
+        {
+            var o = JsonSerializer.Deserialize<Dictionary<string, string>>(body);
+            if (o.GetValueOrDefault("instituteId", "") == "" || o.GetValueOrDefault("apiKey", "") == "") return (400, JsonSerializer.Serialize(new { code = 400, message = "instituteId and apiKey are needed" }));
+            var token = "tok-" + Convert.ToHexString(System.Security.Cryptography.SHA256.HashData(System.Text.Encoding.UTF8.GetBytes(o["instituteId"] + ":" + o["apiKey"])))[..16].ToLowerInvariant();
+            lock (leads) tokens.Add(token);
+            return (200, JsonSerializer.Serialize(new { code = 200, message = "OK", data = new { token } }));
+        }
+        catch (Exception e) { return (400, JsonSerializer.Serialize(new { code = 400, message = e.Message })); }
+    }
+    (int, string) ExamRegister()
+    {
+        bool ok; lock (leads) ok = tokens.Contains(req.Headers.Authorization.ToString());
+        if (!ok) return (401, JsonSerializer.Serialize(new { code = 401, message = "invalid token" }));
+        try
+        {
+            var students = JsonDocument.Parse(body).RootElement.GetProperty("students").EnumerateArray().ToList();
+            var bad = students.FirstOrDefault(st => st.GetProperty("enrollmentNo").GetString() == "" || st.GetProperty("firstName").GetString() == "");
+            if (bad.ValueKind != JsonValueKind.Undefined) return (400, JsonSerializer.Serialize(new { code = 400, message = "enrollmentNo and firstName are needed" }));
+            var id = Interlocked.Increment(ref nextId);
+            return (200, JsonSerializer.Serialize(new { code = 200, message = $"Registration of {students.Count} student(s) queued", data = new { registrationJobId = "job-" + id } }));
+        }
+        catch (Exception e) { return (400, JsonSerializer.Serialize(new { code = 400, message = e.Message })); }
+    }
+
+    // CRM (part 004's enrolment sync): a client-credentials token, then enrolments posted with it.
+    (int, string) CrmToken()
+    {
+        if (Get("grant_type") != "client_credentials" || Get("client_id") == "" || Get("client_secret") == "") return (400, JsonSerializer.Serialize(new { error = "invalid_client" }));
+        var token = "crm-" + Guid.NewGuid().ToString("N")[..20];
+        lock (leads) tokens.Add(token);
+        return (200, JsonSerializer.Serialize(new { access_token = token, token_type = "Bearer" }));
+    }
+    (int, string) CrmEnrollment()
+    {
+        var auth = req.Headers.Authorization.ToString();
+        bool ok; lock (leads) ok = auth.StartsWith("Bearer ") && tokens.Contains(auth[7..]);
+        if (!ok) return (401, "[{\"errorCode\":\"INVALID_SESSION_ID\",\"message\":\"Session expired or invalid\"}]");
+        try
+        {
+            var rows = JsonDocument.Parse(body).RootElement.EnumerateArray().ToList();
+            var res = rows.Select(r => r.GetProperty("enrollmentNo").GetString() == ""
+                ? new { status = "Error", message = "enrollmentNo is needed" }
+                : new { status = "Success", message = "Enrollment " + r.GetProperty("enrollmentNo").GetString() + " synced for registration " + r.GetProperty("registrationId").GetString() });
+            return (200, JsonSerializer.Serialize(res, json));
+        }
+        catch (Exception e) { return (400, JsonSerializer.Serialize(new[] { new { status = "Error", message = e.Message } })); }
+    }
+    // CRM (part 004's RegNrlT, crm.example): registrations posted with a token from CrmToken.
+    (int, string) CrmRegistration()
+    {
+        var auth = req.Headers.Authorization.ToString();
+        bool ok; lock (leads) ok = auth.StartsWith("Bearer ") && tokens.Contains(auth[7..]);
+        if (!ok) return (401, "[{\"errorCode\":\"INVALID_SESSION_ID\",\"message\":\"Session expired or invalid\"}]");
+        try
+        {
+            var res = JsonDocument.Parse(body).RootElement.EnumerateArray().Select(r => r.GetProperty("RegistrationId").GetString() == ""
+                ? new { status = "Error", message = "RegistrationId is needed" }
+                : new { status = "Success", message = "Registration " + r.GetProperty("RegistrationId").GetString() + " of " + r.GetProperty("FirstName").GetString() + " " + r.GetProperty("LastName").GetString() + " created" });
+            return (200, JsonSerializer.Serialize(res, json));
+        }
+        catch (Exception e) { return (400, JsonSerializer.Serialize(new[] { new { status = "Error", message = e.Message } })); }
     }
 });
 

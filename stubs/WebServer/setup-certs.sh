@@ -3,7 +3,7 @@
 # (into certs/, git-ignored), and adds the CA to the system's and Mono's trust stores. Run as root.
 set -euo pipefail
 cd "$(dirname "$0")"
-names="digimate.airtel.in api.leadsquared.com"
+names="digimate.airtel.in api.leadsquared.com exam-portal.example crm-instance.example crm.example"
 mkdir -p certs && cd certs
 [ -f ca.key ] || openssl req -x509 -newkey rsa:2048 -nodes -keyout ca.key -out ca.crt -days 3650 \
   -subj "/CN=Local web stand-in CA" -addext "basicConstraints=critical,CA:TRUE" -addext "keyUsage=critical,keyCertSign,cRLSign" 2>/dev/null

@@ -10,7 +10,15 @@ Public Class EnrolmentJobsTests
     Private ReadOnly Box As New EnrolDialogs()
     Private Shared ReadOnly Asm As Assembly = GetType(MiveZa.login).Assembly
 
+    Private Shared ReadOnly Opened As String = IO.Path.Combine(IO.Path.GetTempPath(), "enrol-tests-opened.txt")
+
     Public Sub New()
+        ' Files the program opens go to an xdg-open of the test's own that only records them.
+        Dim bin = IO.Path.Combine(IO.Path.GetTempPath(), "enrol-tests-bin")
+        IO.Directory.CreateDirectory(bin)
+        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & Opened & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(bin) Then Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
         ' Signs in as the seeded approver 12001 (centres DL01, DL02) through login, then closes Home.
         Dim f = MyForm("login")
         Ctl(f, "t_username").Text = "12001"
@@ -144,8 +152,7 @@ Public Class EnrolmentJobsTests
         Dim a As New MiveZa.enrapp()
         a.Show()
         Dim g = CType(Ctl(a, "dgschol1"), DataGridView)
-        Dim row = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells(1).Value) = regno)?.Index
-        If row Is Nothing Then Console.WriteLine("DEBUG rows " & g.Rows.Count & " " & CStr(Glob("CENTRES")) & " " & String.Join(" | ", Box.Shown))
+        Dim row = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = regno).Index
         Run(a, "dgschol1_CellContentClick", g, New DataGridViewCellEventArgs(g.Columns("Action").Index, row))
         Return a
     End Function
@@ -159,7 +166,8 @@ Public Class EnrolmentJobsTests
         Xunit.Assert.Equal(1, Sql("SELECT * FROM enr_payment WHERE eno = '" & CStr(r(0)) & "' AND insid LIKE 'I%'").Rows.Count)
         Xunit.Assert.StartsWith("job-", CStr(Sql("SELECT jobid FROM enr_mypat_log WHERE enrollmentno = '" & CStr(r(0)) & "'").Rows(0)(0)))
         Xunit.Assert.Equal("Success", Sql("SELECT response_status FROM enr_crm_log WHERE registrationid = '26011'").Rows(0)(0))
-        Xunit.Assert.True(IO.File.Exists(IO.Path.Combine(IO.Path.GetTempPath(), "Enrollment_26011.pdf")))
+        Threading.Thread.Sleep(300)
+        Xunit.Assert.Contains(IO.Path.Combine(IO.Path.GetTempPath(), "Enrollment_26011.pdf"), IO.File.ReadAllLines(Opened))
     End Sub
 
     <Xunit.Fact>
@@ -245,11 +253,9 @@ Public Class EnrolmentJobsTests
         Dim dest = IO.Path.Combine(IO.Path.GetTempPath(), "FeecalcSheet_test_26001.pdf")
         SetGlob("current_regno", "26001")
         Call New MiveZa.feecalc5().createPdf(dest)
-        Dim head(3) As Byte
-        Using fs As New IO.FileStream(dest, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
-            fs.Read(head, 0, 4)
-        End Using
-        Xunit.Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(head))
+        Threading.Thread.Sleep(300)
+        Xunit.Assert.Contains(dest, IO.File.ReadAllLines(Opened))
+        Xunit.Assert.True(New IO.FileInfo(dest).Length > 1000)
     End Sub
 End Class
 

@@ -21,8 +21,7 @@ Public Class HomeMenuTests
         AddHandler t.Tick, Sub()
                                For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
                                    Dim n = f.GetType().Name
-                                   IO.File.AppendAllText("/tmp/h10_dbg.txt", n & vbLf)
-                                   If n.Contains("InputBox") Then
+                                   If n = "Form" AndAlso AllControls(f).OfType(Of System.Windows.Forms.TextBox)().Any() Then ' InputBox's form
                                        AllControls(f).OfType(Of System.Windows.Forms.TextBox)().First().Text = answer
                                        AllControls(f).OfType(Of System.Windows.Forms.Button)().First(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.OK OrElse b.Text = "OK").PerformClick()
                                    ElseIf n.Contains("MessageBox") Then

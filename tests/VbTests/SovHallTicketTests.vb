@@ -3,11 +3,12 @@
 ' takes the insta, proctored or centre path and leaves a signed ticket; a wrong-length number leaves none.
 Public Class SovHallTicketTests
     ' Starts the program from this folder (the project reference puts it here), types regNo into its
-    ' prompt and waits for it to end; returns the signed ticket's path.
+    ' prompt and waits for it to end; returns the signed ticket's path. Its output goes to a pipe, so the
+    ' PDF viewer it starts holds none of the runner's.
     Private Shared Function RunProgram(regNo As String) As String
         Dim signed = IO.Path.GetTempPath() & regNo & "_signed.pdf"
         IO.File.Delete(signed)
-        Dim psi As New ProcessStartInfo("mono", "SovHallTicketNew.exe") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
+        Dim psi As New ProcessStartInfo("mono", "SovHallTicketNew.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
         Using p = Process.Start(psi)
             Process.Start("xdotool", "search --sync --name ""PRINT HALLTICKET"" sleep 0.5 type --delay 20 " & regNo).WaitForExit(30000)

@@ -1,4 +1,5 @@
--- The instalments of a registration's fee sheet: 0 no, 1 fee head, 2 favour, 3 due date, 4 mode, 5 amount with tax, 6 category.
-SELECT id AS No, feehead AS FeeHead, favour AS Favour, duedate AS DueDate, mode AS Mode, CAST(amount + COALESCE(stax, 0) AS INTEGER) AS Amount,
-  '/' || category || '/' AS Category
+-- The instalments of a registration's fee sheet as the sheet prints them: 0 no, 1 amount with tax,
+-- 2 due date, 3 favour, 4 instrument no (none yet), 5 mode, 6 drawn from ("/"-wrapped; the fee head here).
+SELECT id AS SNo, CAST(amount + COALESCE(stax, 0) AS INTEGER) AS Amount, duedate AS InsDate, favour AS Favour, '' AS InsNo,
+  mode AS Mode, '/' || feehead || '/' AS DrawnFrom
 FROM enr_feeline WHERE regno = @regno AND kind = 'fee' ORDER BY duedate, id;

@@ -1,6 +1,6 @@
 -- Part 004 registration jobs: students (SID), registrations (RegID, RegNo), test schedules,
 -- schools, caste categories, banks, payments (PayTM, QR, payment links; wallets are 004_enrolment's enr_wallet), the CRM log,
--- on-spot results, the provisional ENo check list, enrolments (Enrollment > Edit) and the seating
+-- on-spot results, the provisional ENo check list, enrolled students (RegNrlT's ENo look-up) and the seating
 -- plan. The hall ticket of a registration goes into part 002's ht_registration (SR_P6), so
 -- SovHallTicketNew prints it. Test dates are relative to the day the stand-in starts.
 CREATE TABLE sr_student (
@@ -85,7 +85,7 @@ INSERT INTO sr_schedule (ProgramCode, TestCentre, TestDate, Classes, Fee, AY, St
 INSERT INTO sr_paytm VALUES ('PTM880011', 'ORD880011', '9876543210', '500.00', date('now'), NULL);
 
 -- One registered student (SID 2100001, RegNo for the RNo/Re-Print/Gender/On-spot jobs), and an
--- enrolled one (ENo 2021DL0100001) for the ENo mode and Enrollment > Edit.
+-- enrolled one (ENo 2021DL0100001) for the ENo mode.
 INSERT INTO sr_student (SID, FirstName, LastName, CandidateMobileNo1, CandidateEmailID1, FatherFirstName, FatherMobileNo1,
   MotherFirstName, MotherMobileNo1, DateOfBirth, Sex, CRaddress1, CRaddress2, CRcity, CRstate, CRcountry, CRpin, SchoolId,
   Aadhar, PreferredMobileNo, PreferredEMailID, MobileNoPreferedFor, EMailIDPreferedFor, CasteCategory) VALUES
