@@ -40,6 +40,7 @@ Partial Public Class Eform1
             st.ShowDialog()
             If MailingSt = "" Then Exit Sub
         End If
+        btnEnrProceed_CheckList(sender, e)
         clearpanel12()
         clearpanel21()
         clearpanel22()

@@ -18,10 +18,37 @@ Partial Public Class Home
 
     ' The click-time rights check of the Export menu (Registration Data, Enrollment Data).
     Private Sub ShowExport(frm As Form)
-        If InStr(SPLR, "XED") > 0 Or InStr(SPLR, "XAO") > 0 Then
-            ShowScreen(frm)
+        If MayExport() Then ShowScreen(frm)
+    End Sub
+    Private Function MayExport() As Boolean
+        If InStr(SPLR, "XED") > 0 Or InStr(SPLR, "XAO") > 0 Then Return True
+        MsgBox("Sorry! You are no authorised to access this option, please request your centre head for rights.")
+        Return False
+    End Function
+
+    ' A date asked the way Enrollment > Edit asks its number, as the exports send it (yyyy-MM-dd);
+    ' "" when cancelled or not a date.
+    Private Function AskDate(prompt As String, title As String) As String
+        Dim d As String = Trim(InputBox(prompt & " (yyyy-MM-dd)", title, Today.ToString("yyyy-MM-dd")))
+        If IsDate(d) Then Return CDate(d).ToString("yyyy-MM-dd")
+        If d <> "" Then MsgBox("Invalid Date")
+        Return ""
+    End Function
+
+    ' An export's rows to an .xlsx in the temporary folder, opened as Eform2's export opens its file.
+    Private Sub ExportRows(dt As DataTable, name As String)
+        If dt.Rows.Count = 0 Then
+            MsgBox("No data is available for your request parameters", MsgBoxStyle.Information)
+        ElseIf InStr(dt.Rows(0)(0).ToString, "Error") > 0 Then
+            MsgBox(dt.Rows(0)(0).ToString)
         Else
-            MsgBox("Sorry! You are no authorised to access this option, please request your centre head for rights.")
+            dt.TableName = name
+            Dim ds As New DataSet
+            ds.Tables.Add(dt)
+            Dim f As String = IO.Path.Combine(IO.Path.GetTempPath(), name & DateTime.Now.ToString("ddMMyyyyHHmmss") & ".xlsx")
+            Dim xx As New ExcelExportJ.ExcelExport
+            xx.ExportToExcel(ds, f)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & f & """") Else Process.Start(f)
         End If
     End Sub
 
@@ -113,8 +140,16 @@ Partial Public Class Home
             MsgBox(ex.Message)
         End Try
     End Sub
+    ' The enrolment report of an enrolled registration: enrapp's printenrollmentdetails reads current_regno.
     Private Sub PrintFormAckToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintFormAckToolStripMenuItem.Click
-        ShowScreen(PrintFormAck)
+        Dim rno As String = Trim(InputBox("Please enter the registration number", "Print Form Ack"))
+        If rno = "" Then Exit Sub
+        Try
+            Dim ea As New enrapp
+            ea.PrintFormAck(rno)
+        Catch ex As Exception
+            MsgBox("No enrolment for " & rno)
+        End Try
     End Sub
     Private Sub GetToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GetToolStripMenuItem.Click
         ShowScreen(GetEnoFromAcNo)
@@ -151,6 +186,8 @@ Partial Public Class Home
             Exit Sub
         End If
         Dim ins As String = Trim(InputBox("Please enter the instrument id(s), use , for multiple", "Tax Revision"))
+        ' printdemand1 prints, and reads the instruments of, current_eno.
+        current_eno = cno
         printstack(cno, ins)
     End Sub
     Private Sub CreateDirectInstToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CreateDirectInstToolStripMenuItem.Click
@@ -175,21 +212,37 @@ Partial Public Class Home
     ' One IAS screen for both items: global1.ExportToExcel sends "*" as the centres "For Corporate".
     Private Sub InstrumentAcknowledgementReportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InstrumentAcknowledgementReportToolStripMenuItem.Click
         IASReportVar = ""
-        ShowExport(IASReport)
+        If MayExport() Then ExportIAS()
     End Sub
     Private Sub IASReportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IASReportToolStripMenuItem.Click
         IASReportVar = "For Corporate"
-        ShowScreen(IASReport)
+        ExportIAS()
+    End Sub
+    Private Sub ExportIAS()
+        Dim d1 As String = AskDate("From date", "IAS Report")
+        If d1 = "" Then Exit Sub
+        Dim d2 As String = AskDate("To date", "IAS Report")
+        If d2 = "" Then Exit Sub
+        ExportRows(ExportToExcel(d1, d2, "sp_ExportIASReport"), "IASReport")
     End Sub
     Private Sub EnrollmentExportFullToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnrollmentExportFullToolStripMenuItem.Click
-        ShowExport(EnrollmentExportOnline)
+        If Not MayExport() Then Exit Sub
+        Dim d1 As String = AskDate("From date", "Enrollment Export Full")
+        If d1 = "" Then Exit Sub
+        Dim d2 As String = AskDate("To date", "Enrollment Export Full")
+        If d2 = "" Then Exit Sub
+        ExportRows(ExportToExcel_Online(d1, d2, "sp_ExportEnrollmentFull"), "EnrollmentFull")
     End Sub
 
     Private Sub SMSDeliveryStatusToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SMSDeliveryStatusToolStripMenuItem.Click
         ShowScreen(SMSDeliveryStatus)
     End Sub
     Private Sub SelectedNotJoinedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SelectedNotJoinedToolStripMenuItem.Click
-        ShowScreen(SelectedNotJoined)
+        Dim d1 As String = AskDate("From date", "Selected Not Joined")
+        If d1 = "" Then Exit Sub
+        Dim d2 As String = AskDate("To date", "Selected Not Joined")
+        If d2 = "" Then Exit Sub
+        ExportRows(ExportSNJ(d1, d2, "sp_ExportSelectedNotJoined"), "SelectedNotJoined")
     End Sub
     Private Sub InstrumentReturnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InstrumentReturnToolStripMenuItem.Click
         ShowScreen(InstrumentReturn)
@@ -217,8 +270,12 @@ Partial Public Class Home
         ShowScreen(ReportOnExit)
     End Sub
 
+    ' Registrations from a date on; of one mobile number through ExportFullDataCor1 when one is given.
     Private Sub ExportFullDetailsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportFullDetailsToolStripMenuItem.Click
-        ShowScreen(ExportFullDetails)
+        Dim d1 As String = AskDate("From date", "Export Full Details")
+        If d1 = "" Then Exit Sub
+        Dim mob As String = Trim(InputBox("Mobile number (leave blank for all)", "Export Full Details"))
+        ExportRows(If(mob = "", ExportFullDataCor(d1, "sp_ExportFullDetails"), ExportFullDataCor1(d1, mob, "sp_ExportFullDetails")), "FullDetails")
     End Sub
     Private Sub ModifyTestScheduleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModifyTestScheduleToolStripMenuItem.Click
         ShowScreen(ModifyTestSchedule)
@@ -248,7 +305,11 @@ Partial Public Class Home
         ShowScreen(ExportMaster)
     End Sub
     Private Sub ExportEnrolmentDataToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportEnrolmentDataToolStripMenuItem.Click
-        ShowScreen(ExportEnrolmentData)
+        Dim d1 As String = AskDate("From date", "Export Enrolment Data")
+        If d1 = "" Then Exit Sub
+        Dim d2 As String = AskDate("To date", "Export Enrolment Data")
+        If d2 = "" Then Exit Sub
+        ExportRows(ExportToExcelEnrolData(d1, d2, CENTRES, "", "sp_ExportEnrolmentData"), "EnrolmentData")
     End Sub
 
     Private Sub CancelDuesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CancelDuesToolStripMenuItem.Click
@@ -257,8 +318,11 @@ Partial Public Class Home
     Private Sub FPEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FPEToolStripMenuItem.Click
         ShowScreen(FPE)
     End Sub
+    ' A company's logo from an image file named after its code (FL.png): global1.InsertImage.
     Private Sub LogoUploadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LogoUploadToolStripMenuItem.Click
-        ShowScreen(LogoUpload)
+        Dim f As New OpenFileDialog With {.Title = "Logo of the company the file is named after (e.g. FL.png)", .Filter = "Images|*.png;*.jpg;*.jpeg;*.bmp;*.gif"}
+        If f.ShowDialog() <> DialogResult.OK Then Exit Sub
+        If InsertImage(f.FileName, "sp_LogoUpload") Then MsgBox("Logo uploaded")
     End Sub
     Private Sub CommunicationsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CommunicationsToolStripMenuItem.Click
         ShowScreen(Communications)

@@ -89,12 +89,12 @@ Partial Public Class feecalc5
 
     Private Sub dgschol1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Dim dblsz As Integer = 0
-        For i As Integer = 0 To dg.RowCount - 1
-            If dg.Item(5, i).Value <> Nothing Then
-                If dg.Item(5, i).Value.ToString <> "" Then
+        For i As Integer = 0 To dgschol1.RowCount - 1
+            If dgschol1.Item(5, i).Value <> Nothing Then
+                If dgschol1.Item(5, i).Value.ToString <> "" Then
                     ' Non-numeric text counts as 0, and each running sum is rounded to Integer,
                     ' e.g. 0 + 12.5 stores 12.
-                    dblsz = dblsz + Val(dg.Item(5, i).Value.ToString)
+                    dblsz = dblsz + Val(dgschol1.Item(5, i).Value.ToString)
                 End If
 
             End If

@@ -31,7 +31,7 @@ Partial Class feecalc5
         Me.Button4 = btn("Button4", "Button4")
         Me.Button5 = btn("Button5", "Button5")
         Me.btnCollectByOnline = btn("btnCollectByOnline", "Collect by Online")
-        Me.dgschol1 = New System.Windows.Forms.DataGridView() With {.Name = "dgschol1", .Dock = System.Windows.Forms.DockStyle.Fill}
+        Me.dgschol1 = New System.Windows.Forms.DataGridView() With {.Name = "dgschol1", .Dock = System.Windows.Forms.DockStyle.Fill, .AllowUserToAddRows = False}
         Me.SuspendLayout()
         Dim bar As New System.Windows.Forms.FlowLayoutPanel() With {.Dock = System.Windows.Forms.DockStyle.Top, .AutoSize = True}
         bar.Controls.AddRange(New System.Windows.Forms.Control() {Me.lstat1, Me.lstat2, Me.lstat3, Me.lblPaymentGateway, Me.Button2, Me.btnCollectByOnline, Me.Button1, Me.Button3, Me.Button4, Me.Button5})

@@ -63,6 +63,8 @@ Partial Module global1
                         Dim image As String = imgName
                         ' Removes everything up to and including each backslash in turn, leaving
                         ' only the file name.
+                        ' The path may be written with "/" (Mono), which the loop below does not cut.
+                        image = IO.Path.GetFileName(image)
                         While InStr(image, "\") > 0
                             image = Replace(image, image.Substring(0, InStr(image, "\")), "", 1, 1)
                         End While

@@ -248,6 +248,37 @@ Public Class EnrolmentJobsTests
     End Sub
 
     <Xunit.Fact>
+    Public Sub FeeCalc5_CollectsTheFeeLinesAsInstalments()
+        Dim fc = ProceedLinkPay("26001", "BLR01", "JEE2Y")
+        Dim lp = Docked(Of MiveZa.LinkPay)(Ctl(Eform1(), "SplitContainer1").Panel2)
+        Click(lp, "btnMoreSchol_Click")
+        Dim f2 = Docked(Of MiveZa.feecalc2A)(Ctl(Eform1(), "SplitContainer2").Panel2)
+        Ctl(f2, "tscholname").Text = "Merit"
+        Ctl(f2, "theads").Text = "Tuition Fee"
+        Ctl(f2, "tvalues").Text = "5"
+        Ctl(f2, "rbpercent").Checked = True
+        Click(f2, "Button1_Click")
+        ' Fee lines > Collect instruments: tuition 100000 less 5 percent, at 18 percent tax; books; digital.
+        Click(fc, "btnCollect_Click")
+        Dim f5 = Docked(Of MiveZa.feecalc5)(Ctl(Eform1(), "SplitContainer1").Panel2)
+        Dim g = CType(Ctl(f5, "dgschol1"), DataGridView)
+        Xunit.Assert.Equal({"112100", "12000", "7080"}, g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
+        Xunit.Assert.Equal("DD", g(6, 1).Value)
+        Xunit.Assert.Equal("Total amount to be collected 131180", CType(Ctl(f5, "lstat2"), Label).Text)
+        ' PG on the tuition instalment due today asks the gateway for an upfront payment.
+        g.CurrentCell = g(6, 0)
+        g(6, 0).Value = "PG"
+        Run(f5, "dgschol1_CellEndEdit", g, New DataGridViewCellEventArgs(6, 0))
+        Xunit.Assert.Equal(1, Sql("SELECT * FROM enr_pglink WHERE regno = '26001' AND amount = 112100 AND paymenttype = 'Upfront Payment' AND company = 'SOLRENOR'").Rows.Count)
+        Xunit.Assert.True(CType(Ctl(f5, "Button2"), Button).Enabled)
+        ' A mistyped instrument date is refused.
+        g.CurrentCell = g(7, 2)
+        g(7, 2).Value = "31-12"
+        Run(f5, "dgschol1_CellEndEdit", g, New DataGridViewCellEventArgs(7, 2))
+        Xunit.Assert.Contains(Box.Shown, Function(m) m.StartsWith("Date format Error."))
+    End Sub
+
+    <Xunit.Fact>
     Public Sub FeeCalc5_CreatePdfWritesTheFeeSheet()
         ProceedLinkPay("26001", "BLR01", "JEE2Y")
         Dim dest = IO.Path.Combine(IO.Path.GetTempPath(), "FeecalcSheet_test_26001.pdf")

@@ -13,16 +13,18 @@ Public Class HomeMenuTests
         Return System.Windows.Forms.Application.OpenForms.OfType(Of MiveZa.Home)().Single()
     End Function
 
-    ' Clicks a Home item while answering its dialogs: an input box gets `answer`, a message box is
-    ' read and closed. Returns the messages shown.
-    Private Shared Function Click(home As MiveZa.Home, item As String, Optional answer As String = "") As String
+    ' Clicks a Home item while answering its dialogs: the input boxes get `answers` in turn (the last
+    ' one again when they run out), a message box is read and closed. Returns the messages shown.
+    Private Shared Function Click(home As MiveZa.Home, item As String, ParamArray answers As String()) As String
         Dim shown As String = ""
+        Dim asked As Integer = 0
         Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
                                    Dim n = f.GetType().Name
                                    If n = "Form" AndAlso AllControls(f).OfType(Of System.Windows.Forms.TextBox)().Any() Then ' InputBox's form
-                                       AllControls(f).OfType(Of System.Windows.Forms.TextBox)().First().Text = answer
+                                       AllControls(f).OfType(Of System.Windows.Forms.TextBox)().First().Text = If(answers.Length = 0, "", answers(Math.Min(asked, answers.Length - 1)))
+                                       asked += 1
                                        AllControls(f).OfType(Of System.Windows.Forms.Button)().First(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.OK OrElse b.Text = "OK").PerformClick()
                                    ElseIf n.Contains("MessageBox") Then
                                        For Each fld In f.GetType().GetFields(Flags).Where(Function(x) x.FieldType Is GetType(String))
@@ -66,10 +68,53 @@ Public Class HomeMenuTests
             ' Name Correction reaches the NameChange screen of the method that had no Handles clause.
             Click(home, "NameCorrectionToolStripMenuItem")
             Xunit.Assert.Equal("NameChange", Shown(home))
-            ' Both IAS items host one screen; the Corporate one sets the export's "For Corporate".
-            Click(home, "IASReportToolStripMenuItem")
-            Xunit.Assert.Equal("IASReport", Shown(home))
+            ' The Corporate IAS item sets global1.ExportToExcel's "For Corporate" and exports.
+            Dim start = Now.AddSeconds(-1)
+            Xunit.Assert.Equal("", Click(home, "IASReportToolStripMenuItem", "2025-06-02"))
             Xunit.Assert.Equal("For Corporate", GetType(MiveZa.Home).Assembly.GetType("MiveZa.global1").GetField("IASReportVar").GetValue(Nothing))
+            Xunit.Assert.NotEmpty(Written("IASReport*.xlsx", start))
+        Finally
+            home.Close()
+        End Try
+    End Sub
+
+    Private Shared Function Written(pattern As String, since As Date) As String()
+        Return IO.Directory.GetFiles(IO.Path.GetTempPath(), pattern).Where(Function(f) IO.File.GetLastWriteTime(f) >= since AndAlso New IO.FileInfo(f).Length > 0).ToArray()
+    End Function
+
+    <Xunit.Fact>
+    Public Sub PrintFeecalcSheetWritesItsPdf()
+        Dim home = SignIn("13983", "sunita123")
+        Try
+            Dim start = Now.AddSeconds(-1)
+            Xunit.Assert.Equal("", Click(home, "PrintFeecalcSheetToolStripMenuItem", "26010"))
+            Xunit.Assert.NotEmpty(Written("FeecalcSheet_26010.pdf", start))
+        Finally
+            home.Close()
+        End Try
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub TaxDifferenceDemandPrintsTheAcknowledgementOfTheInstruments()
+        Dim home = SignIn("13983", "sunita123")
+        Try
+            Dim start = Now.AddSeconds(-1)
+            Xunit.Assert.Equal("", Click(home, "STDifferenceDemandToolStripMenuItem", "1250000000091", "I0012"))
+            Xunit.Assert.NotEmpty(Written("StrAck.pdf", start))
+            Xunit.Assert.Contains("Invalid Enrollment Number", Click(home, "STDifferenceDemandToolStripMenuItem", "125"))
+        Finally
+            home.Close()
+        End Try
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub SelectedNotJoinedExportsThroughExportSNJ()
+        Dim home = SignIn("13983", "sunita123")
+        Try
+            Dim start = Now.AddSeconds(-1)
+            Xunit.Assert.Equal("", Click(home, "SelectedNotJoinedToolStripMenuItem", "2026-12-01"))
+            Xunit.Assert.NotEmpty(Written("SelectedNotJoined*.xlsx", start))
+            Xunit.Assert.Contains("No data is available", Click(home, "SelectedNotJoinedToolStripMenuItem", "2020-01-01"))
         Finally
             home.Close()
         End Try

@@ -1,4 +1,0 @@
-' The screen of a Home menu item that no line of the first commit names or holds: a bare form named for the item.
-Public Class PrintFormAck
-    Inherits System.Windows.Forms.Form
-End Class
