@@ -117,8 +117,8 @@ Partial Public Class RegNrlT
     End Sub
     Private Sub txtStatus_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtStatus.KeyDown
         ' MaxLength is set again on every key press from the selected option: 20 for registration
-        ' number or reprint, 13 for enrolment, 10 for mobile. Other options keep the last limit
-        ' set.
+        ' number or reprint, 13 for enrolment, 10 for mobile, none for e-mail. Other options keep
+        ' the last limit set.
         If optRNo.Checked = True Or optReprint.Checked = True Then
             txtStatus.MaxLength = 20
             ' Chr of key codes 48 to 57 gives the digits "0" to "9". Codes 96 to 105 are the
@@ -147,6 +147,8 @@ Partial Public Class RegNrlT
             If e.KeyCode = Keys.C Or e.KeyCode = Keys.ControlKey Or e.KeyCode = Keys.V Then
                 e.SuppressKeyPress = False
             End If
+        ElseIf optEMail.Checked = True Then
+            txtStatus.MaxLength = 0
         End If
     End Sub
     Private Sub txtStatus_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtStatus.LostFocus

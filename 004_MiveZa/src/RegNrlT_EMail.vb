@@ -1,4 +1,4 @@
 ' A screen that the program opens and the first commit lacks, with only the members its callers use.
 Public Class RegNrlT_EMail
-    Inherits System.Windows.Forms.Form
+    Inherits RegNrlT_Mobile
 End Class

@@ -18,19 +18,21 @@ Public Class HomeMenuTests
     Private Shared Function Click(home As MiveZa.Home, item As String, ParamArray answers As String()) As String
         Dim shown As String = ""
         Dim asked As Integer = 0
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim answered As New HashSet(Of System.Windows.Forms.Form)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
-                               For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
-                                   Dim n = f.GetType().Name
-                                   If n = "Form" AndAlso AllControls(f).OfType(Of System.Windows.Forms.TextBox)().Any() Then ' InputBox's form
-                                       AllControls(f).OfType(Of System.Windows.Forms.TextBox)().First().Text = If(answers.Length = 0, "", answers(Math.Min(asked, answers.Length - 1)))
+                               For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso Not answered.Contains(x)).ToList()
+                                   answered.Add(f)
+                                   Dim message = f.GetType().GetField("msgbox_text", Flags)
+                                   If message Is Nothing Then ' InputBox's form
+                                       For Each box In AllControls(f).OfType(Of System.Windows.Forms.TextBox)()
+                                           box.Text = If(answers.Length = 0, "", answers(Math.Min(asked, answers.Length - 1)))
+                                       Next
                                        asked += 1
                                        AllControls(f).OfType(Of System.Windows.Forms.Button)().First(Function(b) b.DialogResult = System.Windows.Forms.DialogResult.OK OrElse b.Text = "OK").PerformClick()
-                                   ElseIf n.Contains("MessageBox") Then
-                                       For Each fld In f.GetType().GetFields(Flags).Where(Function(x) x.FieldType Is GetType(String))
-                                           shown &= CStr(fld.GetValue(f)) & "|"
-                                       Next
-                                       f.Close()
+                                   Else
+                                       shown &= CStr(message.GetValue(f)) & "|"
+                                       f.DialogResult = System.Windows.Forms.DialogResult.OK
                                    End If
                                Next
                            End Sub

@@ -276,13 +276,29 @@ Public Class RegistrationJobsTests
     <Xunit.Fact>
     Public Sub EnrollmentEditOpensAKnownEnrolmentOfTheUsersCentresOnly()
         Dim home = Application.OpenForms.OfType(Of MiveZa.Home)().Single()
-        For Each eno In {"2021DL01", "1250000000090", "1260000000101"}
+        For Each eno In {"2021DL01", "1250000000090", "1250000000091"}
             Box.Input = eno
             home.GetType().GetMethod("EditToolStripMenuItem_Click", Flags).Invoke(home, {home, EventArgs.Empty})
         Next
         Xunit.Assert.Equal({"Enrollment Edit", "Invalid Enrollment Number", "Enrollment Edit",
                             "Sorry You can't edit this enrollment number.", "Enrollment Edit"}, Box.Shown.ToArray())
-        Xunit.Assert.Equal("Enrollment - Edit - 1260000000101", CType(Ctl(Form("Eform1"), "ltitle"), Label).Text)
-        Xunit.Assert.Equal("26011", Glob("current_regno"))
+        Xunit.Assert.Equal("Enrollment - Edit - 1250000000091", CType(Ctl(Form("Eform1"), "ltitle"), Label).Text)
+        Xunit.Assert.Equal("25091", Glob("current_regno"))
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub EMailSearchAfterAMobileSearchTakesAFullAddress()
+        Dim f = Form("RegNrlT")
+        f.Show()
+        Dim st As TextBox = Ctl(f, "txtStatus")
+        Dim keyDown = f.GetType().GetMethod("txtStatus_KeyDown", Flags)
+        Ctl(f, "optMobile").Checked = True
+        keyDown.Invoke(f, {st, New KeyEventArgs(Keys.D9)})
+        Xunit.Assert.Equal(10, st.MaxLength)
+        Ctl(f, "optEMail").Checked = True
+        keyDown.Invoke(f, {st, New KeyEventArgs(Keys.N)})
+        st.Text = "neha.kapoor@mail.example"
+        Xunit.Assert.Equal(0, st.MaxLength)
+        f.Close()
     End Sub
 End Class
