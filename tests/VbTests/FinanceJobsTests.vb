@@ -136,6 +136,48 @@ Public Class FinanceJobsTests
     End Sub
 
     <Xunit.Fact>
+    Public Sub DepositSlipAddNewPutsInstrumentsOnAnExistingSlip()
+        Dim f = NewDepositSlip("A", "05")
+        Dim slip = "DA" & Now.ToString("mmssfff")
+        Tick(f, "TA1")
+        Ctl(f, "cmbBackAccount").SelectedIndex = 0
+        Ctl(f, "t_depodate").Text = Today.ToString("ddMMyyyy")
+        Ctl(f, "t_slipno").Text = slip
+        Handler(f, "Bdeposit_Click")
+        Ctl(f, "optAddNew").Checked = True
+        Ctl(f, "t_date1").Text = "11052024"
+        Ctl(f, "t_date2").Text = Today.ToString("ddMMyyyy")
+        Handler(f, "CmbSlip_Click")
+        Ctl(f, "CmbSlip").SelectedItem = slip
+        Handler(f, "cmdAddNew_Click")
+        Xunit.Assert.Equal({slip, Today.ToString("ddMMyyyy")}, {Ctl(f, "t_slipno").Text, Ctl(f, "t_depodate").Text})
+        Tick(f, "TA2")
+        Ctl(f, "cmbBackAccount").SelectedIndex = 0
+        Handler(f, "Bdeposit_Click")
+        Dim rows = Sql("SELECT insid FROM fin_instruments WHERE slipno = '" & slip & "' ORDER BY insid")
+        Xunit.Assert.Equal({"TA1", "TA2"}, rows.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        Xunit.Assert.Equal(1L, Sql("SELECT COUNT(*) FROM fin_depositslips WHERE slipno = '" & slip & "'").Rows(0)(0))
+        f.Close()
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub ExportEnrStatusWritesTheAllCentresAndNEFTOnlySheets()
+        Dim en As New MiveZa.ExportEnrStatus()
+        en.Show()
+        For Each opt In {"optEnrStatus Enr_status_of_All_Centres 250100231", "optNEFT NEFT_Made_No_FormEntry_No_Enr 250100241"}
+            Dim o = opt.Split(" "c)
+            Ctl(en, o(0)).Checked = True
+            Dim before = Now.AddSeconds(-1)
+            Handler(en, "Button2_Click")
+            Dim file = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Data_*.xlsx").Where(Function(p) IO.File.GetLastWriteTime(p) >= before).Single()
+            Dim s = Sheet(file)
+            Xunit.Assert.Equal({o(1), o(2)}, {s.Name, s.Cell(2, 2).GetString()})
+            IO.File.Delete(file)
+        Next
+        en.Close()
+    End Sub
+
+    <Xunit.Fact>
     Public Sub FeeRefundShowsTheReportForThePlanOrAsksForIt()
         Dim f As New MiveZa.FeeRefundAdjustmentRequest()
         f.Show()
@@ -223,14 +265,27 @@ Public Class FinanceJobsTests
         Dim pdf = IO.Path.GetTempPath() & "101_117.pdf"
         IO.File.Delete(pdf)
         Ctl(f, "txtSBC").Text = "101" : Ctl(f, "txtTNBC").Text = "16"
-        ' The PDF is written, then opened in the system's viewer: Mono 6.8 refuses to start a document
-        ' ("Access denied", mono/mono#19836), which ends the click here.
-        Xunit.Assert.Throws(Of TargetInvocationException)(Sub() Handler(f, "cmdBarcode_Click"))
+        Handler(f, "cmdBarcode_Click")
         GC.Collect()
         GC.WaitForPendingFinalizers()
         Dim content = System.Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(pdf))
         Xunit.Assert.Contains("%%EOF", content)
         Xunit.Assert.Equal(17, System.Text.RegularExpressions.Regex.Matches(content, "/Subtype\s*/Image").Count)
+        f.Close()
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub GenerateBarcodeWritesOneImageForEachCodeOfTheList()
+        Dim f As New MiveZa.GenerateBarcode()
+        f.Show()
+        Dim before = Now.AddSeconds(-1)
+        Ctl(f, "txtBC2").Text = "SOV1,SOV2,77"
+        Handler(f, "btnBC2_Click")
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Dim pdf = IO.Directory.GetFiles(IO.Path.GetTempPath(), "Barcode_*.pdf").Where(Function(p) IO.File.GetLastWriteTime(p) >= before).Single()
+        Dim content = System.Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(pdf))
+        Xunit.Assert.Equal(3, System.Text.RegularExpressions.Regex.Matches(content, "/Subtype\s*/Image").Count)
         f.Close()
     End Sub
 
