@@ -6,9 +6,7 @@ Imports System.Windows.Forms
 
 Public Class EnrolmentJobsTests
     Implements IDisposable
-    Private Const Flags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
     Private ReadOnly Box As New EnrolDialogs()
-    Private Shared ReadOnly Asm As Assembly = GetType(MiveZa.login).Assembly
 
     Private Shared ReadOnly Opened As String = IO.Path.Combine(IO.Path.GetTempPath(), "enrol-tests-opened.txt")
 
@@ -20,11 +18,7 @@ Public Class EnrolmentJobsTests
         Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
         If Not Environment.GetEnvironmentVariable("PATH").StartsWith(bin) Then Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
         ' Signs in as the seeded approver 12001 (centres DL01, DL02) through login, then closes Home.
-        Dim f = MyForm("login")
-        Ctl(f, "t_username").Text = "12001"
-        Ctl(f, "t_password").Text = "ravi123"
-        Run(f, "b_login_Click", f, EventArgs.Empty)
-        Application.OpenForms.OfType(Of MiveZa.Home)().Single().Close()
+        SignIn("12001", "ravi123").Close()
         Box.Shown.Clear()
     End Sub
 
@@ -32,37 +26,8 @@ Public Class EnrolmentJobsTests
         Box.Dispose()
     End Sub
 
-    Private Shared Function MyForm(name As String) As Form
-        Dim forms = Asm.GetType("MiveZa.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Return forms.GetType().GetProperty(name).GetValue(forms)
-    End Function
-
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return f.GetType().GetProperty(name, Flags).GetValue(f)
-    End Function
-
     Private Shared Function Run(f As Object, name As String, ParamArray args() As Object) As Object
         Return f.GetType().GetMethod(name, Flags).Invoke(f, args)
-    End Function
-
-    Private Shared Sub Click(f As Object, name As String)
-        Run(f, name, f, EventArgs.Empty)
-    End Sub
-
-    Private Shared Function Glob(name As String) As Object
-        Return Asm.GetType("MiveZa.global1").GetField(name).GetValue(Nothing)
-    End Function
-
-    Private Shared Sub SetGlob(name As String, value As Object)
-        Asm.GetType("MiveZa.global1").GetField(name).SetValue(Nothing, value)
-    End Sub
-
-    Private Shared Function Sql(text As String) As DataTable
-        Dim t As New DataTable()
-        Using c As New SqlClient.SqlConnection(CStr(Glob("CN1")))
-            Call New SqlClient.SqlDataAdapter(text, c).Fill(t)
-        End Using
-        Return t
     End Function
 
     Private Shared Function Eform1() As Form
@@ -92,7 +57,7 @@ Public Class EnrolmentJobsTests
         Ctl(lp, "cmbFeePlan").Text = "LumpSum"
         Ctl(lp, "cmbMega").Text = "LumpSum"
         Ctl(lp, "cmbEdfora").Text = "LumpSum"
-        Click(lp, "btnProceed_Click")
+        Handler(lp, "btnProceed_Click")
         Return CType(Ctl(Eform1(), "SplitContainer2"), SplitContainer).Panel1.Controls.OfType(Of MiveZa.fcalc1LinkPay)().LastOrDefault()
     End Function
 
@@ -105,13 +70,13 @@ Public Class EnrolmentJobsTests
 
         ' Apply more scholarship (feecalc2A): 10 percent on the tuition fee head.
         Dim lp = Docked(Of MiveZa.LinkPay)(Ctl(Eform1(), "SplitContainer1").Panel2)
-        Click(lp, "btnMoreSchol_Click")
+        Handler(lp, "btnMoreSchol_Click")
         Dim f2 = Docked(Of MiveZa.feecalc2A)(Ctl(Eform1(), "SplitContainer2").Panel2)
         Ctl(f2, "tscholname").Text = "Merit"
         Ctl(f2, "theads").Text = "Tuition Fee"
         Ctl(f2, "tvalues").Text = "10"
         Ctl(f2, "rbpercent").Checked = True
-        Click(f2, "Button1_Click")
+        Handler(f2, "Button1_Click")
         Xunit.Assert.Equal(4, grid.Rows.Count)
         Xunit.Assert.Equal(-10000.0, CDbl(grid.Item(5, 3).Value))
         Xunit.Assert.Equal(" - Merit", grid.Item(9, 3).Value)
@@ -140,11 +105,11 @@ Public Class EnrolmentJobsTests
         CType(Ctl(f2, "cmbScholName"), ComboBox).SelectedItem = "BETI Girl Child"
         Xunit.Assert.Equal("Tuition Fee", Ctl(f2, "TextBox2").Text)
         Xunit.Assert.Equal("5", Ctl(f2, "TextBox1").Text)
-        Click(f2, "Button4_Click")
+        Handler(f2, "Button4_Click")
         Xunit.Assert.Equal(1, Glob("BetiCnt"))
         Xunit.Assert.Equal("Tuition Fee,", Glob("schol_head"))
         Box.Shown.Clear()
-        Click(f2, "Button4_Click")
+        Handler(f2, "Button4_Click")
         Xunit.Assert.Contains("Sorry, the number of scholarship is exceeded / Invalid Scholarship selected.", Box.Shown)
     End Sub
 
@@ -193,7 +158,7 @@ Public Class EnrolmentJobsTests
         Dim f As New MiveZa.Eform2()
         f.Show()
         Xunit.Assert.Equal(2, CType(Ctl(f, "dgFeeDue"), DataGridView).Rows.Count)
-        Click(f, "cmdFeedue_Click")
+        Handler(f, "cmdFeedue_Click")
         Dim x = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Feedue*.xlsx").OrderBy(Function(i) i.LastWriteTime).Last()
         Dim ws = New ClosedXML.Excel.XLWorkbook(x.FullName).Worksheet(1)
         Xunit.Assert.Equal(3, ws.LastRowUsed().RowNumber())
@@ -208,11 +173,11 @@ Public Class EnrolmentJobsTests
     Public Sub MapFgsENo_MailingStateAndExcessDue_UpdateThroughTheirForms()
         Dim m As New MiveZa.MapFgsENo()
         m.Show()
-        Click(m, "btnUpdate_Click")
+        Handler(m, "btnUpdate_Click")
         Xunit.Assert.Contains("Please check both the values of FGS ENo and SOLRENOR ENo.", Box.Shown)
         Ctl(m, "txtFGSENo").Text = "FGS123456"
         Ctl(m, "txtSOLRENORENo").Text = "1250000000090"
-        Click(m, "btnUpdate_Click")
+        Handler(m, "btnUpdate_Click")
         Xunit.Assert.Contains("FGS ENo FGS123456 mapped to 1250000000090", Box.Shown)
 
         Dim s As New MiveZa.escreen1A2()
@@ -223,7 +188,7 @@ Public Class EnrolmentJobsTests
         Ctl(s, "txtCity").Text = "Hyderabad"
         Ctl(s, "txtPIN").Text = "500034"
         CType(Ctl(s, "cmbstate"), ComboBox).SelectedItem = "Telangana::TS"
-        Click(s, "cmdProceed_Click")
+        Handler(s, "cmdProceed_Click")
         Xunit.Assert.Equal("Telangana::TS", Glob("MailingSt"))
         Xunit.Assert.Equal("Telangana::TS", Sql("SELECT mailing_state FROM enr_registration WHERE regno = '26002'").Rows(0)(0))
 
@@ -241,7 +206,7 @@ Public Class EnrolmentJobsTests
         CType(Ctl(lk, "cmbSTax"), ComboBox).SelectedItem = "18"
         CType(Ctl(lk, "cmbAccCat"), ComboBox).SelectedItem = "Tuition Fee"
         CType(Ctl(lk, "cmbAcName"), ComboBox).SelectedItem = "SOLRENOR Education Ltd"
-        Click(lk, "btnSaveExcessDue_Click")
+        Handler(lk, "btnSaveExcessDue_Click")
         Xunit.Assert.Equal(4, grid.Rows.Count)
         Xunit.Assert.Equal("5000", grid.Item(5, 3).Value)
         Xunit.Assert.Equal("Total amount (WO tax) 123000", CType(Ctl(fc, "lstat2"), Label).Text)
@@ -251,15 +216,15 @@ Public Class EnrolmentJobsTests
     Public Sub FeeCalc5_CollectsTheFeeLinesAsInstalments()
         Dim fc = ProceedLinkPay("26001", "BLR01", "JEE2Y")
         Dim lp = Docked(Of MiveZa.LinkPay)(Ctl(Eform1(), "SplitContainer1").Panel2)
-        Click(lp, "btnMoreSchol_Click")
+        Handler(lp, "btnMoreSchol_Click")
         Dim f2 = Docked(Of MiveZa.feecalc2A)(Ctl(Eform1(), "SplitContainer2").Panel2)
         Ctl(f2, "tscholname").Text = "Merit"
         Ctl(f2, "theads").Text = "Tuition Fee"
         Ctl(f2, "tvalues").Text = "5"
         Ctl(f2, "rbpercent").Checked = True
-        Click(f2, "Button1_Click")
+        Handler(f2, "Button1_Click")
         ' Fee lines > Collect instruments: tuition 100000 less 5 percent, at 18 percent tax; books; digital.
-        Click(fc, "btnCollect_Click")
+        Handler(fc, "btnCollect_Click")
         Dim f5 = Docked(Of MiveZa.feecalc5)(Ctl(Eform1(), "SplitContainer1").Panel2)
         Dim g = CType(Ctl(f5, "dgschol1"), DataGridView)
         Xunit.Assert.Equal({"112100", "12000", "7080"}, g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray())

@@ -6,17 +6,11 @@ Imports System.Windows.Forms
 
 Public Class FinanceJobsTests
     Implements IDisposable
-    Private Const Flags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
     Private ReadOnly Box As New Dialogs()
 
     Public Sub New()
         ' Signs in as a user of the seed through the program's own start, then closes Home.
-        Dim forms = GetType(MiveZa.login).Assembly.GetType("MiveZa.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Dim f = forms.GetType().GetProperty("login").GetValue(forms)
-        Ctl(f, "t_username").Text = "14044"
-        Ctl(f, "t_password").Text = "admin123"
-        Handler(f, "b_login_Click")
-        Dim home = Application.OpenForms.OfType(Of MiveZa.Home)().SingleOrDefault()
+        Dim home = SignIn("14044", "admin123")
         If home Is Nothing Then Throw New Exception("no Home: " & String.Join(" | ", Box.Shown))
         home.Close()
     End Sub
@@ -24,26 +18,6 @@ Public Class FinanceJobsTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Box.Dispose()
     End Sub
-
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return f.GetType().GetProperty(name, Flags).GetValue(f)
-    End Function
-
-    Private Shared Sub Handler(f As Object, name As String)
-        f.GetType().GetMethod(name, Flags).Invoke(f, {f, EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Glob(name As String) As Object
-        Return GetType(MiveZa.login).Assembly.GetType("MiveZa.global1").GetField(name).GetValue(Nothing)
-    End Function
-
-    Private Shared Function Sql(text As String) As DataTable
-        Dim t As New DataTable()
-        Using c As New SqlClient.SqlConnection(CStr(Glob("CN1")))
-            Call New SqlClient.SqlDataAdapter(text, c).Fill(t)
-        End Using
-        Return t
-    End Function
 
     Private Shared Function Viewer(f As Control) As CrystalDecisions.Windows.Forms.CrystalReportViewer
         Dim found = f.Controls.OfType(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)().FirstOrDefault()
@@ -351,47 +325,5 @@ Public Class FinanceJobsTests
         Dim g As New MiveZa.ImportAndSendEMail()
         Xunit.Record.Exception(Sub() g.Show())
         Xunit.Assert.Equal("Sorry, you are not having enough rights to send SMS.", Box.Shown.Last())
-    End Sub
-End Class
-
-' Answers the message and input boxes a handler shows, from a timer on the test's thread, and records
-' each box's text.
-Friend Class Dialogs
-    Implements IDisposable
-    Public ReadOnly Shown As New List(Of String)
-    Public Input As String = ""
-    Private WithEvents Timer As New Timer With {.Interval = 50}
-
-    Public Sub New()
-        Timer.Start()
-    End Sub
-
-    Private Shared Iterator Function All(c As Control) As IEnumerable(Of Control)
-        For Each x As Control In c.Controls
-            Yield x
-            For Each y In All(x)
-                Yield y
-            Next
-        Next
-    End Function
-
-    Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-            Dim message = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Shown.Add(If(message IsNot Nothing, CStr(message.GetValue(f)), f.Text))
-            For Each t In All(f).OfType(Of TextBox)()
-                t.Text = Input
-            Next
-            Dim texts = All(f).OfType(Of Button)().Select(Function(b) b.Text.Replace("&", "")).ToList()
-            If message Is Nothing Then
-                All(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
-            Else
-                f.DialogResult = If(texts.Contains("Yes"), DialogResult.Yes, DialogResult.OK)
-            End If
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Timer.Dispose()
     End Sub
 End Class

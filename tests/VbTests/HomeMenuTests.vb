@@ -1,17 +1,6 @@
 ' Part 004 Home's menu items through Home's own handlers, signed in as the seeded users of
 ' stubs/SqlServer/schema/004_home.sql and 004_menu.sql. Opens forms: needs a display.
 Public Class HomeMenuTests
-    Private Const Flags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static
-
-    Private Shared Function SignIn(user As String, pass As String) As MiveZa.Home
-        ' The sign-in form's default instance: Home's GetCentre reads login.t_username and t_password.
-        Dim forms = GetType(MiveZa.Home).Assembly.GetType("MiveZa.My.MyProject").GetProperty("Forms", Flags).GetValue(Nothing)
-        Dim f = CType(forms.GetType().GetProperty("login", Flags).GetValue(forms), MiveZa.login)
-        CType(f.GetType().GetProperty("t_username", Flags).GetValue(f), System.Windows.Forms.TextBox).Text = user
-        CType(f.GetType().GetProperty("t_password", Flags).GetValue(f), System.Windows.Forms.TextBox).Text = pass
-        f.GetType().GetMethod("b_login_Click", Flags).Invoke(f, {f, EventArgs.Empty})
-        Return System.Windows.Forms.Application.OpenForms.OfType(Of MiveZa.Home)().Single()
-    End Function
 
     ' Clicks a Home item while answering its dialogs: the input boxes get `answers` in turn (the last
     ' one again when they run out), a message box is read and closed. Returns the messages shown.

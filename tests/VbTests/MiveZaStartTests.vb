@@ -1,26 +1,9 @@
 ' Part 004's start: the sign-in form (login) against the SQL Server stand-in's seeded users
 ' (stubs/SqlServer/schema/004_home.sql), then Home_Load's rights. Opens forms: needs a display.
 Public Class MiveZaStartTests
-    Private Const Flags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-
-    ' A global of MiveZa's module global1.
-    Private Shared Function Glob(name As String) As Object
-        Return GetType(MiveZa.login).Assembly.GetType("MiveZa.global1").GetField(name).GetValue(Nothing)
-    End Function
 
     Private Shared Function Item(f As System.Windows.Forms.Form, name As String) As System.Windows.Forms.ToolStripMenuItem
         Return CType(f.GetType().GetProperty(name, Flags).GetValue(f), System.Windows.Forms.ToolStripMenuItem)
-    End Function
-
-    ' Types into the program's login (My.Forms.login, whose boxes Home.GetCentre reads), clicks
-    ' "Sign in" and returns the Home it opened.
-    Private Shared Function SignIn(user As String, pass As String) As System.Windows.Forms.Form
-        Dim forms = GetType(MiveZa.login).Assembly.GetType("MiveZa.My.MyProject").GetProperty("Forms", Flags Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Dim f = CType(forms.GetType().GetProperty("login", Flags).GetValue(forms), MiveZa.login)
-        CType(f.GetType().GetProperty("t_username", Flags).GetValue(f), System.Windows.Forms.TextBox).Text = user
-        CType(f.GetType().GetProperty("t_password", Flags).GetValue(f), System.Windows.Forms.TextBox).Text = pass
-        f.GetType().GetMethod("b_login_Click", Flags).Invoke(f, {f, EventArgs.Empty})
-        Return System.Windows.Forms.Application.OpenForms.OfType(Of MiveZa.Home)().Single()
     End Function
 
     <Xunit.Fact>

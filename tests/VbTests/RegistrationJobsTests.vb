@@ -1,22 +1,16 @@
 ' Part 004's registration jobs through the forms' own handlers, against the SQL Server stand-in
 ' (stubs/SqlServer/schema/004_registration.sql and its procs) and the web stand-in (the CRM push,
 ' the SMS of part 006). Opens forms: needs a display. Message and input boxes are answered by
-' Dialogs (FinanceJobsTests.vb), which records their text.
+' Dialogs (MiveZaProgram.vb), which records their text.
 Imports System.Reflection
 Imports System.Windows.Forms
 
 Public Class RegistrationJobsTests
     Implements IDisposable
-    Private Const Flags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
     Private ReadOnly Box As New Dialogs()
-    Private Shared ReadOnly Forms As Object = GetType(MiveZa.login).Assembly.GetType("MiveZa.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
 
     Public Sub New()
-        Dim f = Form("login")
-        Ctl(f, "t_username").Text = "12001"
-        Ctl(f, "t_password").Text = "ravi123"
-        Handler(f, "b_login_Click")
-        If Application.OpenForms.OfType(Of MiveZa.Home)().SingleOrDefault() Is Nothing Then Throw New Exception("no Home: " & String.Join(" | ", Box.Shown))
+        If SignIn("12001", "ravi123") Is Nothing Then Throw New Exception("no Home: " & String.Join(" | ", Box.Shown))
         Box.Shown.Clear()
     End Sub
 
@@ -24,32 +18,8 @@ Public Class RegistrationJobsTests
         Box.Dispose()
     End Sub
 
-    Private Shared Function Form(name As String) As Form
-        Return CType(Forms.GetType().GetProperty(name).GetValue(Forms), Form)
-    End Function
-
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return f.GetType().GetProperty(name, Flags).GetValue(f)
-    End Function
-
-    Private Shared Sub Handler(f As Object, name As String)
-        f.GetType().GetMethod(name, Flags).Invoke(f, {f, EventArgs.Empty})
-    End Sub
-
     Private Shared Function Call1(name As String, arg As String) As Object
         Return GetType(MiveZa.login).Assembly.GetType("MiveZa.global1").GetMethod(name).Invoke(Nothing, {arg})
-    End Function
-
-    Private Shared Function Glob(name As String) As Object
-        Return GetType(MiveZa.login).Assembly.GetType("MiveZa.global1").GetField(name).GetValue(Nothing)
-    End Function
-
-    Private Shared Function Sql(text As String) As DataTable
-        Dim t As New DataTable()
-        Using c As New SqlClient.SqlConnection(CStr(Glob("CN1")))
-            Call New SqlClient.SqlDataAdapter(text, c).Fill(t)
-        End Using
-        Return t
     End Function
 
     ' A new candidate's Aadhaar number: 11 digits of the clock and its Verhoeff check digit.
@@ -60,7 +30,7 @@ Public Class RegistrationJobsTests
 
     ' Registration > New, Fresh: GO, the profile of a new candidate, ready for Generate SID.
     Private Shared Function FreshProfile(dob As Date, aadhaar As String) As Form
-        Dim f = Form("RegNrlT")
+        Dim f = MyForm("RegNrlT")
         f.Show()
         Ctl(f, "optFresh").Checked = True
         Handler(f, "btnGo_Click")
@@ -143,7 +113,7 @@ Public Class RegistrationJobsTests
 
     <Xunit.Fact>
     Public Sub LookupByRegistrationNumberFillsTheProfile()
-        Dim f = Form("RegNrlT")
+        Dim f = MyForm("RegNrlT")
         f.Show()
         Ctl(f, "optRNo").Checked = True
         Ctl(f, "txtStatus").Text = "3001011230107250001"
@@ -240,7 +210,7 @@ Public Class RegistrationJobsTests
             Sql("INSERT INTO sr_registration (SID, TestDate, ProgramCode, TestCentre, Class, RegCentre, TestFee, RegNo) VALUES " &
                 "(2100002, '" & td & "', '3001', '123', '9', 'DL01', 500, 'SP" & td & i & "')")
         Next
-        Dim f = Form("testschedule")
+        Dim f = MyForm("testschedule")
         f.Show()
         Ctl(f, "cmbtdate").Text = td.Substring(8, 2) & "-" & td.Substring(5, 2) & "-" & td.Substring(0, 4)
         Ctl(f, "cmbtest").Text = "123:Mumbai Andheri Centre"
@@ -282,13 +252,13 @@ Public Class RegistrationJobsTests
         Next
         Xunit.Assert.Equal({"Enrollment Edit", "Invalid Enrollment Number", "Enrollment Edit",
                             "Sorry You can't edit this enrollment number.", "Enrollment Edit"}, Box.Shown.ToArray())
-        Xunit.Assert.Equal("Enrollment - Edit - 1250000000091", CType(Ctl(Form("Eform1"), "ltitle"), Label).Text)
+        Xunit.Assert.Equal("Enrollment - Edit - 1250000000091", CType(Ctl(MyForm("Eform1"), "ltitle"), Label).Text)
         Xunit.Assert.Equal("25091", Glob("current_regno"))
     End Sub
 
     <Xunit.Fact>
     Public Sub EMailSearchAfterAMobileSearchTakesAFullAddress()
-        Dim f = Form("RegNrlT")
+        Dim f = MyForm("RegNrlT")
         f.Show()
         Dim st As TextBox = Ctl(f, "txtStatus")
         Dim keyDown = f.GetType().GetMethod("txtStatus_KeyDown", Flags)
