@@ -3,7 +3,7 @@
 # stubs/): writes them into /etc/hosts between marker lines, replacing an earlier block. Run as root.
 set -eu
 hosts=(
-  # SQL Server (stubs/SqlServer), as the first commit's connection strings name them
+  # SQL Server (stubs/SqlServer), as the code's connection strings name them
   sovereign-sql.example exam-db.example examdb.database.example dbserver.example dbserver01.example
   solrenor165.database.example sqlserver.example sqlserver01.example whatsappdb.example db.example
   # SMS gateways and the CRM (stubs/WebServer)

@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen that RegNrlT's Add School button opens to add a school.
 Public Class AddSch
     Inherits System.Windows.Forms.Form
 End Class

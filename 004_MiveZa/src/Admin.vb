@@ -1,3 +1,3 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of Home's Admin > Name Change item.
 Partial Public Class Admin
 End Class

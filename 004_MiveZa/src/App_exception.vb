@@ -1,3 +1,3 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Left pane of Enrollment > Approval's review of a registration (enrapp docks it in Eform1); Panel6 by level.
 Partial Public Class App_exception
 End Class

@@ -7,8 +7,7 @@ Imports CrystalDecisions.Shared
 Imports System
 Imports System.ComponentModel
 
-' Typed report of DepositslipRpt.rpt (the .rpt is missing here), as the report designer's code generator
-' writes it, on the Crystal Reports stand-in's ReportClass.
+' Typed report of DepositslipRpt.rpt, the deposit slip that DepositSlip prints.
 Public Class DepositslipRpt
     Inherits ReportClass
     

@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of Home's Admin > Unrestricted RegNo for Enrollment item.
 Public Class EnrollmentUnRestricted
     Inherits System.Windows.Forms.Form
 End Class

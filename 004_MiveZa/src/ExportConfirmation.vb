@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of Home's Corporate > Finance > Export Confirmation Data item.
 Public Class ExportConfirmation
     Inherits System.Windows.Forms.Form
 End Class

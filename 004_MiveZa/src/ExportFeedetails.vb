@@ -1,4 +1,4 @@
-' The screen of a Home menu item that no line of the first commit names or holds: a bare form named for the item.
+' Screen of Home's Corporate > Finance > Export Feedetails item.
 Public Class ExportFeedetails
     Inherits System.Windows.Forms.Form
 End Class

@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of Home's Corporate > Finance > Export NEFT Modification Details item.
 Public Class ExportNEFTModifyDetails
     Inherits System.Windows.Forms.Form
 End Class

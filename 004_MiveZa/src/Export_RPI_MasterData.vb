@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of Home's Corporate > Admissions > Export RPI Master Data item.
 Public Class Export_RPI_MasterData
     Inherits System.Windows.Forms.Form
 End Class

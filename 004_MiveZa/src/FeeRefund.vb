@@ -7,8 +7,7 @@ Imports CrystalDecisions.Shared
 Imports System
 Imports System.ComponentModel
 
-' Typed report of FeeRefund.rpt (the .rpt is missing here), as the report designer's code generator
-' writes it, on the Crystal Reports stand-in's ReportClass.
+' Typed report of FeeRefund.rpt, the fee refund form that FeeRefundAdjustmentRequest prints.
 Public Class FeeRefund
     Inherits ReportClass
     

@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen that feecalc5 opens in Eform1's left pane for an instalment paid by NEFT or online.
 Public Class NEFT
     Inherits System.Windows.Forms.Form
 End Class

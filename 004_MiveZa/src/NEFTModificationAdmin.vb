@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of Home's Admin > NEFT Approval item.
 Public Class NEFTModificationAdmin
     Inherits System.Windows.Forms.Form
 End Class

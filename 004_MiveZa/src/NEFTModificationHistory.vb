@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of Home's NEFT/UPI > NEFT Modification History item.
 Public Class NEFTModificationHistory
     Inherits System.Windows.Forms.Form
 End Class

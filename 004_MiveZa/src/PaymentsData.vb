@@ -1,4 +1,4 @@
-' The screen of a Home menu item that no line of the first commit names or holds: a bare form named for the item.
+' Screen of Home's Export > Payments Data item.
 Public Class PaymentsData
     Inherits System.Windows.Forms.Form
 End Class

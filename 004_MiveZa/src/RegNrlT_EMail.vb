@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of RegNrlT's EMail search: RegNrlT_Mobile's list, by the e-mail typed.
 Public Class RegNrlT_EMail
     Inherits RegNrlT_Mobile
 End Class

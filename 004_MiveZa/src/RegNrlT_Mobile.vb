@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of RegNrlT's Mobile search: the students with the mobile number typed.
 Public Class RegNrlT_Mobile
     Inherits System.Windows.Forms.Form
 End Class

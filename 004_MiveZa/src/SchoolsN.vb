@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen that RegNrlT's Fetch School opens when several schools match.
 Public Class SchoolsN
     Inherits System.Windows.Forms.Form
 End Class

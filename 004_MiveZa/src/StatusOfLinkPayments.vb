@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of Home's Enrollment > Status of Link Payments item, also opened by enrapp for an unpaid link.
 Public Class StatusOfLinkPayments
     Inherits System.Windows.Forms.Form
 End Class

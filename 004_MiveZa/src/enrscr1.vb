@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Enrolment form screen that Enrollment > Edit and enrapp's finalise host inside Eform1.
 Public Class enrscr1
     Inherits System.Windows.Forms.Form
 End Class

@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of Home's Corporate > Finance > Export Lockdown Feedues Data item.
 Public Class exportdues_Lockdown_CFO_ENos
     Inherits System.Windows.Forms.Form
 End Class

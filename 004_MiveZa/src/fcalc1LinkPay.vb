@@ -1,3 +1,3 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Fee lines screen that LinkPay opens in its Panel1 once the fee builder has made the lines.
 Partial Public Class fcalc1LinkPay
 End Class

@@ -1,3 +1,3 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen that feecalc5's Collect by online opens in Eform1's right pane.
 Partial Public Class feecalcOnline
 End Class

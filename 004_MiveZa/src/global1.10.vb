@@ -1,5 +1,5 @@
-' Module global1, the part its files use and the first commit lacks: shared values (types from
-' their use) and procedures written from their callers or joined to the existing ones.
+' Module global1: values shared by the registration, enrolment and fee screens, the report logon,
+' and the look-ups, checks and panel clearing that those screens call.
 Partial Module global1
     Public SPLR As String
     Public current_AA, current_centre, current_program As String

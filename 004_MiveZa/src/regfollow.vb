@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of Home's Registration > Pending Online Reg item.
 Public Class regfollow
     Inherits System.Windows.Forms.Form
 End Class

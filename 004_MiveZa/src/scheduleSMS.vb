@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen of the Seating Plan's Schedule SMS button (testschedule), hosted in Home's Panel7.
 Public Class scheduleSMS
     Inherits System.Windows.Forms.Form
 End Class

@@ -1,3 +1,3 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen that feecalc5 opens in Eform1's left pane for an instalment paid from a wallet.
 Partial Public Class showwallet
 End Class

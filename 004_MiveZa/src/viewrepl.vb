@@ -1,4 +1,4 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Report screen of the Seating Plan's view buttons (testschedule): the test date, centre, test name and mode it is given.
 Partial Public Class viewrepl
     Public current_testdate As String
     Public current_testcentre As String

@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 
-' Generated parts of the web reference that Reference.vb lacks: the completed-event delegates
-' and argument classes the service description tool writes beside the client class.
+' Generated parts of the web reference: the completed-event delegates and argument classes
+' of the client class's asynchronous calls.
 
 Namespace TestRegistrationService
     

@@ -1,4 +1,4 @@
--- Part 004 Home menu, items joined to the first commit's code: company names and logos (Logo
+-- Part 004 Home menu items: company names and logos (Logo
 -- Upload writes them; the fee sheet and the tax revision acknowledgement print the FL logo), an
 -- enrolled student of DL01 with a tax revision instrument (Tax Difference Demand / STR Collection,
 -- Print Form Ack, the enrolment exports).
