@@ -2,12 +2,20 @@
 Partial Class enrapp
     Inherits System.Windows.Forms.Form
 
-    Public Sub New()
-        InitializeComponent()
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
     End Sub
 
-    ' Creates the controls that enrapp.vb and enrapp.6.vb declare. dgschol1's columns (1 the regno,
-    ' 9 the status, then "Action") come from the approval list that enrapp_Load binds.
+    Private components As System.ComponentModel.IContainer
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Panel1 = New System.Windows.Forms.Panel()
@@ -16,25 +24,49 @@ Partial Class enrapp
         Me.Panel6 = New System.Windows.Forms.Panel()
         Me.dgfilter = New System.Windows.Forms.DataGridView()
         Me.dgschol1 = New System.Windows.Forms.DataGridView()
+        Me.Panel6.SuspendLayout()
+        CType(Me.dgfilter, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgschol1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
-        Me.Panel1.Name = "Panel1"
+        '
+        'Panel1
+        '
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Left
-        Me.Panel1.Width = 5
-        Me.Panel2.Name = "Panel2"
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(5, 500)
+        '
+        'Panel2
+        '
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.Panel2.Height = 5
-        Me.Panel7.Name = "Panel7"
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(900, 5)
+        '
+        'Panel7
+        '
         Me.Panel7.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel7.Height = 5
-        Me.Panel6.Name = "Panel6"
-        Me.Panel6.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel6.Height = 80
+        Me.Panel7.Name = "Panel7"
+        Me.Panel7.Size = New System.Drawing.Size(900, 5)
+        '
+        'Panel6
+        '
         Me.Panel6.Controls.Add(Me.dgfilter)
-        Me.dgfilter.Name = "dgfilter"
+        Me.Panel6.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel6.Name = "Panel6"
+        Me.Panel6.Size = New System.Drawing.Size(900, 80)
+        '
+        'dgfilter
+        '
         Me.dgfilter.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dgschol1.Name = "dgschol1"
-        Me.dgschol1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgfilter.Name = "dgfilter"
+        '
+        'dgschol1
+        '
         Me.dgschol1.AllowUserToAddRows = False
+        Me.dgschol1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgschol1.Name = "dgschol1"
+        '
+        'enrapp
+        '
         Me.ClientSize = New System.Drawing.Size(900, 500)
         Me.Controls.Add(Me.dgschol1)
         Me.Controls.Add(Me.Panel6)
@@ -43,7 +75,14 @@ Partial Class enrapp
         Me.Controls.Add(Me.Panel1)
         Me.Name = "enrapp"
         Me.Text = "Enrollment Approval"
+        Me.Panel6.ResumeLayout(False)
+        CType(Me.dgfilter, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgschol1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
+
     End Sub
 
+    Friend WithEvents dgschol1 As System.Windows.Forms.DataGridView
+    Friend WithEvents dgfilter As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
 End Class

@@ -26,7 +26,7 @@ Partial Public Class feecalc5
     ''' mode) prepares the row for the chosen mode. Column 7 (instrument date) validates the typed
     ''' date against the due date and today.
     ''' </summary>
-    Private Sub dgschol1_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgschol1_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgschol1.CellEndEdit
         Dim tsalary As Integer
         Dim i As Integer
         Dim colidx As Integer

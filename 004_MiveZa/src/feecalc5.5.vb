@@ -87,7 +87,7 @@ Partial Public Class feecalc5
 
     End Sub
 
-    Private Sub dgschol1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgschol1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgschol1.CellValueChanged
         Dim dblsz As Integer = 0
         For i As Integer = 0 To dgschol1.RowCount - 1
             If dgschol1.Item(5, i).Value <> Nothing Then
@@ -102,7 +102,7 @@ Partial Public Class feecalc5
         lstat3.Text = "Total amount collected " & dblsz.ToString
     End Sub
 
-    Private Sub btnCollectByOnline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCollectByOnline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCollectByOnline.Click
         Button2.Enabled = False
         clearpanel22()
         Dim ff As New feecalcOnline
@@ -115,7 +115,7 @@ Partial Public Class feecalc5
         dg1 = ff.dgschol
     End Sub
 
-    Private Sub dgschol1_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgschol1_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgschol1.CellContentClick
 
     End Sub
 End Class

@@ -2,46 +2,159 @@
 Partial Class feecalc5
     Inherits System.Windows.Forms.Form
 
-    Public Sub New()
-        InitializeComponent()
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
     End Sub
 
-    Friend WithEvents btnCollectByOnline As System.Windows.Forms.Button
+    Private components As System.ComponentModel.IContainer
 
-    ' Creates the controls that feecalc5.vb and feecalc5.2.vb declare, and the button its online
-    ' handler is named for. Panel1 to Panel4 are the frame that Load sizes; Panel5 holds the
-    ' totals, the buttons and dgschol1, whose columns Load builds (Create, Collect) or
-    ' refreshdgschol1 binds (Edit).
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim lbl = Function(n As String) New System.Windows.Forms.Label() With {.Name = n, .AutoSize = True, .Margin = New System.Windows.Forms.Padding(6, 8, 6, 0)}
-        Dim btn = Function(n As String, t As String) New System.Windows.Forms.Button() With {.Name = n, .Text = t, .AutoSize = True}
-        Me.Panel1 = New System.Windows.Forms.Panel() With {.Name = "Panel1", .Dock = System.Windows.Forms.DockStyle.Left, .Width = 5}
-        Me.Panel2 = New System.Windows.Forms.Panel() With {.Name = "Panel2", .Dock = System.Windows.Forms.DockStyle.Top, .Height = 5}
-        Me.Panel3 = New System.Windows.Forms.Panel() With {.Name = "Panel3", .Dock = System.Windows.Forms.DockStyle.Right, .Width = 5}
-        Me.Panel4 = New System.Windows.Forms.Panel() With {.Name = "Panel4", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 5}
-        Me.Panel5 = New System.Windows.Forms.Panel() With {.Name = "Panel5", .Dock = System.Windows.Forms.DockStyle.Fill}
-        Me.lstat1 = lbl("lstat1")
-        Me.lstat2 = lbl("lstat2")
-        Me.lstat3 = lbl("lstat3")
-        Me.lblPaymentGateway = lbl("lblPaymentGateway")
-        Me.Button1 = btn("Button1", "Button1")
-        Me.Button2 = btn("Button2", "Save")
-        Me.Button3 = btn("Button3", "Button3")
-        Me.Button4 = btn("Button4", "Button4")
-        Me.Button5 = btn("Button5", "Button5")
-        Me.btnCollectByOnline = btn("btnCollectByOnline", "Collect by Online")
-        Me.dgschol1 = New System.Windows.Forms.DataGridView() With {.Name = "dgschol1", .Dock = System.Windows.Forms.DockStyle.Fill, .AllowUserToAddRows = False}
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.FlowLayoutPanel1 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.lstat1 = New System.Windows.Forms.Label()
+        Me.lstat2 = New System.Windows.Forms.Label()
+        Me.lstat3 = New System.Windows.Forms.Label()
+        Me.lblPaymentGateway = New System.Windows.Forms.Label()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.btnCollectByOnline = New System.Windows.Forms.Button()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Button5 = New System.Windows.Forms.Button()
+        Me.dgschol1 = New System.Windows.Forms.DataGridView()
+        Me.Panel5.SuspendLayout()
+        Me.FlowLayoutPanel1.SuspendLayout()
+        CType(Me.dgschol1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
-        Dim bar As New System.Windows.Forms.FlowLayoutPanel() With {.Dock = System.Windows.Forms.DockStyle.Top, .AutoSize = True}
-        bar.Controls.AddRange(New System.Windows.Forms.Control() {Me.lstat1, Me.lstat2, Me.lstat3, Me.lblPaymentGateway, Me.Button2, Me.btnCollectByOnline, Me.Button1, Me.Button3, Me.Button4, Me.Button5})
+        '
+        'Panel1
+        '
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(5, 500)
+        '
+        'Panel2
+        '
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(900, 5)
+        '
+        'Panel3
+        '
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(5, 500)
+        '
+        'Panel4
+        '
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(900, 5)
+        '
+        'Panel5
+        '
         Me.Panel5.Controls.Add(Me.dgschol1)
-        Me.Panel5.Controls.Add(bar)
-        AddHandler Me.Load, AddressOf feecalc5_Load
-        AddHandler Me.dgschol1.CellEndEdit, AddressOf dgschol1_CellEndEdit
-        AddHandler Me.dgschol1.CellValueChanged, AddressOf dgschol1_CellValueChanged
-        AddHandler Me.dgschol1.CellContentClick, AddressOf dgschol1_CellContentClick
-        AddHandler Me.btnCollectByOnline.Click, AddressOf btnCollectByOnline_Click
+        Me.Panel5.Controls.Add(Me.FlowLayoutPanel1)
+        Me.Panel5.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel5.Name = "Panel5"
+        '
+        'FlowLayoutPanel1
+        '
+        Me.FlowLayoutPanel1.AutoSize = True
+        Me.FlowLayoutPanel1.Controls.Add(Me.lstat1)
+        Me.FlowLayoutPanel1.Controls.Add(Me.lstat2)
+        Me.FlowLayoutPanel1.Controls.Add(Me.lstat3)
+        Me.FlowLayoutPanel1.Controls.Add(Me.lblPaymentGateway)
+        Me.FlowLayoutPanel1.Controls.Add(Me.Button2)
+        Me.FlowLayoutPanel1.Controls.Add(Me.btnCollectByOnline)
+        Me.FlowLayoutPanel1.Controls.Add(Me.Button1)
+        Me.FlowLayoutPanel1.Controls.Add(Me.Button3)
+        Me.FlowLayoutPanel1.Controls.Add(Me.Button4)
+        Me.FlowLayoutPanel1.Controls.Add(Me.Button5)
+        Me.FlowLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.FlowLayoutPanel1.Name = "FlowLayoutPanel1"
+        '
+        'lstat1
+        '
+        Me.lstat1.AutoSize = True
+        Me.lstat1.Margin = New System.Windows.Forms.Padding(6, 8, 6, 0)
+        Me.lstat1.Name = "lstat1"
+        '
+        'lstat2
+        '
+        Me.lstat2.AutoSize = True
+        Me.lstat2.Margin = New System.Windows.Forms.Padding(6, 8, 6, 0)
+        Me.lstat2.Name = "lstat2"
+        '
+        'lstat3
+        '
+        Me.lstat3.AutoSize = True
+        Me.lstat3.Margin = New System.Windows.Forms.Padding(6, 8, 6, 0)
+        Me.lstat3.Name = "lstat3"
+        '
+        'lblPaymentGateway
+        '
+        Me.lblPaymentGateway.AutoSize = True
+        Me.lblPaymentGateway.Margin = New System.Windows.Forms.Padding(6, 8, 6, 0)
+        Me.lblPaymentGateway.Name = "lblPaymentGateway"
+        '
+        'Button2
+        '
+        Me.Button2.AutoSize = True
+        Me.Button2.Name = "Button2"
+        Me.Button2.Text = "Save"
+        '
+        'btnCollectByOnline
+        '
+        Me.btnCollectByOnline.AutoSize = True
+        Me.btnCollectByOnline.Name = "btnCollectByOnline"
+        Me.btnCollectByOnline.Text = "Collect by Online"
+        '
+        'Button1
+        '
+        Me.Button1.AutoSize = True
+        Me.Button1.Name = "Button1"
+        Me.Button1.Text = "Button1"
+        '
+        'Button3
+        '
+        Me.Button3.AutoSize = True
+        Me.Button3.Name = "Button3"
+        Me.Button3.Text = "Button3"
+        '
+        'Button4
+        '
+        Me.Button4.AutoSize = True
+        Me.Button4.Name = "Button4"
+        Me.Button4.Text = "Button4"
+        '
+        'Button5
+        '
+        Me.Button5.AutoSize = True
+        Me.Button5.Name = "Button5"
+        Me.Button5.Text = "Button5"
+        '
+        'dgschol1
+        '
+        Me.dgschol1.AllowUserToAddRows = False
+        Me.dgschol1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgschol1.Name = "dgschol1"
+        '
+        'feecalc5
+        '
         Me.ClientSize = New System.Drawing.Size(900, 500)
         Me.Controls.Add(Me.Panel5)
         Me.Controls.Add(Me.Panel4)
@@ -50,7 +163,15 @@ Partial Class feecalc5
         Me.Controls.Add(Me.Panel1)
         Me.Name = "feecalc5"
         Me.Text = "Fee Calculation"
+        Me.Panel5.ResumeLayout(False)
+        Me.Panel5.PerformLayout()
+        Me.FlowLayoutPanel1.ResumeLayout(False)
+        Me.FlowLayoutPanel1.PerformLayout()
+        CType(Me.dgschol1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
+
     End Sub
 
+    Friend WithEvents btnCollectByOnline As System.Windows.Forms.Button
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
 End Class

@@ -35,7 +35,7 @@ Partial Public Class feecalc5
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents Button5 As System.Windows.Forms.Button
 
-    Private Sub feecalc5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub feecalc5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' walletmode starts empty on each load.
         walletmode = ""
         Dim h As Integer

@@ -16,7 +16,7 @@ Partial Public Class testschedule
     Friend WithEvents chkEnrolled As System.Windows.Forms.CheckBox
     Friend WithEvents chkFresh As System.Windows.Forms.CheckBox
 
-    Private Sub btnsave_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnsave_Click(sender As System.Object, e As System.EventArgs) Handles btnsave.Click
         ' With no rows, no date or no centre, the click does nothing and shows no message.
         If board.Rows.Count >= 1 And cmbtdate.Text <> "" And cmbtest.Text <> "" Then
             Dim err = checkvalues()
@@ -302,7 +302,7 @@ Partial Public Class testschedule
         Return errmsg
     End Function
 
-    Private Sub Button2_Click(sender As Object, e As System.EventArgs)
+    Private Sub Button2_Click(sender As Object, e As System.EventArgs) Handles Button2.Click
         ' Val reads only the leading number, so "12abc" gives 12 and non-numeric text gives 0,
         ' which is rejected.
         If Val(Trim(sessions.Text)) <= 0 Then
@@ -343,7 +343,7 @@ Partial Public Class testschedule
     ''' Finalising first saves through savenow and only calls sp_plan2 if that result has no
     ''' "Error".
     ''' </summary>
-    Private Sub Button4_Click(sender As Object, e As System.EventArgs)
+    Private Sub Button4_Click(sender As Object, e As System.EventArgs) Handles Button4.Click
         If cmbtdate.Text <> "" And cmbtest.Text <> "" Then
 
             Dim i As Integer = 0

@@ -6,7 +6,7 @@ Partial Public Class testschedule
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Panel7 As System.Windows.Forms.Panel
 
-    Private Sub board_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub board_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles board.CellEndEdit
         Dim x As Integer = board.CurrentCell.ColumnIndex
         Dim y As Integer = board.CurrentCell.RowIndex
         Dim i, j, k, m, n, ii As Integer
@@ -168,7 +168,7 @@ Partial Public Class testschedule
             End If
         End If
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim current_testdate As DateTime
         ' The date is parsed before the emptiness check, so it must already be a valid dd-MM-yyyy
         ' date.
@@ -204,7 +204,7 @@ Partial Public Class testschedule
             viewrepl.Show()
         End If
     End Sub
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim current_testdate As DateTime
         Dim current_dates As String
         If cmbtdate.Text.ToString() <> "" And cmbtest.Text.ToString().Substring(0, 3) <> "" Then
@@ -235,7 +235,7 @@ Partial Public Class testschedule
 
         End If
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
 
 
         Dim current_testdate As DateTime

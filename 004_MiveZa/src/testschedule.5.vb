@@ -6,7 +6,7 @@ Imports System.Globalization
 Partial Public Class testschedule
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         ' The date text must be in dd-MM-yyyy form, or ParseExact throws a FormatException before
         ' any check below runs. For example, 05-03-2024 becomes 2024-03-05.
         Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
@@ -56,7 +56,7 @@ Partial Public Class testschedule
         End If
  
     End Sub
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
         Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
         If (Not (Me.cmbtdate.Text.ToString() = "")) And (Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "")) Then
@@ -89,7 +89,7 @@ Partial Public Class testschedule
             viewrepl.Show()
         End If
     End Sub
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
         Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
         If (Not (Me.cmbtdate.Text.ToString() = "")) And (Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "")) Then
@@ -123,7 +123,7 @@ Partial Public Class testschedule
             viewrepl.Show()
         End If
     End Sub
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
         Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
         ' This handler also requires the centre text to have at least four characters, or
@@ -157,7 +157,7 @@ Partial Public Class testschedule
             viewrepl.Show()
         End If
     End Sub
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
         Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
         If (Not (Me.cmbtdate.Text.ToString() = "")) And (Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "")) Then
@@ -189,7 +189,7 @@ Partial Public Class testschedule
             viewrepl.Show()
         End If
     End Sub
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         ' The date text must be dd-MM-yyyy, or ParseExact stops the handler with an exception.
         Dim testdate As Date = DateTime.ParseExact(Me.cmbtdate.Text, "dd-MM-yyyy", CultureInfo.InvariantCulture)
         If Not (testdate.ToString("yyyy-MM-dd") = "") And Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "") Then
@@ -212,7 +212,7 @@ Partial Public Class testschedule
             scheduleSMS.Show()
         End If
     End Sub
-    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
         Dim file As String = ""
         Dim conn As New OleDbConnection
         Dim connExcel As New OleDbConnection

@@ -5,7 +5,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class testschedule
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button15_Click(sender As Object, e As EventArgs)
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
         Dim convtdate As Date
         ' cmbtdate must hold dd-MM-yyyy text, which becomes yyyy-MM-dd; any other text, including
         ' empty, makes ParseExact throw.
@@ -118,7 +118,7 @@ Partial Public Class testschedule
     ''' <summary>
     ''' A new test choice invalidates the centre list and the shown status.
     ''' </summary>
-    Private Sub cmbTestName_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbTestName_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbTestName.SelectedIndexChanged
         dgstatus.DataSource = Nothing
         cmbtest.Items.Clear()
         cmbtest.Text = ""

@@ -6,7 +6,7 @@ Imports System.Globalization
 Partial Public Class testschedule
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
 
         If (cmbtdate.Text <> "" And cmbtest.Text <> "") Then
 
