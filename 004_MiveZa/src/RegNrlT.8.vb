@@ -122,7 +122,7 @@ Partial Public Class RegNrlT
             Dim DTgenRegNoAndInvoice As New DataTable()
             DTgenRegNoAndInvoice = GenerateRegNoAndInvoice()
 
-            If (DTgenRegNoAndInvoice IsNot Nothing AndAlso DTgenRegNoAndInvoice.Rows.Count > 0) Then
+            If (DTgenRegNoAndInvoice.Rows.Count > 0) Then
                 txtRegNo.Text = ""
                 txtInsNo.Enabled = False
                 txtInsDate.Enabled = False

@@ -5,11 +5,6 @@
 Public Class login
 
     Private Sub b_login_Click(sender As Object, e As EventArgs) Handles b_login.Click
-        If Trim(t_username.Text) = "" Or t_password.Text = "" Then
-            MsgBox("Please enter the user name and the password.")
-            Exit Sub
-        End If
-
         CN1 = My.Settings.CN1
         CN2 = My.Settings.CN2
         CN3 = My.Settings.CN3
