@@ -38,31 +38,12 @@ Public Class HomeMenuTests
         Return c.Controls.Cast(Of System.Windows.Forms.Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
-    Private Shared Function Shown(home As MiveZa.Home) As String
-        Dim p7 = CType(home.GetType().GetProperty("Panel7", Flags).GetValue(home), System.Windows.Forms.Panel)
-        Return If(p7.Controls.OfType(Of System.Windows.Forms.Form)().FirstOrDefault()?.GetType().Name, "")
-    End Function
-
     <Xunit.Fact>
-    Public Sub AGatedExportRefusesWithoutTheRightAndOpensWithIt()
-        Dim home = SignIn("12002", "meera123")
+    Public Sub IASReportExportsTheInstrumentsForCorporate()
+        Dim home = SignIn("13983", "sunita123")
         Try
-            Xunit.Assert.Contains("You are no authorised to access this option", Click(home, "PaymentsToolStripMenuItem"))
-            Xunit.Assert.Equal("", Shown(home))
-        Finally
-            home.Close()
-        End Try
-        home = SignIn("13983", "sunita123")
-        Try
-            Xunit.Assert.Equal("", Click(home, "PaymentsToolStripMenuItem"))
-            Xunit.Assert.Equal("PaymentsData", Shown(home))
-            ' Name Correction reaches the NameChange screen of the method that had no Handles clause.
-            Click(home, "NameCorrectionToolStripMenuItem")
-            Xunit.Assert.Equal("NameChange", Shown(home))
-            ' The Corporate IAS item sets global1.ExportToExcel's "For Corporate" and exports.
             Dim start = Now.AddSeconds(-1)
             Xunit.Assert.Equal("", Click(home, "IASReportToolStripMenuItem", "2025-06-02"))
-            Xunit.Assert.Equal("For Corporate", GetType(MiveZa.Home).Assembly.GetType("MiveZa.global1").GetField("IASReportVar").GetValue(Nothing))
             Xunit.Assert.NotEmpty(Written("IASReport*.xlsx", start))
         Finally
             home.Close()

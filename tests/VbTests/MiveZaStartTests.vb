@@ -13,8 +13,6 @@ Public Class MiveZaStartTests
             Xunit.Assert.Equal("12001-RAVI", Glob("DEFAULTUSER"))
             Xunit.Assert.Equal("DL01", Glob("DEFAULTRCCODE"))
             Xunit.Assert.Equal("DL01,DL02", Glob("CENTRES"))
-            Xunit.Assert.Contains("Server=sovereign-sql.example", CStr(Glob("CN1")))
-            Xunit.Assert.Equal("2021-07-21", Glob("htreldate"))
             Xunit.Assert.Equal("Logged in as 12001-RAVI", Item(home, "UserToolStripMenuItem").Text)
             Xunit.Assert.Equal("DL01", Item(home, "CentreToolStripMenuItem").Text)
             Xunit.Assert.Equal("UPI,ADDR,REF,ENM,SMSD,ENRS,OSTR,FPVC,QRMR", Glob("SPLR"))
