@@ -1,6 +1,7 @@
 ' Enrollment > New: the registration, centre and program that LinkPay reads through the globals tr, cc
-' and pc are typed here; Proceed asks once for the billing state (escreen1A2, MailingSt) and docks
-' LinkPay in SplitContainer1.Panel2, where LinkPay, feecalc2A and the fee forms size themselves.
+' and pc are typed here; Proceed asks once for the billing state (escreen1A2, MailingSt, with the
+' registration's number and its student's SID) and docks LinkPay in SplitContainer1.Panel2, where
+' LinkPay, feecalc2A and the fee forms size themselves.
 Partial Public Class Eform1
     Friend WithEvents btnEnrProceed As Button
     Private enrEntry As FlowLayoutPanel
@@ -28,15 +29,16 @@ Partial Public Class Eform1
     End Sub
 
     Private Sub btnEnrProceed_Click(sender As Object, e As EventArgs) Handles btnEnrProceed.Click
-        If Trim(tr.Text) = "" Or Trim(cc.Text) = "" Or Trim(pc.Text) = "" Then
-            MsgBox("Please enter the registration number, centre and program.")
-            Exit Sub
-        End If
         If current_regno Is Nothing OrElse current_regno.ToString <> Trim(tr.Text) Then MailingSt = ""
         current_regno = Trim(tr.Text)
         If MailingSt = "" Then
             Dim st As New escreen1A2
             st.txtRegNo.Text = Trim(tr.Text)
+            Dim prm(0) As SqlClient.SqlParameter
+            prm(0) = New SqlClient.SqlParameter("@regno", SqlDbType.VarChar, 25)
+            prm(0).Value = Trim(tr.Text)
+            Dim dtsid As DataTable = enrcheck("sp_getsid", prm)
+            If dtsid.Rows.Count > 0 Then st.txtSID.Text = dtsid.Rows(0).Item(0).ToString
             st.ShowDialog()
             If MailingSt = "" Then Exit Sub
         End If

@@ -1,7 +1,7 @@
 Partial Public Class enrapp
     Inherits System.Windows.Forms.Form
 
-    Private Sub refreshscreen()
+    Friend Sub refreshscreen()
         clearpanel11()
         clearpanel12()
         clearpanel21()

@@ -1,9 +1,8 @@
 Imports System.Data.SqlClient
 
 ' The fee lines LinkPay's fee builder made for current_regno, in the grid that dg, lsc and lfp point
-' at while feecalc2A (more scholarship) and Lockdown_ExcessFeedues (excess fee due) add rows to it.
+' at while feecalc2A (more scholarship) adds rows to it.
 Partial Public Class fcalc1LinkPay
-    Friend WithEvents btnExcessDue As Button
 
     Private Sub fcalc1LinkPay_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim prm(0) As SqlParameter
@@ -21,15 +20,5 @@ Partial Public Class fcalc1LinkPay
         Next
         lstat1.Text = "Total rows " & dgschol.Rows.Count
         lstat2.Text = "Total amount (WO tax) " & sum
-        btnExcessDue = New Button With {.Text = "Excess fee due", .AutoSize = True, .Location = New Point(300, 12)}
-        Controls.Add(btnExcessDue)
-    End Sub
-
-    Private Sub btnExcessDue_Click(sender As Object, e As EventArgs) Handles btnExcessDue.Click
-        dg = dgschol
-        lsc = lstat1
-        lfp = lstat2
-        Dim ex As New Lockdown_ExcessFeedues
-        ex.ShowDialog()
     End Sub
 End Class

@@ -9,7 +9,7 @@ Partial Public Class fcalc1LinkPay
     End Sub
 
     Private Sub btnCollect_Click(sender As Object, e As EventArgs) Handles btnCollect.Click
-        dg = Instalments()
+        dg = Instalments(dgschol)
         current_screen = "Createfeecalc5"
         clearpanel12()
         Dim f5 As New feecalc5
@@ -22,9 +22,9 @@ Partial Public Class fcalc1LinkPay
 
     ' The instalment grid feecalc5 reads from dg: 1 category, 2 favour, 3 due date, 4 mode, 5 tax
     ' rate, 6 fee, 7 refundable, 8 club id, 9 split id, 10 fee + tax; one instalment for each category,
-    ' favour, due date and mode of the fee lines in dgschol, so feecalc2A's scholarship rows (which
-    ' copy their fee line's) net off it and the excess fee due is one more.
-    Private Function Instalments() As DataGridView
+    ' favour, due date and mode of the fee lines in dgschol (here, or enrscr1's dues), so feecalc2A's
+    ' scholarship rows (which copy their fee line's) net off it and an excess fee due is one more.
+    Friend Shared Function Instalments(dgschol As DataGridView) As DataGridView
         Dim ins As New DataGridView With {.ColumnCount = 11, .AllowUserToAddRows = False}
         For Each r As DataGridViewRow In dgschol.Rows
             Dim fee = Val(r.Cells(5).Value & ""), rate = Val(r.Cells(6).Value & ""), k = -1

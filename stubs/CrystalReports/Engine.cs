@@ -23,6 +23,9 @@ namespace CrystalDecisions.CrystalReports.Engine
         // The stand-in keeps no fetched data, so there is nothing to discard.
         public virtual void Refresh() { }
 
+        // Nothing is read from the .rpt file: the report takes its name.
+        public virtual void Load(string filename) { ResourceName = System.IO.Path.GetFileName(filename); }
+
         // What the stand-in viewer shows: the report's name and every value the report was given.
         internal string Describe()
         {

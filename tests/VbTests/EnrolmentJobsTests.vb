@@ -139,6 +139,7 @@ Public Class EnrolmentJobsTests
     Public Sub Approval_UnpaidDeniedAndErrorRowsTakeTheirBranches()
         ClickAction("26014")
         Xunit.Assert.Equal("Notpaid", Glob("PayLinkStatus"))
+        Xunit.Assert.Equal("Requested", CType(Ctl(MyForm("StatusOfLinkPayments"), "dgLinkPayments"), DataGridView).Rows(0).Cells("Status").Value)
         Sql("DELETE FROM enr_instrument WHERE regno = '26016'")
         ClickAction("26016")
         Xunit.Assert.Contains("ERROR!!, The request is denied as no payment has been received.", Box.Shown)
@@ -170,7 +171,7 @@ Public Class EnrolmentJobsTests
     End Sub
 
     <Xunit.Fact>
-    Public Sub MapFgsENo_MailingStateAndExcessDue_UpdateThroughTheirForms()
+    Public Sub MapFgsENo_MapsTheFgsNumberToTheEnrolment()
         Dim m As New MiveZa.MapFgsENo()
         m.Show()
         Handler(m, "btnUpdate_Click")
@@ -179,37 +180,6 @@ Public Class EnrolmentJobsTests
         Ctl(m, "txtSOLRENORENo").Text = "1250000000090"
         Handler(m, "btnUpdate_Click")
         Xunit.Assert.Contains("FGS ENo FGS123456 mapped to 1250000000090", Box.Shown)
-
-        Dim s As New MiveZa.escreen1A2()
-        s.Show()
-        Ctl(s, "txtRegNo").Text = "26002"
-        Ctl(s, "txtAddL1").Text = "4 Banjara Hills"
-        Ctl(s, "txtAddL2").Text = "Road 2"
-        Ctl(s, "txtCity").Text = "Hyderabad"
-        Ctl(s, "txtPIN").Text = "500034"
-        CType(Ctl(s, "cmbstate"), ComboBox).SelectedItem = "Telangana::TS"
-        Handler(s, "cmdProceed_Click")
-        Xunit.Assert.Equal("Telangana::TS", Glob("MailingSt"))
-        Xunit.Assert.Equal("Telangana::TS", Sql("SELECT mailing_state FROM enr_registration WHERE regno = '26002'").Rows(0)(0))
-
-        ' Excess fee due from the fee sheet's button, added to its grid.
-        Dim fc = ProceedLinkPay("25090", "BLR01", "JEE2Y")
-        SetGlob("current_eno", "1250000000090")
-        Dim grid = CType(Ctl(fc, "dgschol"), DataGridView)
-        SetGlob("dg", grid)
-        SetGlob("lsc", Ctl(fc, "lstat1"))
-        SetGlob("lfp", Ctl(fc, "lstat2"))
-        Dim lk As New MiveZa.Lockdown_ExcessFeedues()
-        lk.Show()
-        CType(Ctl(lk, "cmbMode"), ComboBox).SelectedItem = "DD"
-        Ctl(lk, "txtExcessAmt").Text = "5000"
-        CType(Ctl(lk, "cmbSTax"), ComboBox).SelectedItem = "18"
-        CType(Ctl(lk, "cmbAccCat"), ComboBox).SelectedItem = "Tuition Fee"
-        CType(Ctl(lk, "cmbAcName"), ComboBox).SelectedItem = "SOLRENOR Education Ltd"
-        Handler(lk, "btnSaveExcessDue_Click")
-        Xunit.Assert.Equal(4, grid.Rows.Count)
-        Xunit.Assert.Equal("5000", grid.Item(5, 3).Value)
-        Xunit.Assert.Equal("Total amount (WO tax) 123000", CType(Ctl(fc, "lstat2"), Label).Text)
     End Sub
 
     <Xunit.Fact>

@@ -111,7 +111,7 @@ INSERT INTO enr_payment (eno, regno, insid, receiptid, mode, insno, insdate, ban
 INSERT INTO enr_transfer (eno, fromcentre, tocentre, fromprog, toprog, transdate) VALUES ('1250000000090', 'HYD02', 'BLR01', 'JEE2Y', 'JEE2Y', '2025-07-15');
 INSERT INTO enr_neft (regno, eno, acno, favour, amount, insid, utr, paidon, used) VALUES ('25090', '1250000000090', 'SOLR25090', 'SOLRENOR Education Ltd', 41300, 'I0003', 'UTR77001', '2025-09-01', 1);
 INSERT INTO enr_batch VALUES ('1250000000090', 'JEE-B1-Morning', '2025-06-10', '08:00-12:00');
--- the student-photo store that the enrolment report and the fee sheet read; only the placeholder
--- row 'dummy' (a blank image) that they fall back to when a student has no photo
+-- the student-photo store that the enrolment report and the fee sheet read, with the placeholder
+-- row 'dummy' (a blank image) that they fall back to when a student has no photo (photos: 004_enrolment2.sql)
 CREATE TABLE userpersonaldetails (username TEXT, photo BLOB);
 INSERT INTO userpersonaldetails VALUES ('dummy', X'FFD8FFE000104A46494600010100000100010000FFDB004300100B0C0E0C0A100E0D0E1211101318281A181616183123251D283A333D3C3933383740485C4E404457453738506D51575F626768673E4D71797064785C656763FFC0000B080032002801011100FFC4001500010100000000000000000000000000000007FFC40014100100000000000000000000000000000000FFDA0008010100003F00A0000000000000000003FFD9');
