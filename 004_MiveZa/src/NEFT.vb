@@ -1,4 +1,50 @@
-' A screen that the program opens and the first commit lacks, with only the members its callers use.
+' Screen NEFT, which feecalc5 docks for a row of Mode of Inst. NEFT or Online: the NEFT payments
+' (online payments when current_screen is "Online") received for current_regno. OK hands the chosen
+' one to row rowval through feecalc5's returnneft (returnOnline); with none chosen the row turns to PDC.
 Public Class NEFT
     Inherits System.Windows.Forms.Form
+    Friend WithEvents dgpay As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False}
+    Friend WithEvents OK_Button As New Button With {.Text = "OK", .Dock = DockStyle.Top}
+    Private f5 As feecalc5
+
+    Private Sub NEFT_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        f5 = CType(dg.FindForm(), feecalc5)
+        Controls.Add(dgpay)
+        Controls.Add(OK_Button)
+        If current_screen = "Online" Then
+            Dim prm() As Object = {New SqlClient.SqlParameter("@regno", current_regno)}
+            dgpay.DataSource = enrcheck("sp_getonlinepayments", prm)
+        Else
+            dgpay.DataSource = f5.NEFT_findpayment(current_regno, feecalc5.neft_type)
+        End If
+    End Sub
+
+    ' Columns of either list: 0 serial, 1 amount, 2 date paid.
+    Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles OK_Button.Click
+        Dim r As DataGridViewRow = dgpay.CurrentRow
+        Dim found As Integer = If(r Is Nothing OrElse InStr(r.Cells(0).Value & "", "Error") > 0, 0, 1)
+        If current_screen = "Online" Then
+            Online_payment_found = found
+            If found = 1 Then
+                feecalc5.Online_slno = r.Cells(0).Value
+                feecalc5.Online_Amt = r.Cells(1).Value
+                feecalc5.Online_date = r.Cells(2).Value
+            End If
+        Else
+            neft_payment_found = found
+            If found = 1 Then
+                feecalc5.neft_slno = r.Cells(0).Value
+                feecalc5.neft_amt = r.Cells(1).Value
+                feecalc5.neft_date = r.Cells(2).Value
+            End If
+        End If
+        Close()
+        If current_screen = "Online" Then
+            ' Back to the mode feecalc5 was opened in, so that a later NEFT row is not taken for Online.
+            current_screen = f5.screenMode
+            f5.returnOnline()
+        Else
+            f5.returnneft()
+        End If
+    End Sub
 End Class

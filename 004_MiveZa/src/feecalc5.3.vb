@@ -49,7 +49,7 @@ Partial Public Class feecalc5
     ''' On any failure the returned table has a single "desc" column whose one row starts with
     ''' "Error ". Callers must check for that shape, because no exception reaches them.
     ''' </summary>
-    Private Function NEFT_findpayment(regno As String, fav1 As String) As DataTable
+    Friend Function NEFT_findpayment(regno As String, fav1 As String) As DataTable
         Dim dt As DataTable = New DataTable()
         Dim cmd As SqlCommand
         cmd = New SqlCommand("NEFT_find_type")

@@ -19,6 +19,7 @@ Partial Class feecalcOnline
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.dgschol = New System.Windows.Forms.DataGridView()
+        Me.OK_Button = New System.Windows.Forms.Button()
         CType(Me.dgschol, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -26,10 +27,22 @@ Partial Class feecalcOnline
         '
         Me.dgschol.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgschol.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.dgschol.Location = New System.Drawing.Point(12, 12)
+        Me.dgschol.Location = New System.Drawing.Point(12, 41)
         Me.dgschol.Name = "dgschol"
-        Me.dgschol.Size = New System.Drawing.Size(760, 388)
+        Me.dgschol.Size = New System.Drawing.Size(760, 397)
         Me.dgschol.TabIndex = 0
+        Me.dgschol.ReadOnly = True
+        Me.dgschol.AllowUserToAddRows = False
+        Me.dgschol.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'OK_Button
+        '
+        Me.OK_Button.Location = New System.Drawing.Point(12, 12)
+        Me.OK_Button.Name = "OK_Button"
+        Me.OK_Button.Size = New System.Drawing.Size(75, 23)
+        Me.OK_Button.TabIndex = 1
+        Me.OK_Button.Text = "OK"
+        Me.OK_Button.UseVisualStyleBackColor = True
         '
         'feecalcOnline
         '
@@ -37,6 +50,7 @@ Partial Class feecalcOnline
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(784, 450)
         Me.Controls.Add(Me.dgschol)
+        Me.Controls.Add(Me.OK_Button)
         Me.Name = "feecalcOnline"
         Me.Text = "feecalcOnline"
         CType(Me.dgschol, System.ComponentModel.ISupportInitialize).EndInit()
@@ -46,4 +60,5 @@ Partial Class feecalcOnline
     End Sub
 
     Friend WithEvents dgschol As System.Windows.Forms.DataGridView
+    Friend WithEvents OK_Button As System.Windows.Forms.Button
 End Class

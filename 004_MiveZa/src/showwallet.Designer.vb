@@ -153,7 +153,7 @@ Partial Class showwallet
         '
         Me.OK_Button.UseVisualStyleBackColor = True
         Me.OK_Button.Text = "OK"
-        Me.OK_Button.Location = New System.Drawing.Point(12, 428)
+        Me.OK_Button.Location = New System.Drawing.Point(310, 12)
         Me.OK_Button.Name = "OK_Button"
         Me.OK_Button.Size = New System.Drawing.Size(75, 23)
         Me.OK_Button.TabIndex = 16

@@ -28,6 +28,8 @@ CREATE TABLE enr_bank (bank TEXT);
 CREATE TABLE enr_unrestricted (regno TEXT, insno INT);
 CREATE TABLE enr_pgorder (orderid TEXT PRIMARY KEY, gateway TEXT, amount MONEY, paidon TEXT, txnno TEXT, regno TEXT, used INT DEFAULT 0);
 CREATE TABLE enr_pglink (id INTEGER PRIMARY KEY AUTOINCREMENT, regno TEXT, paymenttype TEXT, company TEXT, amount MONEY, status TEXT);
+-- online payments received for a registration (feecalc5's Online mode, feecalcOnline)
+CREATE TABLE enr_online (id INTEGER PRIMARY KEY, regno TEXT, amount MONEY, paidon TEXT, txnno TEXT);
 CREATE TABLE enr_wallet (wcode INTEGER PRIMARY KEY, regno TEXT, who TEXT, mode TEXT, insno TEXT, insdate TEXT, bank TEXT,
   amount MONEY, balance MONEY, validtill TEXT, canbeused TEXT, category TEXT, centre TEXT, refno TEXT, splfee TEXT);
 CREATE TABLE enr_wallet_txn (id INTEGER PRIMARY KEY AUTOINCREMENT, wcode INT, amount MONEY, trantype TEXT, who TEXT, rno TEXT, tdate TEXT, favour TEXT, duedate TEXT);
@@ -95,7 +97,10 @@ INSERT INTO enr_pgorder (orderid, gateway, amount, paidon, txnno, regno, used) V
   ('ORD5002', 'PayU', 41300, '2026-12-05', 'TXN5002', '26002', 1);
 INSERT INTO enr_wallet VALUES (7001, '26001', 'Ravi Rao', 'DD', '445566', '2026-11-30', 'HDFC Bank', 50000, 50000, '2027-03-31', 'Yes', 'Tuition', 'BLR01', 'WREF7001', 'No');
 INSERT INTO enr_unrestricted VALUES ('26002', 7);
-INSERT INTO enr_neft (regno, acno, favour, amount, utr, paidon) VALUES ('26002', 'SOLR26002', 'SOLRENOR Education Ltd', 35300, 'UTR88001', '2026-12-04');
+INSERT INTO enr_neft (regno, acno, favour, amount, utr, paidon) VALUES ('26002', 'SOLR26002', 'SOLRENOR Education Ltd', 35300, 'UTR88001', '2026-12-04'),
+  ('26002', 'SOLR26002', 'SOLRENOR Education Ltd', 41300, 'UTR88002', '2026-12-08');
+INSERT INTO enr_online VALUES (5101, '26002', 7080, '2026-12-06', 'ICW551001'), (5102, '26001', 12000, '2026-12-06', 'ICW551002'),
+  (5103, '26002', 12000, '2026-12-09', 'ICW551003');
 -- an enrolled student for Eform2 / Lockdown_ExcessFeedues / MapFgsENo
 INSERT INTO enr_registration (regno, sid, fname, lname, gender, centre, program, feeplan, status, eno, eno_date)
   VALUES ('25090', 'S8090', 'Meera', 'Kulkarni', 'F', 'BLR01', 'JEE2Y', 'Quarterly EMI', 'Enrolled', '1250000000090', '2025-06-01 11:00:00');
