@@ -671,6 +671,8 @@ Partial Public Class feecalc5
 
         maintab.AddCell(cell)
         doc.Add(maintab)
+        fpath = IO.Path.GetTempPath()
+        addfooter(writer, Str(2))
 
         ' Close finishes the PDF. It must come before the viewer starts, or the file opened would
         ' be incomplete.
