@@ -339,7 +339,7 @@ Partial Public Class Home
                     ' The path is built from the folder of this executable. The module must
                     ' therefore sit in the hallticketModule subfolder beside it, or the "can not
                     ' find" message is shown.
-                    If File.Exists(Application.StartupPath + "\hallticketModule\SovHallTicketNew.exe") Then
+                    If File.Exists(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe")) Then
                         Dim ed = 6
                         If ed = 6 Then
                             ' Process.Start returns at once. Home does not wait for the module or

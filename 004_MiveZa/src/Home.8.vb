@@ -8,6 +8,8 @@ Partial Public Class Home
         Catch ex As Exception
 
         End Try
+        ' On a second click the default instance passed was just disposed: My.Forms gives a new one.
+        If frm.IsDisposed Then frm = CallByName(My.Forms, frm.GetType().Name, CallType.Get)
         frm.TopLevel = False
         Panel7.Controls.Clear()
         Panel7.Controls.Add(frm)
@@ -320,7 +322,7 @@ Partial Public Class Home
     End Sub
     ' A company's logo from an image file named after its code (FL.png): global1.InsertImage.
     Private Sub LogoUploadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LogoUploadToolStripMenuItem.Click
-        Dim f As New OpenFileDialog With {.Title = "Logo of the company the file is named after (e.g. FL.png)", .Filter = "Images|*.png;*.jpg;*.jpeg;*.bmp;*.gif"}
+        Dim f As New OpenFileDialog With {.Title = "Logo of the company the file is named after (e.g. FL.png)", .Filter = "Images|*.png;*.jpg;*.bmp;*.gif"}
         If f.ShowDialog() <> DialogResult.OK Then Exit Sub
         If InsertImage(f.FileName, "sp_LogoUpload") Then MsgBox("Logo uploaded")
     End Sub

@@ -156,9 +156,9 @@ Public Class ImportAndSendEMail
         ' MachineType is set only by an import, so before the first import the xlsx template is
         ' opened.
         If MachineType = "32" Then
-            System.Diagnostics.Process.Start("http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate32.xls")
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", "http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate32.xls") Else System.Diagnostics.Process.Start("http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate32.xls")
         Else
-            System.Diagnostics.Process.Start("http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate.xlsx")
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", "http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate.xlsx") Else System.Diagnostics.Process.Start("http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate.xlsx")
         End If
 
     End Sub
@@ -183,6 +183,7 @@ Public Class ImportAndSendEMail
             btnProceed.Enabled = True
             btnSendWhatsApp.Enabled = False
             btnSendWhatsApp.Visible = True
+            If Environment.OSVersion.Platform = PlatformID.Unix Then MsgBox("Importing an Excel sheet needs the Windows ACE OLE DB provider (Microsoft.ACE.OLEDB.12.0).") : Exit Sub
             Dim dt As New DataTable
             ' This value also decides which template LinkLabel2 downloads.
             If Environment.Is64BitOperatingSystem Then

@@ -247,9 +247,9 @@ Public Class ImportAndSendWhatsApp
         ' MachineType is set only by Import, so before the first import it is Nothing, which is
         ' not "32", and the .xlsx template is offered.
         If MachineType = "32" Then
-            Process.Start("http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate32.xls")
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", "http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate32.xls") Else Process.Start("http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate32.xls")
         Else
-            Process.Start("http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate.xlsx")
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", "http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate.xlsx") Else Process.Start("http://www.templates.example/Sov_TEMPLATES/WhatsAppTemplate.xlsx")
         End If
     End Sub
 
@@ -273,6 +273,7 @@ Public Class ImportAndSendWhatsApp
             btnProceed.Enabled = True
             btnSendWhatsApp.Enabled = False
             btnSendWhatsApp.Visible = True
+            If Environment.OSVersion.Platform = PlatformID.Unix Then MsgBox("Importing an Excel sheet needs the Windows ACE OLE DB provider (Microsoft.ACE.OLEDB.12.0).") : Exit Sub
             Dim dtw As New DataTable
             Dim sheetname As String
 

@@ -365,7 +365,7 @@ Partial Public Class RegNrlT
                                 If hallticketWithSignDLL.Class1.reldate = global1.htreldate Then
                                     Try
 
-                                        If System.IO.File.Exists(Application.StartupPath & "\hallticketModule\SovHallTicketNew.exe") Then
+                                        If System.IO.File.Exists(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe")) Then
                                             Dim count As Integer = 6
                                             If count = 6 Then
                                                 ' The module is started without arguments. This form

@@ -213,6 +213,7 @@ Partial Public Class testschedule
         End If
     End Sub
     Private Sub Button5_Click(sender As System.Object, e As System.EventArgs)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then MsgBox("Importing an Excel sheet needs the Windows ACE OLE DB provider (Microsoft.ACE.OLEDB.12.0).") : Exit Sub
         Dim file As String = ""
         Dim conn As New OleDbConnection
         Dim connExcel As New OleDbConnection
