@@ -30,6 +30,7 @@ Public Class GenerateBarcode
         Dim nDoc As New Document(PageSize.A4, 5.0F, 5.0F, 25.0F, 5.0F)
 
         Dim pdfWrite As Object
+        Dim pdfFile As IO.FileStream
 
         ' A failed delete is ignored. If the file is open, the FileStream below then fails, and
         ' the user gets the message and no PDF.
@@ -42,7 +43,7 @@ Public Class GenerateBarcode
         End Try
 
         Try
-            Dim pdfFile As New IO.FileStream(FName, FileMode.Create, FileAccess.Write)
+            pdfFile = New IO.FileStream(FName, FileMode.Create, FileAccess.Write)
             pdfWrite = PdfWriter.GetInstance(nDoc, pdfFile)
         Catch ex As Exception
             MsgBox("Error in opening file for writing. Please close pdf file if it is already open.")
@@ -111,6 +112,7 @@ Public Class GenerateBarcode
         Next
 
         nDoc.Close()
+        pdfFile.Close()
 
         ' Each run opens its own PDF in the program Windows has set for that file type.
         Dim p_myProcess As New Process
@@ -209,6 +211,7 @@ Public Class GenerateBarcode
 
         Dim y As Integer = 0
         Dim pdfWrite As Object
+        Dim pdfFile As IO.FileStream
 
         Try
             If (System.IO.File.Exists(FName)) Then
@@ -220,7 +223,7 @@ Public Class GenerateBarcode
 
         Try
 
-            Dim pdfFile As New IO.FileStream(FName, FileMode.Create, FileAccess.Write)
+            pdfFile = New IO.FileStream(FName, FileMode.Create, FileAccess.Write)
             pdfWrite = PdfWriter.GetInstance(nDoc, pdfFile)
         Catch ex As Exception
             MsgBox("Error in opening file for writing. Please close pdf file if it is already open.")
@@ -270,6 +273,7 @@ Public Class GenerateBarcode
         Next
 
         nDoc.Close()
+        pdfFile.Close()
 
         Dim p_myProcess As New Process
         p_myProcess.StartInfo.FileName = FName

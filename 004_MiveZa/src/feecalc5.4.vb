@@ -675,6 +675,7 @@ Partial Public Class feecalc5
         ' Close finishes the PDF. It must come before the viewer starts, or the file opened would
         ' be incomplete.
         doc.Close()
+        file.Close()
         ' Starting the PDF path as a process opens it in whichever viewer the system associates
         ' with .pdf.
         Dim p As New Process

@@ -333,10 +333,12 @@ Partial Module global1
         ' A4 page with margins in points: left 5, right 5, top 25, bottom 5.
         Dim pdfDoc As New Document(PageSize.A4, 5.0F, 5.0F, 25.0F, 5.0F)
         Dim writer As Object
+        Dim fs As FileStream
         Try
             ' FileMode.Create fails while a viewer holds StrAck.pdf open, which is the case the
             ' message below describes.
-            writer = PdfWriter.GetInstance(pdfDoc, New FileStream(filepath, FileMode.Create, FileAccess.Write))
+            fs = New FileStream(filepath, FileMode.Create, FileAccess.Write)
+            writer = PdfWriter.GetInstance(pdfDoc, fs)
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -393,6 +395,7 @@ Partial Module global1
         Catch ex As Exception
 
         End Try
+        fs.Close()
         ' With the default shell execute, starting a .pdf path opens it in the associated viewer.
         Dim prc As New Process()
         prc.StartInfo.FileName = filepath

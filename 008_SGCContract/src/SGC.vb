@@ -49,10 +49,11 @@ Public Class SGC
         ' A4 with 20-point left and right margins and 30-point top and bottom margins.
         Dim doc As Document = New Document(PageSize.A4, 20, 20, 30, 30)
         Dim writer As Object
+        Dim objFilestream As FileStream
         Try
             ' FileMode.Create truncates an existing file. If the file is locked, this throws
             ' and the catch below ends the run.
-            Dim objFilestream As FileStream = New FileStream(outputFilePath, FileMode.Create, FileAccess.Write)
+            objFilestream = New FileStream(outputFilePath, FileMode.Create, FileAccess.Write)
             ' Binds the writer to doc, so content added after doc is opened goes into
             ' objFilestream.
             writer = PdfWriter.GetInstance(doc, objFilestream)
@@ -823,6 +824,7 @@ Public Class SGC
         ' Close completes the PDF before it is opened below. Starting the viewer earlier would
         ' show an incomplete file.
         doc.Close()
+        objFilestream.Close()
         ' Starts the file by its path, so the program associated with .pdf opens it. On Linux through
         ' xdg-open: Mono 6.8's shell-execute of a non-executable file stops with "Access denied".
         Dim oProcess As New Process()
