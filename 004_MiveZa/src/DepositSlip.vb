@@ -638,11 +638,11 @@ Public Class DepositSlip
                             spars2(1).Direction = ParameterDirection.Input
                             spars2(1).Value = depodate
 
-                            spars2(2) = New SqlParameter("@slip", SqlDbType.VarChar, 10)
+                            spars2(2) = New SqlParameter("@slip", SqlDbType.VarChar, 20)
                             spars2(2).Direction = ParameterDirection.Input
                             spars2(2).Value = t_slipno.Text
 
-                        spars2(3) = New SqlParameter("@BankAccount", SqlDbType.VarChar, 10)
+                        spars2(3) = New SqlParameter("@BankAccount", SqlDbType.VarChar, 50)
                         spars2(3).Direction = ParameterDirection.Input
                         spars2(3).Value = cmbBackAccount.Text.ToString
 

@@ -8,6 +8,8 @@ Partial Public Class RegNrlT
     Inherits System.Windows.Forms.Form
 
     Private Sub btnRNo_Click(sender As Object, e As EventArgs) Handles btnRNo.Click
+        Dim inputs As String = checkinputs()
+        If inputs <> "" Then MsgBox(inputs) : Exit Sub
         If (optDD.Checked = True And (txtInsNo.Text = "" Or txtInsDate.Text = "ddMMyyyy" Or cmbBank.Text = "")) Then
             MsgBox("Check Instrument number / Date / Bank")
             Exit Sub

@@ -238,7 +238,7 @@ Partial Public Class RegNrlT
             ' HTRELDATE.
             If hallticketWithSignDLL.Class1.reldate = HTRELDATE Then
                 Try
-                    If System.IO.File.Exists(Application.StartupPath & "\hallticketModule\SovHallTicketNew.exe") Then
+                    If System.IO.File.Exists(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe")) Then
                         Dim app As Integer
                         app = 6
                         If app = 6 Then
@@ -362,14 +362,14 @@ Partial Public Class RegNrlT
                 End If
             End If
 
-            If txtFMN.Text <> "" And txtFMN.Text <> "Mobile" Then
-                If Not IsNumeric(Trim(txtFMN.Text)) Or Not Trim(txtFMN.Text).Length = 10 Then
+            If txtFMob.Text <> "" And txtFMob.Text <> "Mobile" Then
+                If Not IsNumeric(Trim(txtFMob.Text)) Or Not Trim(txtFMob.Text).Length = 10 Then
                     createreg = "Error invalid Father Mobile"
                     GoTo 101
                 End If
             End If
-            If txtMMN.Text <> "" And txtMMN.Text <> "Mobile" Then
-                If Not IsNumeric(Trim(txtMMN.Text)) Or Not Trim(txtMMN.Text).Length = 10 Then
+            If txtMMob.Text <> "" And txtMMob.Text <> "Mobile" Then
+                If Not IsNumeric(Trim(txtMMob.Text)) Or Not Trim(txtMMob.Text).Length = 10 Then
                     ' No GoTo needed here, because this is the last check and falls through to the
                     ' return.
                     createreg = "Error invalid Mother Mobile"

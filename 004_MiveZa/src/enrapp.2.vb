@@ -553,7 +553,7 @@ Partial Public Class enrapp
                         ' The token is fetched once, and only when rows exist. An empty token
                         ' skips registration for every row without any message.
                         If Not String.IsNullOrEmpty(AuthToken) Then
-                            RegisterIntoMyPAY(AuthToken, RegNo, EduSearch_RegNo, EduSearch_HTNo, emp_title, emp_fname, emp_mname, emp_lname, emp_gender, emp_maritalstatus, emp_email, emp_mobile, emp_alternatemob, "Sov.Enrollments Approval Screen", eno_date, attempt_no, emp_passportdetails, emp_Emergname, emp_Emergconname, emp_Emergconmobno, emp_nationality, ins_source, SGC_No, father_name, mother_name, emp_SGCDetails, course_opted, specialisation)
+                            RegisterIntoMyPAY(AuthToken, enrollmentNo:=RegNo, firstName:=emp_fname, lastName:=emp_lname, registrationDate:=eno_date, mobile:=emp_mobile, email:=emp_email, countryCode:="", parentName:=emp_Emergconname, parentMobile:=emp_Emergconmobno, parentCountryCode:="", programName:=specialisation, programCode:=course_opted, InsertedVia:="Sov.Enrollments Approval Screen", DOB:="", motherName:=mother_name, motherCountryCode:="", motherMobile:="", motherEmail:="", motherQualification:="", motherProfession:="", fatherName:=father_name, fatherCountryCode:="", fatherMobile:="", fatherEmail:="", fatherQualification:="", fatherProfession:="", isDirectAdmission:="")
 
                         End If
                     End While

@@ -85,7 +85,7 @@ INSERT INTO sr_schedule (ProgramCode, TestCentre, TestDate, Classes, Fee, AY, St
 INSERT INTO sr_paytm VALUES ('PTM880011', 'ORD880011', '9876543210', '500.00', date('now'), NULL);
 
 -- One registered student (SID 2100001, RegNo for the RNo/Re-Print/Gender/On-spot jobs), and an
--- enrolled one (ENo 2021DL0100001) for the ENo mode.
+-- enrolled one (ENo 2021DL0100001; 2021010100001, the 13 digits the ENo mode takes).
 INSERT INTO sr_student (SID, FirstName, LastName, CandidateMobileNo1, CandidateEmailID1, FatherFirstName, FatherMobileNo1,
   MotherFirstName, MotherMobileNo1, DateOfBirth, Sex, CRaddress1, CRaddress2, CRcity, CRstate, CRcountry, CRpin, SchoolId,
   Aadhar, PreferredMobileNo, PreferredEMailID, MobileNoPreferedFor, EMailIDPreferedFor, CasteCategory) VALUES
@@ -106,6 +106,7 @@ INSERT INTO sr_registration (RegID, SID, sflag, TestDate, ProgramCode, StudyCent
   (500004, 2100001, 'N', date('now'), '3001', '12', '123', '9', 'DL01', 500,
    '3001061230107250001', 'INVDL01500004', '8', '12001-RAVI', 'General', date('now'), date('now'));
 INSERT INTO sr_enrolment VALUES ('2021DL0100001', '3001011230107250001', 2100001, 'ARJUN MEHTA', '9', date('now', '-1 days'), 'DL01', '3001'),
+  ('2021010100001', '3001061230107250001', 2100001, 'ARJUN MEHTA', '9', date('now', '-1 days'), 'DL01', '3001'),
   ('2021MU0100002', NULL, 2100002, 'NEHA KAPOOR', '10', date('now', '-1 days'), 'MU01', '2001');
 -- Two payment links of centre DL01: 500002 paid on the portal, 500003 not paid yet (Resend SMS).
 INSERT INTO sr_paymentlink VALUES
