@@ -73,13 +73,16 @@ Public Class HomeMenuTests
         Return IO.Directory.GetFiles(IO.Path.GetTempPath(), pattern).Where(Function(f) IO.File.GetLastWriteTime(f) >= since AndAlso New IO.FileInfo(f).Length > 0).ToArray()
     End Function
 
+    ' Printed twice in one run: the second print rewrites the file the first one wrote.
     <Xunit.Fact>
-    Public Sub PrintFeecalcSheetWritesItsPdf()
+    Public Sub PrintFeecalcSheetWritesItsPdfEachTime()
         Dim home = SignIn("13983", "sunita123")
         Try
-            Dim start = Now.AddSeconds(-1)
-            Xunit.Assert.Equal("", Click(home, "PrintFeecalcSheetToolStripMenuItem", "26010"))
-            Xunit.Assert.NotEmpty(Written("FeecalcSheet_26010.pdf", start))
+            For i = 1 To 2
+                Dim start = Now.AddSeconds(-1)
+                Xunit.Assert.Equal("", Click(home, "PrintFeecalcSheetToolStripMenuItem", "26010"))
+                Xunit.Assert.NotEmpty(Written("FeecalcSheet_26010.pdf", start))
+            Next
         Finally
             home.Close()
         End Try
@@ -89,9 +92,11 @@ Public Class HomeMenuTests
     Public Sub TaxDifferenceDemandPrintsTheAcknowledgementOfTheInstruments()
         Dim home = SignIn("13983", "sunita123")
         Try
-            Dim start = Now.AddSeconds(-1)
-            Xunit.Assert.Equal("", Click(home, "STDifferenceDemandToolStripMenuItem", "1250000000091", "I0012"))
-            Xunit.Assert.NotEmpty(Written("StrAck.pdf", start))
+            For i = 1 To 2
+                Dim start = Now.AddSeconds(-1)
+                Xunit.Assert.Equal("", Click(home, "STDifferenceDemandToolStripMenuItem", "1250000000091", "I0012"))
+                Xunit.Assert.NotEmpty(Written("StrAck.pdf", start))
+            Next
             Xunit.Assert.Contains("Invalid Enrollment Number", Click(home, "STDifferenceDemandToolStripMenuItem", "125"))
         Finally
             home.Close()
@@ -106,6 +111,23 @@ Public Class HomeMenuTests
             Xunit.Assert.Equal("", Click(home, "SelectedNotJoinedToolStripMenuItem", "2026-12-01"))
             Xunit.Assert.NotEmpty(Written("SelectedNotJoined*.xlsx", start))
             Xunit.Assert.Contains("No data is available", Click(home, "SelectedNotJoinedToolStripMenuItem", "2020-01-01"))
+        Finally
+            home.Close()
+        End Try
+    End Sub
+
+    ' A second click on an item hosts a new default instance of its screen in place of the disposed one.
+    <Xunit.Fact>
+    Public Sub ASecondClickOnAnItemShowsItsScreenAgain()
+        Dim home = SignIn("13983", "sunita123")
+        Try
+            For i = 1 To 2
+                Xunit.Assert.Equal("", Click(home, "CreateCouponsToolStripMenuItem"))
+                Xunit.Assert.Equal("GenerateBarcode", Shown(home))
+            Next
+            Dim p7 = CType(home.GetType().GetProperty("Panel7", Flags).GetValue(home), System.Windows.Forms.Panel)
+            Xunit.Assert.Same(MyForm("GenerateBarcode"), p7.Controls(0))
+            Xunit.Assert.True(p7.Controls(0).Visible)
         Finally
             home.Close()
         End Try

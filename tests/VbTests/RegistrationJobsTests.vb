@@ -98,6 +98,29 @@ Public Class RegistrationJobsTests
         f.Close()
     End Sub
 
+    ' A DD whose instrument date is no date is refused by checkinputs before the registration number.
+    <Xunit.Fact>
+    Public Sub GenerateRegNoRefusesADDWithAnInvalidInstrumentDate()
+        Dim f = FreshProfile(Today.AddYears(-14), NewAadhaar())
+        Handler(f, "btnSID_Click")
+        Ctl(f, "txtSC").Text = "12"
+        Ctl(f, "txtCls").Text = "10"
+        Ctl(f, "txtPrg").Text = "2001"
+        Ctl(f, "txtTC").Text = "5001"
+        Ctl(f, "txtTD").Text = Today.AddDays(12).ToString("ddMMyyyy")
+        Handler(f, "txtTD_LostFocus")
+        Handler(f, "btnRID_Click")
+        Ctl(f, "optDD").Checked = True
+        Ctl(f, "txtInsNo").Text = "445566"
+        Ctl(f, "txtInsDate").Text = "31022026"
+        CType(Ctl(f, "cmbBank"), ComboBox).SelectedIndex = 0
+        Box.Shown.Clear()
+        Handler(f, "btnRNo_Click")
+        Xunit.Assert.Equal({"Error in instrument date"}, Box.Shown.ToArray())
+        Xunit.Assert.Equal("", Ctl(f, "txtRegNo").Text)
+        f.Close()
+    End Sub
+
     <Xunit.Fact>
     Public Sub GenerateSidRefusesAnUnderAgeBirthDateAndABadAadhaar()
         Dim f = FreshProfile(Today.AddYears(-9).AddDays(1), NewAadhaar())
