@@ -68,13 +68,14 @@ INSERT INTO enr_feeplan VALUES
  ('Base Plan Payout', 'Megacosm', 1, 'Books Megacosm', 'Books', 'Megacosm Books', 'PDC', 30, 12000, 0),
  ('LumpSum', 'Edfora', 1, 'Edfora Online', 'Digital', 'Edfora Pvt Ltd', 'PDC', 0, 6000, 1080),
  ('Base Plan Payout', 'Edfora', 1, 'Edfora Online', 'Digital', 'Edfora Pvt Ltd', 'PDC', 60, 6000, 1080);
--- registrations: R26001 (girl, Bangalore) and R26002 (boy, Hyderabad) for LinkPay and the fee forms;
+-- registrations: R26001 (girl, Bangalore) and R26002 (boy, Hyderabad, link payment received, so that
+-- once saved it goes through Approval) for LinkPay and the fee forms;
 -- 26010..26016 (centres DL01/DL02 of the seeded approver 12001) wait in the approval list with each
 -- status enrapp acts on.
 INSERT INTO enr_registration (regno, sid, title, fname, mname, lname, gender, email, mobile, altmobile, dob, father, mother,
   centre, program, feeplan, batch, status, feecalc_by, feecalc_on, profile_ok, tab_paid, link_paid, mailing_state) VALUES
  ('26001', 'S9001', 'Ms', 'Asha', '', 'Rao', 'F', 'asha.rao@example.com', '9876500001', '9876500011', '2009-05-14', 'Ravi Rao', 'Uma Rao', 'BLR01', 'JEE2Y', 'LumpSum', 'B1', 'Fee calculation pending', NULL, NULL, 1, 1, 0, NULL),
- ('26002', 'S9002', 'Mr', 'Kiran', '', 'Das', 'M', 'kiran.das@example.com', '9876500002', '', '2009-11-02', 'Mohan Das', 'Lata Das', 'HYD02', 'JEE2Y', 'Quarterly EMI', 'B2', 'Fee calculation pending', NULL, NULL, 1, 1, 0, NULL),
+ ('26002', 'S9002', 'Mr', 'Kiran', '', 'Das', 'M', 'kiran.das@example.com', '9876500002', '', '2009-11-02', 'Mohan Das', 'Lata Das', 'HYD02', 'JEE2Y', 'Quarterly EMI', 'B2', 'Fee calculation pending', NULL, NULL, 1, 1, 1, NULL),
  ('26010', 'S9010', 'Ms', 'Neha', '', 'Iyer', 'F', 'neha.iyer@example.com', '9876500010', '', '2008-01-20', 'Suresh Iyer', 'Meena Iyer', 'DL01', 'NEET1Y', 'LumpSum', 'B1', 'Waiting for L1 Approval', '20001', '2026-12-01 10:00:00', 1, 1, 1, 'Karnataka::KA'),
  ('26011', 'S9011', 'Mr', 'Arjun', '', 'Nair', 'M', 'arjun.nair@example.com', '9876500011', '', '2008-03-03', 'Vijay Nair', 'Sita Nair', 'DL01', 'JEE2Y', 'LumpSum', 'B1', 'Waiting for L1 Finalise', '20001', '2026-12-01 10:00:00', 1, 1, 1, 'Karnataka::KA'),
  ('26012', 'S9012', 'Mr', 'Rahul', '', 'Sen', 'M', 'rahul.sen@example.com', '9876500012', '', '2008-07-07', 'Amit Sen', 'Rita Sen', 'DL02', 'JEE2Y', 'LumpSum', 'B2', 'Waiting for L1 Approval', '20001', '2026-12-01 10:00:00', 1, 1, 1, NULL),

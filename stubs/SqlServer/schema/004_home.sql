@@ -17,7 +17,7 @@ CREATE TABLE staff_finaccess (
 );
 
 INSERT INTO staff_users VALUES
-  ('14044', 'ADMIN', 'admin123', 'DL01', '*', '', '', 'OK'),
+  ('14044', 'ADMIN', 'admin123', 'DL01', '*', '', '13983', 'OK'),
   ('12001', 'RAVI', 'ravi123', 'DL01', 'DL01,DL02', 'UPI,ADDR,REF,ENM,SMSD,ENRS,OSTR,FPVC,QRMR', '12002,12003', 'OK'),
   ('12002', 'MEERA', 'meera123', 'MU01', 'MU01', '', '', 'OKK');
 INSERT INTO staff_finaccess VALUES
