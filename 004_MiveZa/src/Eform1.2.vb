@@ -40,6 +40,7 @@ Partial Public Class Eform1
             Dim dtsid As DataTable = enrcheck("sp_getsid", prm)
             If dtsid.Rows.Count > 0 Then st.txtSID.Text = dtsid.Rows(0).Item(0).ToString
             st.ShowDialog()
+            st.Dispose()
             If MailingSt = "" Then Exit Sub
         End If
         btnEnrProceed_CheckList(sender, e)

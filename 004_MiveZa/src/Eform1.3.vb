@@ -7,5 +7,7 @@ Partial Public Class Eform1
         Dim cl As New frmProvsionalEnoCheckList
         cl.txtRegNo.Text = Trim(tr.Text)
         cl.ShowDialog()
+        ' A closed dialog that showed a message box, left to the finalizer, ends the program under Mono.
+        cl.Dispose()
     End Sub
 End Class

@@ -48,6 +48,7 @@ Partial Public Class enrscr1
         lfp = lstat2
         Dim ex As New Lockdown_ExcessFeedues
         ex.ShowDialog()
+        ex.Dispose()
     End Sub
 
     ' feecalc5 in Eform1.SplitContainer1.Panel2, whose size its frame takes, in the mode current_screen names.
