@@ -1,16 +1,11 @@
 ' Screen NEFT, which feecalc5 docks for a row of Mode of Inst. NEFT or Online: the NEFT payments
 ' (online payments when current_screen is "Online") received for current_regno. OK hands the chosen
 ' one to row rowval through feecalc5's returnneft (returnOnline); with none chosen the row turns to PDC.
-Public Class NEFT
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents dgpay As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False}
-    Friend WithEvents OK_Button As New Button With {.Text = "OK", .Dock = DockStyle.Top}
+Partial Public Class NEFT
     Private f5 As feecalc5
 
     Private Sub NEFT_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         f5 = CType(dg.FindForm(), feecalc5)
-        Controls.Add(dgpay)
-        Controls.Add(OK_Button)
         If current_screen = "Online" Then
             Dim prm() As Object = {New SqlClient.SqlParameter("@regno", current_regno)}
             dgpay.DataSource = enrcheck("sp_getonlinepayments", prm)

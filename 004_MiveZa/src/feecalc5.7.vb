@@ -15,19 +15,18 @@ Partial Public Class feecalc5
         Dim key As Object = If(screenMode = "CollectDues", current_eno, current_regno)
         Dim dt As DataTable
         For i = 0 To dgschol1.RowCount - 1
-            Dim cell = Function(c As Integer) dgschol1(c, i).Value & ""
             Dim prm() As Object = {New SqlClient.SqlParameter("@Option", "Instrument"), New SqlClient.SqlParameter("@eno", key),
-                New SqlClient.SqlParameter("@RowNo", CObj(i + 1)), New SqlClient.SqlParameter("@Mode", cell(6)),
-                New SqlClient.SqlParameter("@Amount", Val(cell(5))), New SqlClient.SqlParameter("@InsDate", cell(7)),
-                New SqlClient.SqlParameter("@InsNo", cell(8)), New SqlClient.SqlParameter("@DrawnFrom", cell(9)),
-                New SqlClient.SqlParameter("@Favour", cell(4)), New SqlClient.SqlParameter("@OrderID", cell(17))}
+                New SqlClient.SqlParameter("@RowNo", CObj(i + 1)), New SqlClient.SqlParameter("@Mode", dgschol1(6, i).Value & ""),
+                New SqlClient.SqlParameter("@Amount", Val(dgschol1(5, i).Value & "")), New SqlClient.SqlParameter("@InsDate", dgschol1(7, i).Value & ""),
+                New SqlClient.SqlParameter("@InsNo", dgschol1(8, i).Value & ""), New SqlClient.SqlParameter("@DrawnFrom", dgschol1(9, i).Value & ""),
+                New SqlClient.SqlParameter("@Favour", dgschol1(4, i).Value & ""), New SqlClient.SqlParameter("@OrderID", dgschol1(17, i).Value & "")}
             dt = enrcheck("sp_Sov_Feecalc5_Save", prm)
             If InStr(dt.Rows(0)(0).ToString, "Error") > 0 Then
                 MsgBox(dt.Rows(0)(0).ToString)
                 Exit Sub
             End If
-            If cell(6) = "NEFT" Then
-                dt = NEFT_Update(current_regno, cell(4), Val(cell(5)), dt.Rows(0)(1).ToString)
+            If dgschol1(6, i).Value & "" = "NEFT" Then
+                dt = NEFT_Update(current_regno, dgschol1(4, i).Value & "", Val(dgschol1(5, i).Value & ""), dt.Rows(0)(1).ToString)
                 If InStr(dt.Rows(0)(0).ToString, "Error") > 0 Then
                     MsgBox(dt.Rows(0)(0).ToString)
                     Exit Sub
