@@ -2,12 +2,12 @@
 ' 13983: Enrollment > Approval's L1 approval (approvalscreen) and finalisation, Enrollment > Edit
 ' (enrscr1: Excess fee due, Collect Dues, Edit), Enrollment > New's billing state (escreen1A2) and
 ' Seating Plan's reports (viewrepl). Needs the SQL stand-in (stubs/SqlServer/schema/004_enrolment*.sql)
-' and a display. Modal windows are answered by ModalAnswers below.
+' and a display. Modal windows are answered by Dialogs (MiveZaProgram.vb).
 Imports System.Windows.Forms
 
 Public Class EnrolmentApprovalTests
     Implements IDisposable
-    Private ReadOnly Box As New ModalAnswers()
+    Private ReadOnly Box As New Dialogs() With {.Fill = Sub(f) f.Close()}
     Private ReadOnly HomeForm As MiveZa.Home
 
     Public Sub New()
@@ -151,47 +151,5 @@ Public Class EnrolmentApprovalTests
         Dim shown As String = CType(Ctl(MyForm("viewrepl"), "CrystalReportViewer1"), Object).ReportText
         Xunit.Assert.Equal({"Report: SeatLabels.rpt", "Parameter @testdate = 2026-12-20", "Parameter @testcentre = 123", "Parameter @TestName = FET", "Parameter @Mode = Enrolled"},
                            shown.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(l) Not l.StartsWith("Connection")).ToArray())
-    End Sub
-End Class
-
-' Answers each modal window on the test's thread: a message box with OK, an input box with Input, the
-' program's own dialogs through Fill (after the timer's tick); records each message.
-Friend Class ModalAnswers
-    Implements IDisposable
-    Public ReadOnly Shown As New List(Of String)
-    Public Input As String = ""
-    Public Fill As Action(Of Form) = Sub(f) f.Close()
-    Private ReadOnly Answered As New HashSet(Of Form)
-    Private WithEvents Timer As New Timer With {.Interval = 50}
-
-    Public Sub New()
-        Timer.Start()
-    End Sub
-
-    Private Shared Function All(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(All(x)))
-    End Function
-
-    Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso Not Answered.Contains(x)).ToList()
-            Answered.Add(f)
-            Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            If message IsNot Nothing Then
-                Shown.Add(CStr(message.GetValue(f)))
-                f.DialogResult = DialogResult.OK
-            ElseIf f.GetType().Assembly IsNot GetType(MiveZa.Home).Assembly Then
-                For Each t In All(f).OfType(Of TextBox)()
-                    t.Text = Input
-                Next
-                All(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
-            Else
-                Dim fill = Me.Fill
-                f.BeginInvoke(Sub() fill(f))
-            End If
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Timer.Dispose()
     End Sub
 End Class

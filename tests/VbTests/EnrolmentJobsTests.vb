@@ -1,12 +1,12 @@
 ' Part 004's enrolment and fee jobs through the forms' own handlers, against the SQL Server stand-in
 ' (stubs/SqlServer/schema/004_enrolment.sql and its procs) and the web stand-in (exam portal, CRM).
-' Opens forms: needs a display. Message boxes and other dialogs are answered by EnrolDialogs below.
+' Opens forms: needs a display. Message boxes and other dialogs are answered by Dialogs (MiveZaProgram.vb).
 Imports System.Reflection
 Imports System.Windows.Forms
 
 Public Class EnrolmentJobsTests
     Implements IDisposable
-    Private ReadOnly Box As New EnrolDialogs()
+    Private ReadOnly Box As New Dialogs() With {.Fill = Sub(f) f.Close()}
 
     Private Shared ReadOnly Opened As String = IO.Path.Combine(IO.Path.GetTempPath(), "enrol-tests-opened.txt")
 
@@ -224,29 +224,5 @@ Public Class EnrolmentJobsTests
         Threading.Thread.Sleep(300)
         Xunit.Assert.Contains(dest, IO.File.ReadAllLines(Opened))
         Xunit.Assert.True(New IO.FileInfo(dest).Length > 1000)
-    End Sub
-End Class
-
-' Answers each modal window on the test's thread: a message box with OK (Yes), another dialog by
-' closing it; records the message (or the window's title).
-Friend Class EnrolDialogs
-    Implements IDisposable
-    Public ReadOnly Shown As New List(Of String)
-    Private WithEvents Timer As New Timer With {.Interval = 50}
-
-    Public Sub New()
-        Timer.Start()
-    End Sub
-
-    Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-            Dim message = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Shown.Add(If(message IsNot Nothing, CStr(message.GetValue(f)), f.Text))
-            If message Is Nothing Then f.Close() Else f.DialogResult = DialogResult.OK
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Timer.Dispose()
     End Sub
 End Class

@@ -49,11 +49,13 @@ Friend Module MiveZaProgram
 End Module
 
 ' Answers the message and input boxes a handler shows, from a timer on the test's thread, and records
-' each box's text.
+' each box's text; the program's own dialogs go once each to Fill where a test sets it.
 Friend Class Dialogs
     Implements IDisposable
     Public ReadOnly Shown As New List(Of String)
     Public Input As String = ""
+    Public Fill As Action(Of Form)
+    Private ReadOnly Filled As New HashSet(Of Form)
     Private WithEvents Timer As New Timer With {.Interval = 50}
 
     Public Sub New()
@@ -72,6 +74,11 @@ Friend Class Dialogs
     Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
             Dim message = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If message Is Nothing AndAlso Fill IsNot Nothing AndAlso f.GetType().Assembly Is GetType(MiveZa.Home).Assembly Then
+                Dim answer = Fill
+                If Filled.Add(f) Then f.BeginInvoke(Sub() answer(f))
+                Continue For
+            End If
             Shown.Add(If(message IsNot Nothing, CStr(message.GetValue(f)), f.Text))
             For Each t In All(f).OfType(Of TextBox)()
                 t.Text = Input
