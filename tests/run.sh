@@ -7,9 +7,10 @@ root=$PWD
 export MONO_IOMAP=all
 dotnet build Project.sln -nologo -v q || exit 1
 
-# A display for the tests that open forms or message boxes.
+# A display for the tests that open forms or message boxes; -noreset: a test process that connects just
+# as the previous one has left would otherwise meet the server resetting and fail to open the display.
 if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  Xvfb :97 -noreset -screen 0 1280x1024x24 >/dev/null 2>&1 &
   xvfb=$!
   export DISPLAY=:97
   trap 'kill $xvfb 2>/dev/null' EXIT
