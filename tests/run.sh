@@ -35,7 +35,15 @@ status=0
 # One runner process a test class: forms that one class opens don't outlive it into the next.
 for dir in CsTests VbTests; do
   for class in $(sed -nE 's/^\s*(public|Public) (sealed |NotInheritable )?(class|Class) (\w+Tests)\b.*/\4/p' tests/$dir/*.cs tests/$dir/*.vb 2>/dev/null); do
-    (cd tests/$dir/bin/Debug/net48 && timeout 900 mono "$runner" $dir.dll -noshadow -parallel none -class "$dir.$class" -xml "$out/$class.xml") || status=1
+    # Mono at times hangs when a runner shuts down after its tests (the timer thread aborted on unload):
+    # such a runner is stopped and its class run once more.
+    for try in 1 2; do
+      (cd tests/$dir/bin/Debug/net48 && timeout -k 10 300 mono "$runner" $dir.dll -noshadow -parallel none -class "$dir.$class" -xml "$out/$class.xml")
+      rc=$?
+      if { [ $rc -eq 124 ] || [ $rc -eq 137 ]; } && [ $try -eq 1 ]; then echo "$class: runner hung, run again"; continue; fi
+      [ $rc -eq 0 ] || status=1
+      break
+    done
   done
 done
 bash stubs/SqlServer/stop.sh >/dev/null
