@@ -7,8 +7,7 @@ Partial Public Class NEFT
     Private Sub NEFT_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         f5 = CType(dg.FindForm(), feecalc5)
         If current_screen = "Online" Then
-            Dim prm() As Object = {New SqlClient.SqlParameter("@regno", current_regno)}
-            dgpay.DataSource = enrcheck("sp_getonlinepayments", prm)
+            dgpay.DataSource = feecalc5.Online_findpayment(current_regno)
         Else
             dgpay.DataSource = f5.NEFT_findpayment(current_regno, feecalc5.neft_type)
         End If
@@ -20,11 +19,7 @@ Partial Public Class NEFT
         Dim found As Integer = If(r Is Nothing OrElse InStr(r.Cells(0).Value & "", "Error") > 0, 0, 1)
         If current_screen = "Online" Then
             Online_payment_found = found
-            If found = 1 Then
-                feecalc5.Online_slno = r.Cells(0).Value
-                feecalc5.Online_Amt = r.Cells(1).Value
-                feecalc5.Online_date = r.Cells(2).Value
-            End If
+            If found = 1 Then feecalc5.Online_take(r)
         Else
             neft_payment_found = found
             If found = 1 Then

@@ -9,6 +9,20 @@ Partial Public Class feecalc5
         screenMode = current_screen
     End Sub
 
+    ' The online payments received for a registration: 0 serial, 1 amount, 2 date paid (NEFT in Online
+    ' mode and feecalcOnline list them).
+    Friend Shared Function Online_findpayment(regno As String) As DataTable
+        Dim prm() As Object = {New SqlClient.SqlParameter("@regno", regno)}
+        Return enrcheck("sp_getonlinepayments", prm)
+    End Function
+
+    ' The chosen online payment, as returnOnline reads it.
+    Friend Shared Sub Online_take(r As DataGridViewRow)
+        Online_slno = r.Cells(0).Value
+        Online_Amt = r.Cells(1).Value
+        Online_date = r.Cells(2).Value
+    End Sub
+
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' Only the collection grid that Load builds holds instalments to save.
         If screenMode <> "Createfeecalc5" And screenMode <> "CollectDues" Then Exit Sub
