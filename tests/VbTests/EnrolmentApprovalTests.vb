@@ -11,12 +11,7 @@ Public Class EnrolmentApprovalTests
     Private ReadOnly HomeForm As MiveZa.Home
 
     Public Sub New()
-        ' Files the program opens go to an xdg-open that only records them.
-        Dim bin = IO.Path.Combine(IO.Path.GetTempPath(), "enrol-tests-bin")
-        IO.Directory.CreateDirectory(bin)
-        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "exit 0" & vbLf)
-        Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
-        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(bin) Then Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        RecordOpenedFiles()
         HomeForm = SignIn("13983", "sunita123")
     End Sub
 
@@ -25,14 +20,10 @@ Public Class EnrolmentApprovalTests
         HomeForm.Close()
     End Sub
 
-    Private Shared Function Split(name As String) As SplitContainer
-        Return CType(Ctl(MyForm("Eform1"), name), SplitContainer)
-    End Function
-
     ' Enrollment > Approval, then the Action button of the registration's row.
     Private Sub Action(regno As String)
         Handler(HomeForm, "ManagerToolStripMenuItem_Click")
-        Dim a = Split("SplitContainer1").Panel1.Controls.OfType(Of MiveZa.enrapp)().Last()
+        Dim a = Pane("SplitContainer1", 1).Controls.OfType(Of MiveZa.enrapp)().Last()
         Dim g = CType(Ctl(a, "dgschol1"), DataGridView)
         Dim row = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = regno).Index
         a.GetType().GetMethod("dgschol1_CellContentClick", Flags).Invoke(a, {g, New DataGridViewCellEventArgs(g.Columns("Action").Index, row)})
@@ -47,7 +38,7 @@ Public Class EnrolmentApprovalTests
         Dim photo = IO.Path.Combine(IO.Path.GetTempPath(), "26012.jpg")
         IO.File.Delete(photo)
         Action("26012")
-        Handler(Split("SplitContainer2").Panel2.Controls.OfType(Of MiveZa.approvalscreen)().Single(), "Button1_Click")
+        Handler(Pane("SplitContainer2", 2).Controls.OfType(Of MiveZa.approvalscreen)().Single(), "Button1_Click")
         Xunit.Assert.Equal("Waiting for L1 Finalise", Status("26012"))
         Action("26012")
         Xunit.Assert.Equal("Enrolled", Status("26012"))
@@ -65,7 +56,7 @@ Public Class EnrolmentApprovalTests
             "INSERT INTO enr_feecalc (regno, feeplan, status, created_by) VALUES ('" & regno & "', 'LumpSum', 'Waiting for L1 Approval', '20001');" &
             "INSERT INTO enr_instrument (regno, mode, amount) VALUES ('" & regno & "', 'PDC', 118000)")
         Action(regno)
-        Dim s = Split("SplitContainer2").Panel2.Controls.OfType(Of MiveZa.approvalscreen)().Single()
+        Dim s = Pane("SplitContainer2", 2).Controls.OfType(Of MiveZa.approvalscreen)().Single()
         CType(Ctl(s, "cmbError"), ComboBox).SelectedItem = "Result/Schol Error"
         Ctl(s, "txtReason").Text = "Scholarship not in the result"
         Handler(s, "Button2_Click")
@@ -80,7 +71,7 @@ Public Class EnrolmentApprovalTests
     Public Sub EnrollmentEdit_OpensExcessFeeDueCollectDuesAndEdit()
         Box.Input = "1250000000090"
         Handler(HomeForm, "EditToolStripMenuItem_Click")
-        Dim en = Split("SplitContainer1").Panel1.Controls.OfType(Of MiveZa.enrscr1)().Last()
+        Dim en = Pane("SplitContainer1", 1).Controls.OfType(Of MiveZa.enrscr1)().Last()
         Dim dues = CType(Ctl(en, "dgdues"), DataGridView)
         Xunit.Assert.Equal(1, dues.Rows.Count)
         Box.Fill = Sub(f)
@@ -101,12 +92,12 @@ Public Class EnrolmentApprovalTests
         Xunit.Assert.Equal("Total amount (WO tax) 40000", Ctl(en, "lstat2").Text)
 
         Handler(en, "btnCollectDues_Click")
-        Dim f5 = Split("SplitContainer1").Panel2.Controls.OfType(Of MiveZa.feecalc5)().Single()
+        Dim f5 = Pane("SplitContainer1", 2).Controls.OfType(Of MiveZa.feecalc5)().Single()
         Xunit.Assert.Equal("Proceed", Ctl(f5, "Button2").Text)
         Xunit.Assert.Equal({"41300", "5900"}, CType(Ctl(f5, "dgschol1"), DataGridView).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
 
         Handler(en, "btnEdit_Click")
-        f5 = Split("SplitContainer1").Panel2.Controls.OfType(Of MiveZa.feecalc5)().Single()
+        f5 = Pane("SplitContainer1", 2).Controls.OfType(Of MiveZa.feecalc5)().Single()
         Xunit.Assert.Equal("Total number of instruments 2", Ctl(f5, "lstat1").Text)
     End Sub
 
@@ -136,7 +127,7 @@ Public Class EnrolmentApprovalTests
         CType(Ctl(e1, "btnEnrProceed"), Button).PerformClick()
         Xunit.Assert.Equal("S9002", sid)
         Xunit.Assert.Equal("Telangana::TS", Sql("SELECT mailing_state FROM enr_registration WHERE regno = '26002'").Rows(0)(0))
-        Xunit.Assert.NotEmpty(Split("SplitContainer1").Panel2.Controls.OfType(Of MiveZa.LinkPay)())
+        Xunit.Assert.NotEmpty(Pane("SplitContainer1", 2).Controls.OfType(Of MiveZa.LinkPay)())
     End Sub
 
     <Xunit.Fact>

@@ -17,11 +17,6 @@ Public Class EnrolmentFeeTests
         Box.Dispose()
     End Sub
 
-    Private Shared Function Pane(split As String, n As Integer) As Control
-        Dim s = CType(Ctl(MyForm("Eform1"), split), SplitContainer)
-        Return If(n = 1, s.Panel1, s.Panel2)
-    End Function
-
     ' Enrollment > New past its check list: LinkPay docked for the registration, its plans chosen.
     Private Shared Function LinkPay(regno As String, centre As String, plan As String) As MiveZa.LinkPay
         SetGlob("current_screen", "Enrollment")

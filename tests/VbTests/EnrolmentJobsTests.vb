@@ -8,15 +8,8 @@ Public Class EnrolmentJobsTests
     Implements IDisposable
     Private ReadOnly Box As New Dialogs() With {.Fill = Sub(f) f.Close()}
 
-    Private Shared ReadOnly Opened As String = IO.Path.Combine(IO.Path.GetTempPath(), "enrol-tests-opened.txt")
-
     Public Sub New()
-        ' Files the program opens go to an xdg-open of the test's own that only records them.
-        Dim bin = IO.Path.Combine(IO.Path.GetTempPath(), "enrol-tests-bin")
-        IO.Directory.CreateDirectory(bin)
-        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & Opened & vbLf)
-        Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
-        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(bin) Then Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        RecordOpenedFiles()
         ' Signs in as the seeded approver 12001 (centres DL01, DL02) through login, then closes Home.
         SignIn("12001", "ravi123").Close()
         Box.Shown.Clear()
@@ -49,7 +42,7 @@ Public Class EnrolmentJobsTests
         CType(Glob("cc"), TextBox).Text = centre
         CType(Glob("pc"), TextBox).Text = prog
         CType(Ctl(e1, "btnEnrProceed"), Button).PerformClick()
-        Return Docked(Of MiveZa.LinkPay)(Ctl(e1, "SplitContainer1").Panel2)
+        Return Docked(Of MiveZa.LinkPay)(Pane("SplitContainer1", 2))
     End Function
 
     Private Function ProceedLinkPay(regno As String, centre As String, prog As String) As MiveZa.fcalc1LinkPay
@@ -58,7 +51,7 @@ Public Class EnrolmentJobsTests
         Ctl(lp, "cmbMega").Text = "LumpSum"
         Ctl(lp, "cmbEdfora").Text = "LumpSum"
         Handler(lp, "btnProceed_Click")
-        Return CType(Ctl(Eform1(), "SplitContainer2"), SplitContainer).Panel1.Controls.OfType(Of MiveZa.fcalc1LinkPay)().LastOrDefault()
+        Return Pane("SplitContainer2", 1).Controls.OfType(Of MiveZa.fcalc1LinkPay)().LastOrDefault()
     End Function
 
     <Xunit.Fact>
@@ -69,9 +62,9 @@ Public Class EnrolmentJobsTests
         Xunit.Assert.Equal("Total amount (WO tax) 118000", CType(Ctl(fc, "lstat2"), Label).Text)
 
         ' Apply more scholarship (feecalc2A): 10 percent on the tuition fee head.
-        Dim lp = Docked(Of MiveZa.LinkPay)(Ctl(Eform1(), "SplitContainer1").Panel2)
+        Dim lp = Docked(Of MiveZa.LinkPay)(Pane("SplitContainer1", 2))
         Handler(lp, "btnMoreSchol_Click")
-        Dim f2 = Docked(Of MiveZa.feecalc2A)(Ctl(Eform1(), "SplitContainer2").Panel2)
+        Dim f2 = Docked(Of MiveZa.feecalc2A)(Pane("SplitContainer2", 2))
         Ctl(f2, "tscholname").Text = "Merit"
         Ctl(f2, "theads").Text = "Tuition Fee"
         Ctl(f2, "tvalues").Text = "10"
@@ -187,9 +180,9 @@ Public Class EnrolmentJobsTests
     <Xunit.Fact>
     Public Sub FeeCalc5_CollectsTheFeeLinesAsInstalments()
         Dim fc = ProceedLinkPay("26001", "BLR01", "JEE2Y")
-        Dim lp = Docked(Of MiveZa.LinkPay)(Ctl(Eform1(), "SplitContainer1").Panel2)
+        Dim lp = Docked(Of MiveZa.LinkPay)(Pane("SplitContainer1", 2))
         Handler(lp, "btnMoreSchol_Click")
-        Dim f2 = Docked(Of MiveZa.feecalc2A)(Ctl(Eform1(), "SplitContainer2").Panel2)
+        Dim f2 = Docked(Of MiveZa.feecalc2A)(Pane("SplitContainer2", 2))
         Ctl(f2, "tscholname").Text = "Merit"
         Ctl(f2, "theads").Text = "Tuition Fee"
         Ctl(f2, "tvalues").Text = "5"
@@ -197,7 +190,7 @@ Public Class EnrolmentJobsTests
         Handler(f2, "Button1_Click")
         ' Fee lines > Collect instruments: tuition 100000 less 5 percent, at 18 percent tax; books; digital.
         Handler(fc, "btnCollect_Click")
-        Dim f5 = Docked(Of MiveZa.feecalc5)(Ctl(Eform1(), "SplitContainer1").Panel2)
+        Dim f5 = Docked(Of MiveZa.feecalc5)(Pane("SplitContainer1", 2))
         Dim g = CType(Ctl(f5, "dgschol1"), DataGridView)
         Xunit.Assert.Equal({"112100", "12000", "7080"}, g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
         Xunit.Assert.Equal("DD", g(6, 1).Value)
