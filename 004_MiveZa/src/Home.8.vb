@@ -37,6 +37,14 @@ Partial Public Class Home
         Return ""
     End Function
 
+    ' A from and a to date asked with AskDate; False when either is cancelled.
+    Private Function AskPeriod(title As String, ByRef d1 As String, ByRef d2 As String) As Boolean
+        d1 = AskDate("From date", title)
+        If d1 = "" Then Return False
+        d2 = AskDate("To date", title)
+        Return d2 <> ""
+    End Function
+
     ' An export's rows to an .xlsx in the temporary folder, opened as Eform2's export opens its file.
     Private Sub ExportRows(dt As DataTable, name As String)
         If dt.Rows.Count = 0 Then
@@ -175,11 +183,7 @@ Partial Public Class Home
 
     ' The tax revision acknowledgement of an enrollment's instruments (global1.printstack).
     Private Sub STRCollectionToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles STRCollectionToolStripMenuItem1.Click
-        If InStr(SPLR, "XED") > 0 Or InStr(SPLR, "XAO") > 0 Then
-            STDifferenceDemandToolStripMenuItem_Click(sender, e)
-        Else
-            MsgBox("Sorry! You are no authorised to access this option, please request your centre head for rights.")
-        End If
+        If MayExport() Then STDifferenceDemandToolStripMenuItem_Click(sender, e)
     End Sub
     Private Sub STDifferenceDemandToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles STDifferenceDemandToolStripMenuItem.Click
         Dim cno As String = Trim(InputBox("Please enter the enrollment number", "Tax Revision"))
@@ -221,18 +225,14 @@ Partial Public Class Home
         ExportIAS()
     End Sub
     Private Sub ExportIAS()
-        Dim d1 As String = AskDate("From date", "IAS Report")
-        If d1 = "" Then Exit Sub
-        Dim d2 As String = AskDate("To date", "IAS Report")
-        If d2 = "" Then Exit Sub
+        Dim d1 As String = "", d2 As String = ""
+        If Not AskPeriod("IAS Report", d1, d2) Then Exit Sub
         ExportRows(ExportToExcel(d1, d2, "sp_ExportIASReport"), "IASReport")
     End Sub
     Private Sub EnrollmentExportFullToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnrollmentExportFullToolStripMenuItem.Click
         If Not MayExport() Then Exit Sub
-        Dim d1 As String = AskDate("From date", "Enrollment Export Full")
-        If d1 = "" Then Exit Sub
-        Dim d2 As String = AskDate("To date", "Enrollment Export Full")
-        If d2 = "" Then Exit Sub
+        Dim d1 As String = "", d2 As String = ""
+        If Not AskPeriod("Enrollment Export Full", d1, d2) Then Exit Sub
         ExportRows(ExportToExcel_Online(d1, d2, "sp_ExportEnrollmentFull"), "EnrollmentFull")
     End Sub
 
@@ -240,10 +240,8 @@ Partial Public Class Home
         ShowScreen(SMSDeliveryStatus)
     End Sub
     Private Sub SelectedNotJoinedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SelectedNotJoinedToolStripMenuItem.Click
-        Dim d1 As String = AskDate("From date", "Selected Not Joined")
-        If d1 = "" Then Exit Sub
-        Dim d2 As String = AskDate("To date", "Selected Not Joined")
-        If d2 = "" Then Exit Sub
+        Dim d1 As String = "", d2 As String = ""
+        If Not AskPeriod("Selected Not Joined", d1, d2) Then Exit Sub
         ExportRows(ExportSNJ(d1, d2, "sp_ExportSelectedNotJoined"), "SelectedNotJoined")
     End Sub
     Private Sub InstrumentReturnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InstrumentReturnToolStripMenuItem.Click
@@ -307,10 +305,8 @@ Partial Public Class Home
         ShowScreen(ExportMaster)
     End Sub
     Private Sub ExportEnrolmentDataToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportEnrolmentDataToolStripMenuItem.Click
-        Dim d1 As String = AskDate("From date", "Export Enrolment Data")
-        If d1 = "" Then Exit Sub
-        Dim d2 As String = AskDate("To date", "Export Enrolment Data")
-        If d2 = "" Then Exit Sub
+        Dim d1 As String = "", d2 As String = ""
+        If Not AskPeriod("Export Enrolment Data", d1, d2) Then Exit Sub
         ExportRows(ExportToExcelEnrolData(d1, d2, CENTRES, "", "sp_ExportEnrolmentData"), "EnrolmentData")
     End Sub
 
