@@ -77,28 +77,18 @@ Public Class EnrolmentFeeTests
         Dim ins = Sql("SELECT mode || ' ' || CAST(amount AS INTEGER) || ' ' || insno FROM enr_instrument WHERE regno = '26002' AND mode <> 'PDC' ORDER BY id")
         Xunit.Assert.Equal({"NEFT 35300 1", "Wallet 12000 7001"}, ins.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
         Xunit.Assert.Equal(1, CInt(Sql("SELECT used FROM enr_neft WHERE utr = 'UTR88001'").Rows(0)(0)))
-        Xunit.Assert.Equal("Waiting for L1 Approval", Action("26002").Cells(9).Value)
+        Xunit.Assert.Equal("Waiting for L1 Approval", ClickAction("26002").Cells(9).Value)
         Xunit.Assert.Contains("ERROR! You can't Approve, the feecalculation sheet creator and Approver can't be the same.", Box.Shown)
 
         ' A second user who sees HYD02 in Approval approves it, and Action again finalises it.
         SignIn("14044", "admin123").Close()
-        Action("26002")
+        ClickAction("26002")
         Handler(Pane("SplitContainer2", 2).Controls.OfType(Of MiveZa.approvalscreen)().Single(), "Button1_Click")
-        Action("26002")
+        ClickAction("26002")
         Dim eno = CStr(Sql("SELECT eno FROM enr_registration WHERE regno = '26002' AND status = 'Enrolled'").Rows(0)(0))
         Dim pay = Sql("SELECT mode || ' ' || CAST(amount AS INTEGER) FROM enr_payment WHERE eno = '" & eno & "' AND mode <> 'PDC' ORDER BY id")
         Xunit.Assert.Equal({"NEFT 35300", "Wallet 12000"}, pay.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
     End Sub
-
-    ' Enrollment > Approval's list, then the Action button of the registration's row, which it returns.
-    Private Shared Function Action(regno As String) As DataGridViewRow
-        Dim a As New MiveZa.enrapp()
-        a.Show()
-        Dim g = CType(Ctl(a, "dgschol1"), DataGridView)
-        Dim row = g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(1).Value) = regno)
-        a.GetType().GetMethod("dgschol1_CellContentClick", Flags).Invoke(a, {g, New DataGridViewCellEventArgs(g.Columns("Action").Index, row.Index)})
-        Return row
-    End Function
 
     <Xunit.Fact>
     Public Sub FeeCalc5_CollectByOnlineFillsTheCurrentRowAndReenablesSave()

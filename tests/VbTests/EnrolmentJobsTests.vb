@@ -106,15 +106,6 @@ Public Class EnrolmentJobsTests
         Xunit.Assert.Contains("Sorry, the number of scholarship is exceeded / Invalid Scholarship selected.", Box.Shown)
     End Sub
 
-    Private Function ClickAction(regno As String) As MiveZa.enrapp
-        Dim a As New MiveZa.enrapp()
-        a.Show()
-        Dim g = CType(Ctl(a, "dgschol1"), DataGridView)
-        Dim row = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = regno).Index
-        Run(a, "dgschol1_CellContentClick", g, New DataGridViewCellEventArgs(g.Columns("Action").Index, row))
-        Return a
-    End Function
-
     <Xunit.Fact>
     Public Sub Approval_FinaliseEnrolsRegistersWithMyPATSyncsTheCrmAndPrintsTheReport()
         ClickAction("26011")

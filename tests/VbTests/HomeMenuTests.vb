@@ -34,10 +34,6 @@ Public Class HomeMenuTests
         Return shown
     End Function
 
-    Private Shared Function AllControls(c As System.Windows.Forms.Control) As IEnumerable(Of System.Windows.Forms.Control)
-        Return c.Controls.Cast(Of System.Windows.Forms.Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
     <Xunit.Fact>
     Public Sub IASReportExportsTheInstrumentsForCorporate()
         Dim home = SignIn("13983", "sunita123")

@@ -54,6 +54,21 @@ Friend Module MiveZaProgram
         Return If(n = 1, s.Panel1, s.Panel2)
     End Function
 
+    ' A control's controls, and theirs, all the way down.
+    Friend Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ' Enrollment > Approval's list (enrapp), then the Action button of the registration's row, which it returns.
+    Friend Function ClickAction(regno As String) As DataGridViewRow
+        Dim a As New MiveZa.enrapp()
+        a.Show()
+        Dim g = CType(Ctl(a, "dgschol1"), DataGridView)
+        Dim row = g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(1).Value) = regno)
+        a.GetType().GetMethod("dgschol1_CellContentClick", Flags).Invoke(a, {g, New DataGridViewCellEventArgs(g.Columns("Action").Index, row.Index)})
+        Return row
+    End Function
+
     ' Types into the program's login (whose boxes Home.GetCentre reads), clicks "Sign in" and returns
     ' the Home it opened (Nothing when the sign-in was refused).
     Friend Function SignIn(user As String, pass As String) As MiveZa.Home
@@ -79,15 +94,6 @@ Friend Class Dialogs
         Timer.Start()
     End Sub
 
-    Private Shared Iterator Function All(c As Control) As IEnumerable(Of Control)
-        For Each x As Control In c.Controls
-            Yield x
-            For Each y In All(x)
-                Yield y
-            Next
-        Next
-    End Function
-
     Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
             Dim message = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -97,12 +103,12 @@ Friend Class Dialogs
                 Continue For
             End If
             Shown.Add(If(message IsNot Nothing, CStr(message.GetValue(f)), f.Text))
-            For Each t In All(f).OfType(Of TextBox)()
+            For Each t In AllControls(f).OfType(Of TextBox)()
                 t.Text = Input
             Next
-            Dim texts = All(f).OfType(Of Button)().Select(Function(b) b.Text.Replace("&", "")).ToList()
+            Dim texts = AllControls(f).OfType(Of Button)().Select(Function(b) b.Text.Replace("&", "")).ToList()
             If message Is Nothing Then
-                All(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
             Else
                 f.DialogResult = If(texts.Contains("Yes"), DialogResult.Yes, DialogResult.OK)
             End If
