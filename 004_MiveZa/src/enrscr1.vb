@@ -20,26 +20,16 @@ Partial Public Class enrscr1
         End If
         prm(0) = New SqlParameter("@eno", SqlDbType.VarChar, 25)
         prm(0).Value = current_eno
-        dt = enrcheck("sp_getenodues", prm)
-        For Each c As DataColumn In dt.Columns
-            dgdues.Columns.Add(c.ColumnName, c.ColumnName)
-        Next
-        Dim sum As Integer = 0
-        For Each r As DataRow In dt.Rows
-            dgdues.Rows.Add(r.ItemArray)
-            sum = sum + Val(r(5).ToString)
-        Next
-        lstat1.Text = "Total rows " & dgdues.Rows.Count
-        lstat2.Text = "Total amount (WO tax) " & sum
+        fcalc1LinkPay.ShowFeeLines(enrcheck("sp_getenodues", prm), dgdues, lstat1, lstat2)
     End Sub
 
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
-        ShowFeecalc5("Editfeecalc5")
+        feecalc5.ShowDocked("Editfeecalc5")
     End Sub
 
     Private Sub btnCollectDues_Click(sender As Object, e As EventArgs) Handles btnCollectDues.Click
         dg = fcalc1LinkPay.Instalments(dgdues)
-        ShowFeecalc5("CollectDues")
+        feecalc5.ShowDocked("CollectDues")
     End Sub
 
     Private Sub btnExcessDue_Click(sender As Object, e As EventArgs) Handles btnExcessDue.Click
@@ -49,17 +39,5 @@ Partial Public Class enrscr1
         Dim ex As New Lockdown_ExcessFeedues
         ex.ShowDialog()
         ex.Dispose()
-    End Sub
-
-    ' feecalc5 in Eform1.SplitContainer1.Panel2, whose size its frame takes, in the mode current_screen names.
-    Private Sub ShowFeecalc5(mode As String)
-        current_screen = mode
-        clearpanel12()
-        Dim f5 As New feecalc5
-        f5.TopLevel = False
-        Eform1.SplitContainer1.Panel2.Controls.Add(f5)
-        f5.FormBorderStyle = FormBorderStyle.None
-        f5.Dock = DockStyle.Fill
-        f5.Show()
     End Sub
 End Class

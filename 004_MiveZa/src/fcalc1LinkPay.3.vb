@@ -1,5 +1,5 @@
 ' Fee lines > Collect instruments: feecalc5 (current_screen "Createfeecalc5") takes the rows of dg as
-' the instalments to collect, in Eform1.SplitContainer1.Panel2, whose size its frame takes.
+' the instalments to collect.
 Partial Public Class fcalc1LinkPay
     Friend WithEvents btnCollect As Button
 
@@ -10,14 +10,7 @@ Partial Public Class fcalc1LinkPay
 
     Private Sub btnCollect_Click(sender As Object, e As EventArgs) Handles btnCollect.Click
         dg = Instalments(dgschol)
-        current_screen = "Createfeecalc5"
-        clearpanel12()
-        Dim f5 As New feecalc5
-        f5.TopLevel = False
-        Eform1.SplitContainer1.Panel2.Controls.Add(f5)
-        f5.FormBorderStyle = FormBorderStyle.None
-        f5.Dock = DockStyle.Fill
-        f5.Show()
+        feecalc5.ShowDocked("Createfeecalc5")
     End Sub
 
     ' The instalment grid feecalc5 reads from dg: 1 category, 2 favour, 3 due date, 4 mode, 5 tax

@@ -9,6 +9,19 @@ Partial Public Class feecalc5
         screenMode = current_screen
     End Sub
 
+    ' feecalc5 in the mode current_screen names, in Eform1.SplitContainer1.Panel2, whose size its frame
+    ' takes: the fee lines' Collect instruments, and Enrollment > Edit's Edit and Collect Dues.
+    Friend Shared Sub ShowDocked(mode As String)
+        current_screen = mode
+        clearpanel12()
+        Dim f5 As New feecalc5
+        f5.TopLevel = False
+        Eform1.SplitContainer1.Panel2.Controls.Add(f5)
+        f5.FormBorderStyle = FormBorderStyle.None
+        f5.Dock = DockStyle.Fill
+        f5.Show()
+    End Sub
+
     ' The online payments received for a registration: 0 serial, 1 amount, 2 date paid (NEFT in Online
     ' mode and feecalcOnline list them).
     Friend Shared Function Online_findpayment(regno As String) As DataTable
