@@ -48,8 +48,8 @@ namespace DBClass
         public const string CNEE = "Server=exam-db.example;Database=eexaminations;User ID=examuser;Password=EXAM_PASSWORD;Trusted_connection=false;";
 
         /// <summary>
-        /// An exception from Open or Fill propagates to the caller. Only the success path reaches
-        /// Dispose and Close.
+        /// An exception from Open or Fill propagates to the caller. Once Open succeeds, Dispose and
+        /// Close run whether or not Fill succeeds.
         /// </summary>
         public System.Data.DataTable getSovereignAData(string sp_name)
         {
@@ -64,9 +64,15 @@ namespace DBClass
             // This replaces the adapter created a few lines above, so only the adapter built
             // around cmd is used for Fill.
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         /// <summary>
@@ -127,9 +133,15 @@ namespace DBClass
             cmd.CommandText = sp_name;
             cmd.Connection = conn;
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         public System.Data.DataTable getSovereignDDataP(string spname, System.Data.SqlClient.SqlParameter[] param)
@@ -167,9 +179,15 @@ namespace DBClass
             cmd.CommandText = sp_name;
             cmd.Connection = conn;
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         public System.Data.DataTable getSovereignEDataP(string spname, System.Data.SqlClient.SqlParameter[] param)
@@ -235,9 +253,15 @@ namespace DBClass
             cmd.CommandText = sp_name;
             cmd.Connection = conn;
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         public System.Data.DataTable getSovereignFDataP(string spname, System.Data.SqlClient.SqlParameter[] param)
@@ -275,9 +299,15 @@ namespace DBClass
             cmd.CommandText = sp_name;
             cmd.Connection = conn;
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         public System.Data.DataTable getSovereignPDataP(string spname, System.Data.SqlClient.SqlParameter[] param)
@@ -315,9 +345,15 @@ namespace DBClass
             cmd.CommandText = sp_name;
             cmd.Connection = conn;
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         public System.Data.DataTable getSovereignRDataP(string spname, System.Data.SqlClient.SqlParameter[] param)
@@ -355,9 +391,15 @@ namespace DBClass
             cmd.CommandText = sp_name;
             cmd.Connection = conn;
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         public System.Data.DataTable getSovereignSDataP(string spname, System.Data.SqlClient.SqlParameter[] param)
@@ -395,9 +437,15 @@ namespace DBClass
             cmd.CommandText = sp_name;
             cmd.Connection = conn;
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         public System.Data.DataTable getSovereignTDataP(string spname, System.Data.SqlClient.SqlParameter[] param)
@@ -435,9 +483,15 @@ namespace DBClass
             cmd.CommandText = sp_name;
             cmd.Connection = conn;
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         public System.Data.DataTable getTimeTDataP(string spname, System.Data.SqlClient.SqlParameter[] param)
@@ -476,9 +530,15 @@ namespace DBClass
             cmd.CommandText = sp_name;
             cmd.Connection = conn;
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         public System.Data.DataTable getoExamDataP(string spname, System.Data.SqlClient.SqlParameter[] param)
@@ -519,9 +579,15 @@ namespace DBClass
             cmd.CommandText = sp_name;
             cmd.Connection = conn;
             da = new System.Data.SqlClient.SqlDataAdapter(cmd);
-            da.Fill(dt);
-            cmd.Dispose();
-            conn.Close();
+            try
+            {
+                da.Fill(dt);
+            }
+            finally
+            {
+                cmd.Dispose();
+                conn.Close();
+            }
             return dt;
         }
         public System.Data.DataTable getExamDataP(string spname, System.Data.SqlClient.SqlParameter[] param)
