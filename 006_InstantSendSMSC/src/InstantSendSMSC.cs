@@ -303,7 +303,7 @@ namespace InstantSendSMSC
                     + "&sender=" + HttpUtility.UrlEncode("301992");
                 request = (HttpWebRequest)WebRequest.Create(sendPostDataValueAres);
                 response = (HttpWebResponse)request.GetResponse();
-                Interaction.MsgBox("Respnse:" + response.StatusDescription.ToString());
+                System.Diagnostics.Trace.WriteLine("Respnse:" + response.StatusDescription.ToString());
                 if (new StreamReader(response.GetResponseStream()).ReadToEnd().Contains("AWAITED-DLR"))
                 {
                     functionReturnValue = "2";

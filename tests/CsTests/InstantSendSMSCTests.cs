@@ -2,9 +2,7 @@ using System;
 using System.Data.SqlClient;
 using System.IO;
 using System.Linq;
-using System.Reflection;
-using System.Threading;
-using System.Windows.Forms;
+using System.Threading.Tasks;
 using Xunit;
 
 namespace CsTests
@@ -76,26 +74,12 @@ namespace CsTests
         }
 
         [Fact]
-        public void PromoShowsTheGatewayStatusAndReturnsTwo()
+        public void PromoReturnsTwoWithoutWaitingOnAMessageBox()
         {
-            string shown = null;
-            // The message box blocks: a background thread reads its text (Mono's MessageBoxForm keeps it in msgbox_text) and closes it.
-            var closer = new Thread(() =>
-            {
-                for (int i = 0; i < 300 && shown == null; i++)
-                {
-                    Thread.Sleep(100);
-                    foreach (Form f in Application.OpenForms.Cast<Form>().ToArray())
-                    {
-                        shown = (string)f.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance)?.GetValue(f) ?? f.Text;
-                        f.Invoke((Action)f.Close);
-                    }
-                }
-            }) { IsBackground = true };
-            closer.Start();
             var msg = "Offer " + Guid.NewGuid().ToString("N");
-            Assert.Equal(2, new InstantSendSMSC.InstantSendSMSC().SMSURLTempIDC_Promo("9876543210", msg, "T9"));
-            Assert.Equal("Respnse:OK", shown);
+            var send = Task.Run(() => new InstantSendSMSC.InstantSendSMSC().SMSURLTempIDC_Promo("9876543210", msg, "T9"));
+            Assert.True(send.Wait(30000), "the send waits on a message box");
+            Assert.Equal(2, send.Result);
             Assert.Contains("\"host\":\"promo.smsgateway.example\"", Recorded(msg));
         }
     }
