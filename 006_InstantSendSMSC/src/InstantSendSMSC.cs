@@ -110,7 +110,7 @@ namespace InstantSendSMSC
                     api_key = "YOUR_API_KEY";
                     method = "sms";
 
-                    var sendPostDataValueAres = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key) 
+                    var requestUrl = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key) 
                         + "&method=" + HttpUtility.UrlEncode(method)
                         + "&entity_id=" + HttpUtility.UrlEncode("YOUR_ENTITY_ID")
                         + "&template_id=" + HttpUtility.UrlEncode(Conversions.ToString(TemplateID)) 
@@ -118,7 +118,7 @@ namespace InstantSendSMSC
                         + "&to=" + HttpUtility.UrlEncode(Conversions.ToString(MobNo)) 
                         + "&sender=" + HttpUtility.UrlEncode(Conversions.ToString(SenderID));
 
-                    request = (HttpWebRequest)WebRequest.Create(sendPostDataValueAres);
+                    request = (HttpWebRequest)WebRequest.Create(requestUrl);
                     response = (HttpWebResponse)request.GetResponse();
                     if (Operators.CompareString(response.StatusDescription.ToString(), "OK", false) == 0)
                     {
@@ -173,7 +173,7 @@ namespace InstantSendSMSC
                     api_key = "YOUR_API_KEY";
                     method = "sms";
 
-                    var sendPostDataValueAres = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
+                    var requestUrl = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
                         + "&method=" + HttpUtility.UrlEncode(method)
                         + "&entity_id=" + HttpUtility.UrlEncode("YOUR_ENTITY_ID")
                         + "&template_id=" + HttpUtility.UrlEncode(Conversions.ToString(TemplateID))
@@ -181,7 +181,7 @@ namespace InstantSendSMSC
                         + "&to=" + HttpUtility.UrlEncode(Conversions.ToString(MobNo))
                         + "&sender=" + HttpUtility.UrlEncode(Conversions.ToString(SenderID));
 
-                    request = (HttpWebRequest)WebRequest.Create(sendPostDataValueAres);
+                    request = (HttpWebRequest)WebRequest.Create(requestUrl);
                     response = (HttpWebResponse)request.GetResponse();
                     if (Operators.CompareString(response.StatusDescription.ToString(), "OK", false) == 0)
                     {
@@ -236,7 +236,7 @@ namespace InstantSendSMSC
                     api_key = "YOUR_API_KEY";
                     method = "sms";
 
-                    var sendPostDataValueAres = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
+                    var requestUrl = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
                         + "&method=" + HttpUtility.UrlEncode(method)
                         + "&entity_id=" + HttpUtility.UrlEncode("YOUR_ENTITY_ID")
                         + "&template_id=" + HttpUtility.UrlEncode(Conversions.ToString(TemplateID))
@@ -244,7 +244,7 @@ namespace InstantSendSMSC
                         + "&to=" + HttpUtility.UrlEncode(Conversions.ToString(MobNo))
                         + "&sender=" + HttpUtility.UrlEncode("SYNEVAN");
 
-                    request = (HttpWebRequest)WebRequest.Create(sendPostDataValueAres);
+                    request = (HttpWebRequest)WebRequest.Create(requestUrl);
                     response = (HttpWebResponse)request.GetResponse();
                     if (Operators.CompareString(response.StatusDescription.ToString(), "OK", false) == 0)
                     {
@@ -294,14 +294,14 @@ namespace InstantSendSMSC
                 url = "http://promo.smsgateway.example";
                 api_key = "YOUR_PROMO_API_KEY";
                 method = "sms";
-                var sendPostDataValueAres = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
+                var requestUrl = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
                     + "&method=" + HttpUtility.UrlEncode(method)
                     + "&entity_id=" + HttpUtility.UrlEncode("YOUR_ENTITY_ID")
                     + "&template_id=" + HttpUtility.UrlEncode(Conversions.ToString(TemplateID))
                     + "&message=" + HttpUtility.UrlEncode(Conversions.ToString(Msg))
                     + "&to=" + HttpUtility.UrlEncode(Conversions.ToString(MobNo))
                     + "&sender=" + HttpUtility.UrlEncode("301992");
-                request = (HttpWebRequest)WebRequest.Create(sendPostDataValueAres);
+                request = (HttpWebRequest)WebRequest.Create(requestUrl);
                 response = (HttpWebResponse)request.GetResponse();
                 System.Diagnostics.Trace.WriteLine("Respnse:" + response.StatusDescription.ToString());
                 if (new StreamReader(response.GetResponseStream()).ReadToEnd().Contains("AWAITED-DLR"))
@@ -339,7 +339,7 @@ namespace InstantSendSMSC
                 api_key = "YOUR_API_KEY";
                 method = "sms";
 
-                var sendPostDataValueAres = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
+                var requestUrl = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
                         + "&method=" + HttpUtility.UrlEncode(method)
                         + "&entity_id=" + HttpUtility.UrlEncode("YOUR_ENTITY_ID")
                         + "&template_id=" + HttpUtility.UrlEncode(Conversions.ToString(TemplateID))
@@ -347,7 +347,7 @@ namespace InstantSendSMSC
                         + "&to=" + HttpUtility.UrlEncode(Conversions.ToString(MobNo))
                         + "&sender=" + HttpUtility.UrlEncode("VALDERIX");
 
-                request = (HttpWebRequest)WebRequest.Create(sendPostDataValueAres);
+                request = (HttpWebRequest)WebRequest.Create(requestUrl);
                 response = (HttpWebResponse)request.GetResponse();
                 if (Operators.CompareString(response.StatusDescription.ToString(), "OK", false) == 0)
                 {
@@ -395,7 +395,7 @@ namespace InstantSendSMSC
                 api_key = "YOUR_API_KEY";
                 method = "sms";
 
-                var sendPostDataValueAres = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
+                var requestUrl = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
                         + "&method=" + HttpUtility.UrlEncode(method)
                         + "&entity_id=" + HttpUtility.UrlEncode("YOUR_ENTITY_ID")
                         + "&template_id=" + HttpUtility.UrlEncode(Conversions.ToString(TemplateID))
@@ -403,7 +403,7 @@ namespace InstantSendSMSC
                         + "&to=" + HttpUtility.UrlEncode(Conversions.ToString(MobNo))
                         + "&sender=" + HttpUtility.UrlEncode("VALDERIX");
 
-                request = (HttpWebRequest)WebRequest.Create(sendPostDataValueAres);
+                request = (HttpWebRequest)WebRequest.Create(requestUrl);
                 response = (HttpWebResponse)request.GetResponse();
                 if (Operators.CompareString(response.StatusDescription.ToString(), "OK", false) == 0)
                 {
@@ -453,7 +453,7 @@ namespace InstantSendSMSC
                     api_key = "YOUR_API_KEY";
                     method = "sms";
 
-                    var sendPostDataValueAres = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
+                    var requestUrl = url + "/api/v4/?" + "api_key=" + HttpUtility.UrlEncode(api_key)
                         + "&method=" + HttpUtility.UrlEncode(method)
                         + "&entity_id=" + HttpUtility.UrlEncode("YOUR_ENTITY_ID")
                         + "&template_id=" + HttpUtility.UrlEncode(Conversions.ToString(TemplateID))
@@ -461,7 +461,7 @@ namespace InstantSendSMSC
                         + "&to=" + HttpUtility.UrlEncode(Conversions.ToString(MobNo))
                         + "&sender=" + HttpUtility.UrlEncode("SYNEVAN");
 
-                    request = (HttpWebRequest)WebRequest.Create(sendPostDataValueAres);
+                    request = (HttpWebRequest)WebRequest.Create(requestUrl);
                     response = (HttpWebResponse)request.GetResponse();
                     if (Operators.CompareString(response.StatusDescription.ToString(), "OK", false) == 0)
                     {
