@@ -316,10 +316,10 @@ Public Class SGC
 
         ' Clause table with relative widths of 20:500. The label column gets 20/520, about
         ' 3.8% of the table. The table is 90% of the page width and right-aligned
-        ' (HorizontalAlignment 2), so the lettered clauses appear indented from the left.
+        ' (ALIGN_RIGHT), so the lettered clauses appear indented from the left.
         Dim mysubtable1 As PdfPTable = New PdfPTable(2)
         mysubtable1.WidthPercentage = 90
-        mysubtable1.HorizontalAlignment = 2
+        mysubtable1.HorizontalAlignment = Element.ALIGN_RIGHT
         mysubtable1.SpacingAfter = 10
         Dim wsp As Single() = New Single(1) {}
         wsp(0) = 20.0F
@@ -414,7 +414,7 @@ Public Class SGC
         ' further left than the lettered ones above.
         Dim mysubtable2 As PdfPTable = New PdfPTable(2)
         mysubtable2.WidthPercentage = 100
-        mysubtable2.HorizontalAlignment = 2
+        mysubtable2.HorizontalAlignment = Element.ALIGN_RIGHT
         mysubtable2.SpacingAfter = 10
         Dim wsp1 As Single() = New Single(1) {}
         wsp1(0) = 20.0F
@@ -586,8 +586,8 @@ Public Class SGC
         '-----------------------------------------------------------------------------
         doc.NewPage()
         ' One-column heading table for the annexure, printed just before the rank grid.
-        Dim mainity2 As PdfPTable = New PdfPTable(1)
-        mainity2.WidthPercentage = 100
+        Dim annexureHeadingTable As PdfPTable = New PdfPTable(1)
+        annexureHeadingTable.WidthPercentage = 100
         Dim p131 = New Phrase("", FontFactory.GetFont("calibri", 14, Font.BOLD))
         Dim p3A1cell = New PdfPCell(p131)
         p3A1cell.SetLeading(0, 2)
@@ -600,7 +600,7 @@ Public Class SGC
 
         p131.Add(phraseset)
 
-        mainity2.AddCell(p3A1cell)
+        annexureHeadingTable.AddCell(p3A1cell)
 
         ' The annexure grid has four columns. The Colspan values of the cells in every row
         ' below must sum to 4, for example 2 + 2 for the programme headers and four single
@@ -667,24 +667,24 @@ Public Class SGC
         ' These values are read by column position, not by name. The 'Check' result must keep
         ' these four figures in columns 4 to 7 and the grid values in columns 8 to 11.
         Dim p121X As New PdfPCell(New Phrase(dtpdf.Rows(0)(4).ToString(), FontFactory.GetFont("calibri", 10, Font.BOLD))) With {
-              .HorizontalAlignment = 1
+              .HorizontalAlignment = Element.ALIGN_CENTER
             }
 
         Dim p122X As New PdfPCell(New Phrase(dtpdf.Rows(0)(5).ToString(), FontFactory.GetFont("calibri", 10, Font.BOLD))) With {
-              .HorizontalAlignment = 1
+              .HorizontalAlignment = Element.ALIGN_CENTER
             }
 
         Dim p123X As New PdfPCell(New Phrase(dtpdf.Rows(0)(6).ToString(), FontFactory.GetFont("calibri", 10, Font.BOLD))) With {
-              .HorizontalAlignment = 1
+              .HorizontalAlignment = Element.ALIGN_CENTER
             }
 
         Dim p124X As New PdfPCell(New Phrase(dtpdf.Rows(0)(7).ToString(), FontFactory.GetFont("calibri", 10, Font.BOLD))) With {
-              .HorizontalAlignment = 1
+              .HorizontalAlignment = Element.ALIGN_CENTER
             }
 
         Dim p1251X As New PdfPCell(New Phrase("SUCCESS GUARANTEE CHALLENGE CONTRACT RANKS",
                                               FontFactory.GetFont("calibri", 10, Font.BOLD))) With {
-              .HorizontalAlignment = 1,
+              .HorizontalAlignment = Element.ALIGN_CENTER,
               .Colspan = 4,
               .BackgroundColor = Color.ORANGE
             }
@@ -692,14 +692,14 @@ Public Class SGC
         Dim p126X As New PdfPCell(New Phrase("SOLRENOR Integrated School Program",
                                              FontFactory.GetFont("calibri", 10, Font.BOLD))) With {
               .Colspan = 2,
-              .HorizontalAlignment = 1,
+              .HorizontalAlignment = Element.ALIGN_CENTER,
               .BackgroundColor = Color.ORANGE
             }
 
         Dim p127X As New PdfPCell(New Phrase("SOLRENOR Non-Integrated Classroom Program",
                                              FontFactory.GetFont("calibri", 10, Font.BOLD))) With {
               .Colspan = 2,
-              .HorizontalAlignment = 1,
+              .HorizontalAlignment = Element.ALIGN_CENTER,
               .BackgroundColor = Color.ORANGE
             }
 
@@ -730,7 +730,7 @@ Public Class SGC
                 phrase = New Phrase(dtpdf.Rows(i)(j).ToString(), FontFactory.GetFont("calibri", fontsize, Font.NORMAL, Color.BLACK))
                 cell = New PdfPCell(phrase)
                 cell.BackgroundColor = Color.ORANGE
-                cell.HorizontalAlignment = 1
+                cell.HorizontalAlignment = Element.ALIGN_CENTER
                 supertable.AddCell(cell)
             Next
         Next
@@ -744,7 +744,7 @@ Public Class SGC
                 Dim phrase As Phrase
                 phrase = New Phrase(dtpdf1.Rows(i)(j).ToString(), FontFactory.GetFont("calibri", fontsize, Font.NORMAL, Color.BLACK))
                 cell = New PdfPCell(phrase)
-                cell.HorizontalAlignment = 1
+                cell.HorizontalAlignment = Element.ALIGN_CENTER
                 supertable.AddCell(cell)
             Next
         Next
@@ -818,7 +818,7 @@ Public Class SGC
         doc.Add(mysubtable1)
         doc.Add(mysubtable2)
         doc.Add(mysubtable3)
-        doc.Add(mainity2)
+        doc.Add(annexureHeadingTable)
         doc.Add(supertable)
 
         ' Close completes the PDF before it is opened below. Starting the viewer earlier would
