@@ -24,7 +24,7 @@ Public Class LeadSqrAPI
     ''' </summary>
     Public Function LeadSqrENo(ByVal ENo, ByVal RegNo, ByVal SID, ByVal FPCode, ByVal EnrDate, ByVal EnroledCentCode, ByVal StudyCentre, ByVal EnroledPgm, ByVal StudyPgm, ByVal CommencedOn, ByVal InductionOn, ByVal AdminBatch, ByVal SName, ByVal FName, ByVal MName, ByVal FMob, ByVal FMail, ByVal DOB, ByVal Gender, ByVal AddL1, ByVal AddL2, ByVal City) As String
 
-        Dim ePoint, response As String
+        Dim body, response As String
 
         ' This local hides the field of the same name. It stays "NA" when an exception is thrown
         ' before the response is checked.
@@ -41,7 +41,7 @@ Public Class LeadSqrAPI
 
             ' Attribute names are fixed text. Only the values pass through JsonText, so each one
             ' stays inside its JSON string.
-            ePoint = "[{""Attribute"": ""mx_Enrollment_Number"", ""Value"": """ + JsonText(ENo) _
+            body = "[{""Attribute"": ""mx_Enrollment_Number"", ""Value"": """ + JsonText(ENo) _
                  + """},{""Attribute"": ""mx_Registration_Number "", ""Value"": """ + JsonText(RegNo) _
                 + """},{""Attribute"": ""mx_Student_ID"", ""Value"": """ + JsonText(SID) _
                 + """},{""Attribute"": ""mx_Fee_Plan_Code"", ""Value"": """ + JsonText(FPCode) _
@@ -65,7 +65,7 @@ Public Class LeadSqrAPI
                  + """},{""Attribute"": ""mx_City"", ""Value"": """ + JsonText(City) _
                  + """}]"
 
-            LeadSqr.AddParameter("application/json", ePoint, ParameterType.RequestBody)
+            LeadSqr.AddParameter("application/json", body, ParameterType.RequestBody)
             Dim result As IRestResponse = ld.Execute(LeadSqr)
             response = result.Content.ToString
             SentRemarks = result.Content.ToString
@@ -108,7 +108,7 @@ Public Class LeadSqrAPI
     ''' </summary>
     Public Function LeadSqrRegNo(ByVal RegNo, ByVal CentCode, ByVal cls, ByVal PgmCode, ByVal StEmail, ByVal StMob, ByVal FirstName, ByVal FName, ByVal MName, ByVal DOB, ByVal Gender, ByVal SID, ByVal SchName, ByVal Remarks, ByVal AddL1, ByVal AddL2, ByVal City, ByVal FMob, ByVal MMob, ByVal FMail, ByVal MMail) As String
 
-        Dim url, response As String
+        Dim body, response As String
 
         Dim ReturnVal As String = "NA"
 
@@ -122,7 +122,7 @@ Public Class LeadSqrAPI
             LeadSqr.RequestFormat = DataFormat.Json
             LeadSqr.AddHeader("Content-Type", "application/json")
 
-            url = "[{""Attribute"": ""mx_Registration_Number"", ""Value"": """ + JsonText(RegNo) _
+            body = "[{""Attribute"": ""mx_Registration_Number"", ""Value"": """ + JsonText(RegNo) _
                  + """},{""Attribute"": ""mx_CentreOpt "", ""Value"": """ + JsonText(CentCode) _
                 + """},{""Attribute"": ""mx_CLASS_STUDYING_IN"", ""Value"": """ + JsonText(cls) _
                 + """},{""Attribute"": ""mx_Program"", ""Value"": """ + JsonText(PgmCode) _
@@ -145,7 +145,7 @@ Public Class LeadSqrAPI
                  + """},{""Attribute"": ""mx_Mother_Email_ID"", ""Value"": """ + JsonText(MMail) _
                  + """}]"
 
-            LeadSqr.AddParameter("application/json", url, ParameterType.RequestBody)
+            LeadSqr.AddParameter("application/json", body, ParameterType.RequestBody)
             Dim result As IRestResponse = ld.Execute(LeadSqr)
             response = result.Content.ToString
             SentRemarks = result.Content.ToString
