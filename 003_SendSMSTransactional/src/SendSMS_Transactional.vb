@@ -25,7 +25,7 @@ Public Class SendSMS_Transactional
         ' HTTPS request made in the same AppDomain after this point.
         System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate) ' Validate Certificate.  
 
-        Dim baseurl, errorr, password As String
+        Dim baseurl, status, password As String
         Dim request As HttpWebRequest
         Dim response As HttpWebResponse = Nothing
         Dim Rttyp As String = "DLT_SERVICE_IMPLICT"
@@ -47,15 +47,15 @@ Public Class SendSMS_Transactional
             ' Only a success reply whose status description is exactly "OK" counts as sent,
             ' and the comparison is case-sensitive.
             If response.StatusDescription.ToString = "OK" Then
-                errorr = "2" 'sentd
+                status = "2" 'sentd
             Else
-                errorr = "1" 'notsent
+                status = "1" 'notsent
             End If
 
         Catch ex As Exception
             ' Any failure lands here, including DNS, TLS, timeout and HTTP error replies, so
             ' the caller cannot tell an unreachable gateway from a refused message.
-            errorr = "0" 'notsent
+            status = "0" 'notsent
         Finally
             request = Nothing
             ' The response is only set once GetResponse returns, so Close runs only for a real
@@ -63,16 +63,16 @@ Public Class SendSMS_Transactional
             If response IsNot Nothing Then response.Close()
             response = Nothing
         End Try
-        ' errorr is a String, but the function returns Integer, so "2", "1" and "0" reach the
+        ' status is a String, but the function returns Integer, so "2", "1" and "0" reach the
         ' caller as the numbers 2, 1 and 0.
-        Return errorr
+        Return status
     End Function
 
     ''' <summary>
     ''' Same as SMSURL_SYNEVAN_TempID, but the sender ID is VALDERIX.
     ''' </summary>
     Public Function SMSURL_VALDERIX_TempID(MobNo, Msg, TemplateID) As Integer
-        Dim baseurl, errorr, password As String
+        Dim baseurl, status, password As String
         Dim request As HttpWebRequest
         Dim response As HttpWebResponse = Nothing
         Dim Rttyp As String = "DLT_SERVICE_IMPLICT"
@@ -88,19 +88,19 @@ Public Class SendSMS_Transactional
             response = request.GetResponse()
 
             If response.StatusDescription.ToString = "OK" Then
-                errorr = "2" 'sentd
+                status = "2" 'sentd
             Else
-                errorr = "1" 'notsent
+                status = "1" 'notsent
             End If
 
         Catch ex As Exception
-            errorr = "0" 'notsent
+            status = "0" 'notsent
         Finally
             request = Nothing
             If response IsNot Nothing Then response.Close()
             response = Nothing
         End Try
-        Return errorr
+        Return status
     End Function
 
     ''' <summary>
@@ -110,7 +110,7 @@ Public Class SendSMS_Transactional
 
         System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate) ' Validate Certificate.  
 
-        Dim baseurl, errorr, password As String
+        Dim baseurl, status, password As String
         Dim request As HttpWebRequest
         Dim response As HttpWebResponse = Nothing
         Dim Rttyp As String = "DLT_SERVICE_IMPLICT"
@@ -128,26 +128,26 @@ Public Class SendSMS_Transactional
             response = request.GetResponse()
 
             If response.StatusDescription.ToString = "OK" Then
-                errorr = "2" 'sentd
+                status = "2" 'sentd
             Else
-                errorr = "1" 'notsent
+                status = "1" 'notsent
             End If
 
         Catch ex As Exception
-            errorr = "0" 'notsent
+            status = "0" 'notsent
         Finally
             request = Nothing
             If response IsNot Nothing Then response.Close()
             response = Nothing
         End Try
-        Return errorr
+        Return status
     End Function
 
     ''' <summary>
     ''' Same as SMSURL_SYNEVAN, but the sender ID is VALDERIX.
     ''' </summary>
     Public Function SMSURL_VALDERIX(MobNo, Msg) As Integer
-        Dim baseurl, errorr, password As String
+        Dim baseurl, status, password As String
         Dim request As HttpWebRequest
         Dim response As HttpWebResponse = Nothing
         Dim Rttyp As String = "DLT_SERVICE_IMPLICT"
@@ -163,19 +163,19 @@ Public Class SendSMS_Transactional
             response = request.GetResponse()
 
             If response.StatusDescription.ToString = "OK" Then
-                errorr = "2" 'sentd
+                status = "2" 'sentd
             Else
-                errorr = "1" 'notsent
+                status = "1" 'notsent
             End If
 
         Catch ex As Exception
-            errorr = "0" 'notsent
+            status = "0" 'notsent
         Finally
             request = Nothing
             If response IsNot Nothing Then response.Close()
             response = Nothing
         End Try
-        Return errorr
+        Return status
     End Function
 
 #Region "API 2 DLT_SERVICE_ExpliCit"
@@ -185,12 +185,12 @@ Public Class SendSMS_Transactional
     ''' </summary>
     Public Function SendServiceExplicitSMS_TempID(MobNo, Msg, TemplateID, SenderID) As Integer
         System.Net.ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate) ' Validate Certificate.  
-        Dim baseurl, errorr, password As String
+        Dim baseurl, status, password As String
         Dim request As HttpWebRequest
         Dim response As HttpWebResponse = Nothing
         ' This preset is overwritten on every path before the return, so 0 still means the
         ' send failed.
-        errorr = "0"
+        status = "0"
         Dim Rttyp As String = "DLT_SERVICE_EXPLICT"
         Try
             baseurl = "https://digimate.airtel.in:15443"
@@ -200,18 +200,18 @@ Public Class SendSMS_Transactional
             request = HttpWebRequest.Create(url)
             response = request.GetResponse()
             If response.StatusDescription.ToString = "OK" Then
-                errorr = "2" 'sentd
+                status = "2" 'sentd
             Else
-                errorr = "1" 'notsent
+                status = "1" 'notsent
             End If
         Catch ex As Exception
-            errorr = "0" 'notsent
+            status = "0" 'notsent
         Finally
             request = Nothing
             If response IsNot Nothing Then response.Close()
             response = Nothing
         End Try
-        Return errorr
+        Return status
     End Function
 
 #End Region
