@@ -17,7 +17,7 @@ Partial Public Class Batchassociation
             MsgBox("Error in connection. Please check the network connection or try again.")
             Exit Sub
         End Try
-        Dim productsTable As New DataTable
+        Dim centresTable As New DataTable
         Dim adr As SqlDataAdapter = New SqlDataAdapter
         ' "*" means every centre applies.
         If applicablecentres = "*" Then
@@ -27,9 +27,9 @@ Partial Public Class Batchassociation
             adr.SelectCommand.Parameters.AddWithValue("@centres", applicablecentres)
         End If
         adr.SelectCommand.CommandType = CommandType.Text
-        adr.Fill(productsTable)
+        adr.Fill(centresTable)
         clcentres.Items.Clear()
-        For Each row As DataRow In productsTable.Rows
+        For Each row As DataRow In centresTable.Rows
             clcentres.Items.Add(row.Item(0).ToString)
         Next
     End Sub
@@ -86,17 +86,17 @@ Partial Public Class Batchassociation
             MsgBox("Error in connection. Please check the network connection or try again.")
             Exit Sub
         End Try
-        Dim ststck As DataTable = New DataTable
+        Dim batches As DataTable = New DataTable
         ' CONTAINS((*), ...) searches every full-text indexed column of the table.
         Dim query As String = "SELECT * FROM batchassociation WHERE  CONTAINS((*), @code)  and cstudy=@purpose"
-        Dim dataa As SqlDataAdapter = New SqlDataAdapter(query, connection)
-        dataa.SelectCommand.CommandType = CommandType.Text
-        dataa.SelectCommand.Parameters.AddWithValue("@code", code)
-        dataa.SelectCommand.Parameters.AddWithValue("@purpose", purpose)
-        dataa.Fill(ststck)
+        Dim adapter As SqlDataAdapter = New SqlDataAdapter(query, connection)
+        adapter.SelectCommand.CommandType = CommandType.Text
+        adapter.SelectCommand.Parameters.AddWithValue("@code", code)
+        adapter.SelectCommand.Parameters.AddWithValue("@purpose", purpose)
+        adapter.Fill(batches)
 
-        datagrid1.ItemsSource = ststck.DefaultView
-        label3.Text = "Displaying " & ststck.Rows.Count & " records."
+        datagrid1.ItemsSource = batches.DefaultView
+        label3.Text = "Displaying " & batches.Rows.Count & " records."
 
         connection.Close()
     End Sub
@@ -117,15 +117,15 @@ Partial Public Class Batchassociation
             MsgBox("Error in connection.")
             Exit Sub
         End Try
-        Dim productsTable As New DataTable
+        Dim batchCodesTable As New DataTable
         Dim adr As SqlDataAdapter = New SqlDataAdapter
         adr = New SqlDataAdapter("SELECT * FROM fn_bcodes (@studycode)", connection)
         adr.SelectCommand.Parameters.AddWithValue("@studycode", studycode)
         adr.SelectCommand.CommandType = CommandType.Text
-        adr.Fill(productsTable)
+        adr.Fill(batchCodesTable)
         ' Clear first so the list shows only batches for the current centre selection.
         clbatch.Items.Clear()
-        For Each row As DataRow In productsTable.Rows
+        For Each row As DataRow In batchCodesTable.Rows
             clbatch.Items.Add(row.Item(0).ToString)
         Next
 

@@ -4,7 +4,7 @@ Imports System.Windows.Controls
 
 Partial Public Class Editresponse
 
-    Private sqlConnectiont As New SqlConnection(ScienceConnection)
+    Private searchConnection As New SqlConnection(ScienceConnection)
     Dim dt As DataTable
     Dim da As SqlDataAdapter
     Dim cbs As New SqlCommandBuilder
@@ -20,9 +20,9 @@ Partial Public Class Editresponse
         Dim sql As String
         sql = "SELECT * FROM fn_response (@search, @userid)"
         ' Open throws if the connection is already open, so a repeated search closes it first.
-        If sqlConnectiont.State = ConnectionState.Open Then sqlConnectiont.Close()
+        If searchConnection.State = ConnectionState.Open Then searchConnection.Close()
         Try
-            sqlConnectiont.Open()
+            searchConnection.Open()
         Catch ex As Exception
             MsgBox("Error in connection. Please check the network connection or try again.")
             Exit Sub
@@ -32,7 +32,7 @@ Partial Public Class Editresponse
         ' A new table and adapter on every search, so results from the previous search never
         ' remain.
         dt = New DataTable
-        da = New SqlDataAdapter(sql, sqlConnectiont)
+        da = New SqlDataAdapter(sql, searchConnection)
         da.SelectCommand.CommandType = CommandType.Text
         da.SelectCommand.Parameters.Add("@search", SqlDbType.VarChar).Value = Trim(textbox1.Text)
         ' A Nothing user is sent as an empty string rather than leaving the parameter without a
@@ -110,7 +110,7 @@ Partial Public Class Editresponse
             Dim conn0 As New SqlConnection(ScienceConnection)
             conn0.Open()
             Dim dt0 As New DataTable
-            Dim da0 As New SqlDataAdapter(sql0, sqlConnectiont)
+            Dim da0 As New SqlDataAdapter(sql0, searchConnection)
             da0.SelectCommand.CommandType = CommandType.Text
             da0.SelectCommand.Parameters.Add("@userid", SqlDbType.VarChar).Value = If(defaultuser, "")
             da0.Fill(dt0)

@@ -328,18 +328,18 @@ Partial Public Class ImageDetails
         End Try
 
         Dim dty As New DataTable
-        Dim selxcmdy As SqlDataAdapter
+        Dim adapter As SqlDataAdapter
         ' CONTAINS is a full-text predicate, so studentdetailst needs a full-text index.
-        Dim sqlstrxy = "SELECT * FROM studentdetailst WHERE  CONTAINS((*), @eno)  and cstudy=@cc"
+        Dim sql = "SELECT * FROM studentdetailst WHERE  CONTAINS((*), @eno)  and cstudy=@cc"
 
-        selxcmdy = New SqlDataAdapter(sqlstrxy, CONN)
-        selxcmdy.SelectCommand.Parameters.AddWithValue("@eno", eno)
-        selxcmdy.SelectCommand.Parameters.AddWithValue("@cc", CC)
-        selxcmdy.SelectCommand.CommandType = CommandType.Text
+        adapter = New SqlDataAdapter(sql, CONN)
+        adapter.SelectCommand.Parameters.AddWithValue("@eno", eno)
+        adapter.SelectCommand.Parameters.AddWithValue("@cc", CC)
+        adapter.SelectCommand.CommandType = CommandType.Text
         ' dtm is cleared and refilled in place, so the grid bound to dtm.DefaultView shows the new
         ' rows without rebinding.
         dtm.Clear()
-        selxcmdy.Fill(dtm)
+        adapter.Fill(dtm)
 
         CONN.Close()
     End Sub

@@ -44,12 +44,12 @@ finish:
     ''' Clearing the list drops any batch picks made earlier.
     ''' </summary>
     Private Sub clcentres_LostFocus(sender As Object, e As RoutedEventArgs) Handles clcentres.LostFocus
-        Dim early_centre As String = ""
+        Dim centreCodes As String = ""
         For Each t As String In clcentres.SelectedItems
             ' Only the first two characters of each centre entry are used as its code. The codes
             ' are joined with no separator, so "AB…" and "CD…" are sent as "ABCD". With nothing
             ' selected, an empty string is sent.
-            early_centre = early_centre & t.Substring(0, 2)
+            centreCodes = centreCodes & t.Substring(0, 2)
         Next
         Dim newcon1 As New SqlConnection(ScienceConnection)
         Try
@@ -65,7 +65,7 @@ finish:
         ' Batch codes are read through ScienceConnection, while centres come from
         ' ExaminationsConnection.
         da = New SqlDataAdapter("SELECT * FROM fn_bcodes (@centres) batchcode", newcon1)
-        da.SelectCommand.Parameters.AddWithValue("@centres", early_centre)
+        da.SelectCommand.Parameters.AddWithValue("@centres", centreCodes)
 
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(dt)
@@ -77,36 +77,36 @@ finish:
 
     Private Sub Previewrpt_Click(sender As Object, e As RoutedEventArgs) Handles Previewrpt.Click
 
-        Dim early As String = ""
-        Dim early_batch As String = ""
+        Dim centreFilter As String = ""
+        Dim batchFilter As String = ""
         Dim early_student As String = ""
         If clcentres.SelectedItems.Count = 0 Then
             ' When no centre is picked, the report is limited to defaultsccode rather than showing
             ' all centres.
-            early = "{performancetab61.centre} ='" & defaultsccode & "'"
+            centreFilter = "{performancetab61.centre} ='" & defaultsccode & "'"
         Else
             ' This builds a Crystal array literal. With "AB…" and "CD…" the loop leaves in
             ' ["AB","CD"," and the two TrimEnd calls strip the trailing quote and then the comma,
             ' giving in ["AB","CD"].
-            early = "{performancetab61.centre} in [" & Chr(34)
+            centreFilter = "{performancetab61.centre} in [" & Chr(34)
             For Each t As String In clcentres.SelectedItems
-                early = early & t.Substring(0, 2) & Chr(34) & "," & Chr(34)
+                centreFilter = centreFilter & t.Substring(0, 2) & Chr(34) & "," & Chr(34)
             Next
-            early = early.ToString().TrimEnd(Chr(34))
-            early = early.ToString().TrimEnd(",")
-            early = early & "]"
+            centreFilter = centreFilter.ToString().TrimEnd(Chr(34))
+            centreFilter = centreFilter.ToString().TrimEnd(",")
+            centreFilter = centreFilter & "]"
         End If
         If clbatch.SelectedItems.Count = 0 Then
-            early_batch = ""
+            batchFilter = ""
         Else
             Dim bcode As String
-            early_batch = "{performancetab61.batchlot} in [" & Chr(34)
+            batchFilter = "{performancetab61.batchlot} in [" & Chr(34)
             For Each bcode In clbatch.SelectedItems
-                early_batch = early_batch & bcode & Chr(34) & "," & Chr(34)
+                batchFilter = batchFilter & bcode & Chr(34) & "," & Chr(34)
             Next
-            early_batch = early_batch.ToString().TrimEnd(Chr(34))
-            early_batch = early_batch.ToString().TrimEnd(",")
-            early_batch = early_batch & "]"
+            batchFilter = batchFilter.ToString().TrimEnd(Chr(34))
+            batchFilter = batchFilter.ToString().TrimEnd(",")
+            batchFilter = batchFilter & "]"
         End If
 
         ' The viewer is a Windows Forms control, so the Windows Forms cursor is used.
@@ -115,16 +115,16 @@ finish:
         report2.DataSourceConnections.Item(0).SetConnection(ServerAddress, DatabaseName, UserName, sec)
         ' These four branches cover each mix of batch filter and student ID. The date range is
         ' always applied and includes both ends.
-        If early_batch = "" And Trim(textbox1.Text) = "" Then
+        If batchFilter = "" And Trim(textbox1.Text) = "" Then
             ' The format "yyyy,MM,dd" turns each picker value into Crystal's date(year,month,day)
             ' call. A cleared picker converts to DateTime.MinValue.
-            report2.RecordSelectionFormula = early & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
+            report2.RecordSelectionFormula = centreFilter & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
         Else If Trim(textbox1.Text) = "" Then
-            report2.RecordSelectionFormula = early & " and " & early_batch & " and   ({performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
-        Else If early_batch = "" Then
-            report2.RecordSelectionFormula = early & " and  {performancetab61.studentid} =" & FormulaText(Trim(textbox1.Text)) & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
+            report2.RecordSelectionFormula = centreFilter & " and " & batchFilter & " and   ({performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
+        Else If batchFilter = "" Then
+            report2.RecordSelectionFormula = centreFilter & " and  {performancetab61.studentid} =" & FormulaText(Trim(textbox1.Text)) & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
         Else
-            report2.RecordSelectionFormula = early & " and  {performancetab61.studentid} =" & FormulaText(Trim(textbox1.Text)) & "  and " & early_batch & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
+            report2.RecordSelectionFormula = centreFilter & " and  {performancetab61.studentid} =" & FormulaText(Trim(textbox1.Text)) & "  and " & batchFilter & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
         End If
         
 
@@ -138,44 +138,44 @@ finish:
 
     Private Sub Performancerpt_Click(sender As Object, e As RoutedEventArgs) Handles Performancerpt.Click
 
-        Dim early As String = ""
-        Dim early_batch As String = ""
+        Dim centreFilter As String = ""
+        Dim batchFilter As String = ""
         Dim early_student As String = ""
         If clcentres.SelectedItems.Count = 0 Then
-            early = "{performancetab61.centre} ='" & defaultsccode & "'"
+            centreFilter = "{performancetab61.centre} ='" & defaultsccode & "'"
         Else
-            early = "{performancetab61.centre} in [" & Chr(34)
+            centreFilter = "{performancetab61.centre} in [" & Chr(34)
             For Each t As String In clcentres.SelectedItems
-                early = early & t.Substring(0, 2) & Chr(34) & "," & Chr(34)
+                centreFilter = centreFilter & t.Substring(0, 2) & Chr(34) & "," & Chr(34)
             Next
-            early = early.ToString().TrimEnd(Chr(34))
-            early = early.ToString().TrimEnd(",")
-            early = early & "]"
+            centreFilter = centreFilter.ToString().TrimEnd(Chr(34))
+            centreFilter = centreFilter.ToString().TrimEnd(",")
+            centreFilter = centreFilter & "]"
         End If
         If clbatch.SelectedItems.Count = 0 Then
-            early_batch = ""
+            batchFilter = ""
         Else
             Dim bcode As String
-            early_batch = "{performancetab61.batchlot} in [" & Chr(34)
+            batchFilter = "{performancetab61.batchlot} in [" & Chr(34)
             For Each bcode In clbatch.SelectedItems
-                early_batch = early_batch & bcode & Chr(34) & "," & Chr(34)
+                batchFilter = batchFilter & bcode & Chr(34) & "," & Chr(34)
             Next
-            early_batch = early_batch.ToString().TrimEnd(Chr(34))
-            early_batch = early_batch.ToString().TrimEnd(",")
-            early_batch = early_batch & "]"
+            batchFilter = batchFilter.ToString().TrimEnd(Chr(34))
+            batchFilter = batchFilter.ToString().TrimEnd(",")
+            batchFilter = batchFilter & "]"
         End If
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         report1.Refresh()
         report1.DataSourceConnections.Item(0).SetConnection(ServerAddress, DatabaseName, UserName, sec)
-        If early_batch = "" And Trim(textbox1.Text) = "" Then
-            report1.RecordSelectionFormula = early & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
+        If batchFilter = "" And Trim(textbox1.Text) = "" Then
+            report1.RecordSelectionFormula = centreFilter & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
         Else If Trim(textbox1.Text) = "" Then
-            report1.RecordSelectionFormula = early & " and " & early_batch & " and   ({performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
-        Else If early_batch = "" Then
-            report1.RecordSelectionFormula = early & " and  {performancetab61.studentid} =" & FormulaText(Trim(textbox1.Text)) & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
+            report1.RecordSelectionFormula = centreFilter & " and " & batchFilter & " and   ({performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
+        Else If batchFilter = "" Then
+            report1.RecordSelectionFormula = centreFilter & " and  {performancetab61.studentid} =" & FormulaText(Trim(textbox1.Text)) & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
         Else
-            report1.RecordSelectionFormula = early & " and  {performancetab61.studentid} =" & FormulaText(Trim(textbox1.Text)) & "  and " & early_batch & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
+            report1.RecordSelectionFormula = centreFilter & " and  {performancetab61.studentid} =" & FormulaText(Trim(textbox1.Text)) & "  and " & batchFilter & " and  ( {performancetab61.testdate}>= date(" & Convert.ToDateTime(startdate.Value).ToString("yyyy,MM,dd") & ") and  {performancetab61.testdate}<= date(" & Convert.ToDateTime(enddate.Value).ToString("yyyy,MM,dd") & "))"
         End If
         ' Only the performance report gets the default centre code, passed as a quoted string
         ' formula.

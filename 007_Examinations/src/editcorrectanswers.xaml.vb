@@ -30,7 +30,7 @@ Partial Public Class Editcorrectanswers
         dt = New DataTable
         da = New SqlClient.SqlDataAdapter
 
-        '10559.  checking for applicical centre code all
+        ' checking for applicical centre code all
         If applicablecentres = "*" Then
             ' A value of "*" lists every centre, so no filter parameter is passed.
             da = New SqlClient.SqlDataAdapter("SELECT * FROM fn_applicablecentresall () order by applicablecentre", cn1)
