@@ -38,28 +38,27 @@ Public Class CopyScheduleWindow
             cn1.Open()
             retValue = cmd1.ExecuteScalar()
             cn1.Close()
-            Dim returnValue1 = retValue
 
             ' The status is a string of digits: 0 schedule, 1 marking scheme, 2 correct answers, 3
             ' concept codes, in ascending order. An empty result means the code is unknown or not
             ' visible to this user. Any combination not listed shows no message.
-            If returnValue1 = "" Then
+            If retValue = "" Then
                 MsgBox("No such Qpcode exists or you don't have the permission")
-            ElseIf returnValue1 = "0" Then
+            ElseIf retValue = "0" Then
                 MsgBox("Only Schedule available.")
-            ElseIf returnValue1 = "01" Then
+            ElseIf retValue = "01" Then
                 MsgBox("Schedule and marking scheme available.")
-            ElseIf returnValue1 = "02" Then
+            ElseIf retValue = "02" Then
                 MsgBox("Schedule and correct answers available.")
-            ElseIf returnValue1 = "03" Then
+            ElseIf retValue = "03" Then
                 MsgBox("Schedule and concept codes available.")
-            ElseIf returnValue1 = "012" Then
+            ElseIf retValue = "012" Then
                 MsgBox("Schedule, marking scheme and correct answers available.")
-            ElseIf returnValue1 = "013" Then
+            ElseIf retValue = "013" Then
                 MsgBox("Schedule, markingscheme and concept codes available.")
-            ElseIf returnValue1 = "023" Then
+            ElseIf retValue = "023" Then
                 MsgBox("Schedule, correct answers and concept codes available.")
-            ElseIf returnValue1 = "0123" Then
+            ElseIf retValue = "0123" Then
                 MsgBox("Schedule, marking scheme, correct answers and concept codes available.")
             End If
         End If

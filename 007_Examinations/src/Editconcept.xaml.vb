@@ -90,9 +90,9 @@ Public Partial Class Editconcept
             ' are then sent as strings.
             cstart = Val(dtg.Rows(icount).Item("fromqn").ToString)
             cend = Val(dtg.Rows(icount).Item("toqn").ToString)
-            Dim m1 = "SELECT Qpcode,Qno,cons FROM fn_conceptview (@qpcode,@cstart,@cend)order by qno"
+            Dim sql = "SELECT Qpcode,Qno,cons FROM fn_conceptview (@qpcode,@cstart,@cend)order by qno"
             dte = New DataTable
-            dae = New SqlDataAdapter(m1, CN3)
+            dae = New SqlDataAdapter(sql, CN3)
             dae.SelectCommand.Parameters.AddWithValue("@qpcode", Trim(Textbox1.Text))
             dae.SelectCommand.Parameters.AddWithValue("@cstart", CStr(cstart))
             dae.SelectCommand.Parameters.AddWithValue("@cend", CStr(cend))
@@ -130,9 +130,9 @@ Public Partial Class Editconcept
 
             cstart = Val(dtg.Rows(icount).Item("fromqn").ToString)
             cend = Val(dtg.Rows(icount).Item("toqn").ToString)
-            Dim m1 = "SELECT Qpcode,Qno,cons FROM fn_conceptview (@qpcode,@cstart,@cend)order by qno"
+            Dim sql = "SELECT Qpcode,Qno,cons FROM fn_conceptview (@qpcode,@cstart,@cend)order by qno"
             dte = New DataTable
-            dae = New SqlDataAdapter(m1, CN3)
+            dae = New SqlDataAdapter(sql, CN3)
             dae.SelectCommand.Parameters.AddWithValue("@qpcode", Trim(Textbox1.Text))
             dae.SelectCommand.Parameters.AddWithValue("@cstart", CStr(cstart))
             dae.SelectCommand.Parameters.AddWithValue("@cend", CStr(cend))
@@ -164,9 +164,9 @@ Public Partial Class Editconcept
 
             cstart = Val(dtg.Rows(icount).Item("fromqn").ToString)
             cend = Val(dtg.Rows(icount).Item("toqn").ToString)
-            Dim m1 = "SELECT Qpcode,Qno,cons FROM fn_conceptview (@qpcode,@cstart,@cend)order by qno"
+            Dim sql = "SELECT Qpcode,Qno,cons FROM fn_conceptview (@qpcode,@cstart,@cend)order by qno"
             dte = New DataTable
-            dae = New SqlDataAdapter(m1, CN3)
+            dae = New SqlDataAdapter(sql, CN3)
             dae.SelectCommand.Parameters.AddWithValue("@qpcode", Trim(Textbox1.Text))
             dae.SelectCommand.Parameters.AddWithValue("@cstart", CStr(cstart))
             dae.SelectCommand.Parameters.AddWithValue("@cend", CStr(cend))
@@ -210,9 +210,9 @@ Public Partial Class Editconcept
                 MsgBox("Error in connection.")
                 Exit Sub
             End Try
-            Dim m1 As String = "SELECT * FROM fn_concepts (@cons)"
+            Dim sql As String = "SELECT * FROM fn_concepts (@cons)"
             dte = New DataTable
-            dae = New SqlDataAdapter(m1, CN31)
+            dae = New SqlDataAdapter(sql, CN31)
             dae.SelectCommand.Parameters.AddWithValue("@cons", drv(2).ToString)
             dae.SelectCommand.CommandType = CommandType.Text
             dae.Fill(dte)

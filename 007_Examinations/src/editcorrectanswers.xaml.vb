@@ -85,7 +85,7 @@ Partial Public Class Editcorrectanswers
 
             Dim dtce As DataTable
             Dim dace As SqlClient.SqlDataAdapter
-            Dim ci As Object
+            Dim sql As String
 
             dtce = New DataTable
             dace = New SqlClient.SqlDataAdapter
@@ -109,9 +109,9 @@ Partial Public Class Editcorrectanswers
             ' sent as "12" by CStr.
             cstart = Val(dtg.Rows(icount).Item("fromqn").ToString())
             cend = Val(dtg.Rows(icount).Item("toqn").ToString())
-            ci = "SELECT Qpcode,Qno,cans FROM fn_correctview (@qpcode,@cstart,@cend)order by qno"
+            sql = "SELECT Qpcode,Qno,cans FROM fn_correctview (@qpcode,@cstart,@cend)order by qno"
             dte = New DataTable
-            dae = New SqlClient.SqlDataAdapter(ci, cn)
+            dae = New SqlClient.SqlDataAdapter(sql, cn)
             dae.SelectCommand.Parameters.AddWithValue("@qpcode", Trim(Textbox1.Text))
             dae.SelectCommand.Parameters.AddWithValue("@cstart", CStr(cstart))
             dae.SelectCommand.Parameters.AddWithValue("@cend", CStr(cend))
@@ -160,10 +160,10 @@ Partial Public Class Editcorrectanswers
             Groupbox1.Header = dtg.Rows(icount).Item("group1").ToString()
             cstart = Val(dtg.Rows(icount).Item("fromqn").ToString())
             cend = Val(dtg.Rows(icount).Item("toqn").ToString())
-            Dim cj As Object
-            cj = "SELECT Qpcode,Qno,cans FROM fn_correctview (@qpcode,@cstart,@cend)order by qno"
+            Dim sql As String
+            sql = "SELECT Qpcode,Qno,cans FROM fn_correctview (@qpcode,@cstart,@cend)order by qno"
             dte = New DataTable
-            dae = New SqlClient.SqlDataAdapter(cj, cn)
+            dae = New SqlClient.SqlDataAdapter(sql, cn)
             dae.SelectCommand.Parameters.AddWithValue("@qpcode", Trim(Textbox1.Text))
             dae.SelectCommand.Parameters.AddWithValue("@cstart", CStr(cstart))
             dae.SelectCommand.Parameters.AddWithValue("@cend", CStr(cend))
@@ -206,10 +206,10 @@ Partial Public Class Editcorrectanswers
             Groupbox1.Header = dtg.Rows(icount).Item("group1").ToString()
             cstart = Val(dtg.Rows(icount).Item("fromqn").ToString())
             cend = Val(dtg.Rows(icount).Item("toqn").ToString())
-            Dim ck As Object
-            ck = "SELECT Qpcode,Qno,cans FROM fn_correctview (@qpcode,@cstart,@cend)order by qno"
+            Dim sql As String
+            sql = "SELECT Qpcode,Qno,cans FROM fn_correctview (@qpcode,@cstart,@cend)order by qno"
             dte = New DataTable
-            dae = New SqlClient.SqlDataAdapter(ck, cn)
+            dae = New SqlClient.SqlDataAdapter(sql, cn)
             dae.SelectCommand.Parameters.AddWithValue("@qpcode", Trim(Textbox1.Text))
             dae.SelectCommand.Parameters.AddWithValue("@cstart", CStr(cstart))
             dae.SelectCommand.Parameters.AddWithValue("@cend", CStr(cend))
