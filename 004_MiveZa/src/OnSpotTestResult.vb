@@ -52,7 +52,7 @@ Public Class OnSpotTestResult
         With e
             ' Only digits, numpad digits, backspace (8), delete (46) and key code 93 are let
             ' through.
-            If Not IsNumeric(Chr(.KeyCode)) And Not .KeyCode = 8 And Not .KeyCode = 46 And (.KeyCode < Keys.NumPad0 Or .KeyCode > Keys.NumPad9) And Not .KeyCode = 93 Then
+            If Not IsNumeric(Chr(.KeyCode)) And Not .KeyCode = Keys.Back And Not .KeyCode = Keys.Delete And (.KeyCode < Keys.NumPad0 Or .KeyCode > Keys.NumPad9) And Not .KeyCode = Keys.Apps Then
                 .SuppressKeyPress = True
             End If
             ' This runs after the filter and overrides it, so C and V get through whether or not
@@ -64,7 +64,7 @@ Public Class OnSpotTestResult
     End Sub
     Private Sub txtMathsScore_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtMathsScore.KeyDown
         With e
-            If Not IsNumeric(Chr(.KeyCode)) And Not .KeyCode = 8 And Not .KeyCode = 46 And (.KeyCode < Keys.NumPad0 Or .KeyCode > Keys.NumPad9) And Not .KeyCode = 93 Then
+            If Not IsNumeric(Chr(.KeyCode)) And Not .KeyCode = Keys.Back And Not .KeyCode = Keys.Delete And (.KeyCode < Keys.NumPad0 Or .KeyCode > Keys.NumPad9) And Not .KeyCode = Keys.Apps Then
                 .SuppressKeyPress = True
             End If
             If .KeyCode = Keys.C Or .KeyCode = Keys.ControlKey Or .KeyCode = Keys.V Then
@@ -74,7 +74,7 @@ Public Class OnSpotTestResult
     End Sub
     Private Sub txtMATScore_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtMATScore.KeyDown
         With e
-            If Not IsNumeric(Chr(.KeyCode)) And Not .KeyCode = 8 And Not .KeyCode = 46 And (.KeyCode < Keys.NumPad0 Or .KeyCode > Keys.NumPad9) And Not .KeyCode = 93 Then
+            If Not IsNumeric(Chr(.KeyCode)) And Not .KeyCode = Keys.Back And Not .KeyCode = Keys.Delete And (.KeyCode < Keys.NumPad0 Or .KeyCode > Keys.NumPad9) And Not .KeyCode = Keys.Apps Then
                 .SuppressKeyPress = True
             End If
             If .KeyCode = Keys.C Or .KeyCode = Keys.ControlKey Or .KeyCode = Keys.V Then

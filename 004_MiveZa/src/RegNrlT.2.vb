@@ -123,7 +123,7 @@ Partial Public Class RegNrlT
             txtStatus.MaxLength = 20
             ' Chr of key codes 48 to 57 gives the digits "0" to "9". Codes 96 to 105 are the
             ' numeric keypad digits. Back, Delete and Apps are also let through.
-            If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < 96 Or e.KeyCode > 105) And e.KeyCode <> Keys.Apps Then
+            If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9) And e.KeyCode <> Keys.Apps Then
                 e.SuppressKeyPress = True
             End If
             ' Runs after the digit filter so that Ctrl, C and V presses are never blocked, which
@@ -133,7 +133,7 @@ Partial Public Class RegNrlT
             End If
         ElseIf optENo.Checked = True Then
             txtStatus.MaxLength = 13
-            If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < 96 Or e.KeyCode > 105) And e.KeyCode <> Keys.Apps Then
+            If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9) And e.KeyCode <> Keys.Apps Then
                 e.SuppressKeyPress = True
             End If
             If e.KeyCode = Keys.C Or e.KeyCode = Keys.ControlKey Or e.KeyCode = Keys.V Then
@@ -141,7 +141,7 @@ Partial Public Class RegNrlT
             End If
         ElseIf optMobile.Checked = True Then
             txtStatus.MaxLength = 10
-            If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < 96 Or e.KeyCode > 105) And e.KeyCode <> Keys.Apps Then
+            If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9) And e.KeyCode <> Keys.Apps Then
                 e.SuppressKeyPress = True
             End If
             If e.KeyCode = Keys.C Or e.KeyCode = Keys.ControlKey Or e.KeyCode = Keys.V Then

@@ -38,8 +38,8 @@ Partial Public Class RegNrlT
 
         ' Top-row digits pass because their key codes equal the characters "0" to "9". 8 is
         ' Backspace, 46 Delete, 96 to 105 the keypad digits. Every other key is suppressed.
-        If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> 8 And e.KeyCode <> 46 Then
-            If e.KeyCode < 96 Or e.KeyCode > 105 Then
+        If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete Then
+            If e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9 Then
                 e.SuppressKeyPress = True
             End If
         End If
@@ -115,8 +115,8 @@ Partial Public Class RegNrlT
     Private Sub txtMMob_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMMob.KeyDown
         txtMMob.MaxLength = 10
 
-        If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> 8 And e.KeyCode <> 46 Then
-            If e.KeyCode < 96 Or e.KeyCode > 105 Then
+        If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete Then
+            If e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9 Then
                 e.SuppressKeyPress = True
             End If
         End If
@@ -145,8 +145,8 @@ Partial Public Class RegNrlT
         ' Caps the PIN at 6 digits.
         txtPIN.MaxLength = 6
 
-        If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> 8 And e.KeyCode <> 46 Then
-            If e.KeyCode < 96 Or e.KeyCode > 105 Then
+        If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete Then
+            If e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9 Then
                 e.SuppressKeyPress = True
             End If
         End If
@@ -159,8 +159,8 @@ Partial Public Class RegNrlT
         ' Caps the Aadhaar number at 12 digits.
         txtAadhaar.MaxLength = 12
 
-        If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> 8 And e.KeyCode <> 46 Then
-            If e.KeyCode < 96 Or e.KeyCode > 105 Then
+        If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete Then
+            If e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9 Then
                 e.SuppressKeyPress = True
             End If
         End If
@@ -172,8 +172,8 @@ Partial Public Class RegNrlT
     Private Sub txtSchPIN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSchPIN.KeyDown
         txtSchPIN.MaxLength = 6
 
-        If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> 8 And e.KeyCode <> 46 Then
-            If e.KeyCode < 96 Or e.KeyCode > 105 Then
+        If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete Then
+            If e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9 Then
                 e.SuppressKeyPress = True
             End If
         End If

@@ -171,8 +171,7 @@ Partial Public Class feecalc5
                     Dim Dt_PG As New DataTable
                     'With Command object 
                     Dim Cmd_PG As New SqlCommand("sp_Sov_Feecalc5_PG")
-                    ' 4 is CommandType.StoredProcedure.
-                    Cmd_PG.CommandType = 4
+                    Cmd_PG.CommandType = CommandType.StoredProcedure
                     Cmd_PG.Parameters.Clear()
                     Cmd_PG.Parameters.AddWithValue("@Option", "CheckPaymentStatusPG")
                     Cmd_PG.Parameters.AddWithValue("@RegNo", current_regno)
@@ -315,7 +314,7 @@ Partial Public Class feecalc5
                         Dim dres As New DataTable
                         Dim wres As SqlCommand
                         wres = New SqlCommand("sp_getwalletN")
-                        wres.CommandType = 4
+                        wres.CommandType = CommandType.StoredProcedure
                         wres.Parameters.Clear()
                         ' @wcode is BigInt, so a non-numeric wallet id fails when the procedure
                         ' runs. That failure becomes an "Error" row through the Catch below.

@@ -23,7 +23,7 @@ Partial Public Class feecalc5
         tabl3.DefaultCell.BorderWidth = 0
         ph = New Phrase(ca, FontFactory.GetFont("calibri", 5, iTextSharp.text.Font.NORMAL, iTextSharp.text.Color.BLACK))
         acell = New PdfPCell(ph)
-        acell.HorizontalAlignment = 5
+        acell.HorizontalAlignment = PdfPCell.ALIGN_MIDDLE
         acell.Border = 1
         acell.BorderWidthTop = 0.05
         acell.VerticalAlignment = Element.ALIGN_CENTER
@@ -31,7 +31,7 @@ Partial Public Class feecalc5
 
         ph = New Phrase("Page " & pagecnt.ToString, FontFactory.GetFont("calibri", 5, iTextSharp.text.Font.NORMAL, iTextSharp.text.Color.BLACK))
         acell = New PdfPCell(ph)
-        acell.HorizontalAlignment = 5
+        acell.HorizontalAlignment = PdfPCell.ALIGN_MIDDLE
         acell.Border = 1
         acell.BorderWidthTop = 0.05
         acell.VerticalAlignment = Element.ALIGN_CENTER

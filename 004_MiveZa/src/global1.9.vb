@@ -16,14 +16,14 @@ Partial Module global1
             .DefaultCell.Border = 0
             .DefaultCell.BorderWidth = 0
         End With
-        Dim c1 As New PdfPCell(New Phrase(ca, FontFactory.GetFont("calibri", 5, 0, iTextSharp.text.Color.BLACK)))
+        Dim c1 As New PdfPCell(New Phrase(ca, FontFactory.GetFont("calibri", 5, iTextSharp.text.Font.NORMAL, iTextSharp.text.Color.BLACK)))
         c1.HorizontalAlignment = PdfPCell.ALIGN_MIDDLE
         ' Border value 1 is the top edge only, drawing a thin rule above the footer text.
         c1.Border = 1
         c1.BorderWidthTop = 0.05
         c1.VerticalAlignment = Element.ALIGN_CENTER
         table1.AddCell(c1)
-        c1 = New PdfPCell(New Phrase(" ", FontFactory.GetFont("calibri", 5, 0, iTextSharp.text.Color.BLACK)))
+        c1 = New PdfPCell(New Phrase(" ", FontFactory.GetFont("calibri", 5, iTextSharp.text.Font.NORMAL, iTextSharp.text.Color.BLACK)))
         c1.HorizontalAlignment = PdfPCell.ALIGN_MIDDLE
         c1.Border = 1
         c1.BorderWidthTop = 0.05
