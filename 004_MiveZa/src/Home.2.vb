@@ -94,13 +94,11 @@ Partial Public Class Home
         axx(0) = New SqlParameter("@userid", SqlDbType.NVarChar, 20)
         axx(0).Direction = ParameterDirection.Input
         Dim TestArray() As String
-        Dim splrr As String
-        splrr = DEFAULTUSER
 
         ' Split always returns at least one element, so the parameter gets the text before the
         ' first "-". For example, "12345-ABC" gives "12345", and a value without "-" is sent
         ' whole.
-        TestArray = splrr.Split("-")   '  string will be converted into string array by split function
+        TestArray = DEFAULTUSER.Split("-")   '  string will be converted into string array by split function
         If TestArray.Length > 0 Then
             axx(0).Value = TestArray(0)
         End If

@@ -233,7 +233,7 @@ Public Class ImportAndSendEMail
             ' The round trip through yyyy-MM-dd leaves only the date part, at midnight.
             dFromDate = Convert.ToDateTime(Strline1)
             Dim dataset As New DataTable
-            Dim OleAdp As New OleDbDataAdapter(Convert.ToString("SELECT *  FROM [") + TABLE_NAME + "]", conClientt)
+            Dim OleAdp As New OleDbDataAdapter("SELECT *  FROM [" + TABLE_NAME + "]", conClientt)
             Try
                 OleAdp.Fill(dataset)
                 ' These six appends must keep this order, because the bulk copy maps by position.
@@ -320,9 +320,7 @@ Public Class ImportAndSendEMail
             btnProceed.Enabled = False
             cmdImport.Enabled = False
             txtFileName.Text = ""
-            Dim ii As String
-            ii = dt.Rows(0).Item(0).ToString
-            MsgBox(ii + " messages are now ready for delivery.", MsgBoxStyle.OkOnly)
+            MsgBox(dt.Rows(0).Item(0).ToString + " messages are now ready for delivery.", MsgBoxStyle.OkOnly)
             btnSendWhatsApp.Enabled = True
             btnSendWhatsApp.Visible = True
 

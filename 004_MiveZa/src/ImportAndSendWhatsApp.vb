@@ -319,7 +319,7 @@ Public Class ImportAndSendWhatsApp
             ' SqlBulkCopy has no column mappings here, so it matches columns by position. The
             ' sheet's columns must be in the same order as dbo.SendWhatsApp_Sov_Tmp, and
             ' SovUserid, added last, must fall on that table's last column.
-            Using da As OleDbDataAdapter = New OleDbDataAdapter(System.Convert.ToString("SELECT *  FROM [") & sheetname & "]", conClientt)
+            Using da As OleDbDataAdapter = New OleDbDataAdapter("SELECT *  FROM [" & sheetname & "]", conClientt)
                 da.Fill(dt1)
                 ' Every row is tagged with the current user, the same value later passed as
                 ' @Userid and @User.

@@ -190,9 +190,7 @@ Public Class NEFTInterCompanyTransfer
                         DataGridView2(col, row).Value = "Elnotor"
                     End If
                 Else
-                    Dim Boolval As Boolean
-                    Boolval = CurrentCompany.ToString().Contains("SOLRENOR Ltd")
-                    If Boolval Then
+                    If CurrentCompany.ToString().Contains("SOLRENOR Ltd") Then
                         If row = 0 And col = 1 Then
                             DataGridView2(col, row).Value = "PelvaVex"
                         End If

@@ -300,7 +300,7 @@ Partial Public Class enrapp
                     table.AddCell(tablepic)
 
                 Finally
-                    If Not ms3 Is Nothing Then CType(ms3, IDisposable).Dispose()
+                    If Not ms3 Is Nothing Then ms3.Dispose()
                 End Try
             Else
                 'if student image is not present at his/her sovereign ID card we choose this student image - so that his/her enrollment/student Id card can be printed without photo
@@ -346,7 +346,7 @@ Partial Public Class enrapp
 
                         table.AddCell(tablepic)
                     Finally
-                        If Not ms3 Is Nothing Then CType(ms3, IDisposable).Dispose()
+                        If Not ms3 Is Nothing Then ms3.Dispose()
                     End Try
                 Catch ex As Exception
 

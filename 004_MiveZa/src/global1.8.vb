@@ -195,11 +195,11 @@ Partial Module global1
         ph.Add(New Chunk(mname.ToString, font1))
         ph.Add(New Chunk(" a sum of Rs. ", font2))
         ph.Add(New Chunk(cta.ToString & "/-", font1))
-        Dim reg As String
+        Dim amountInWords As String
         ' The amount in words is derived from the same rounded cta, so figures and words always
         ' agree.
-        reg = numtochar(cta)
-        ph.Add(New Chunk("( " & "Rupees " & reg.ToString & " Only)", font1))
+        amountInWords = numtochar(cta)
+        ph.Add(New Chunk("( " & "Rupees " & amountInWords & " Only)", font1))
         ph.Add(New Chunk(" towards Tax Revision on the Course Fee of the student.", font2))
         cell.FixedHeight = 400
 

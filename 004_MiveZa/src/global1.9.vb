@@ -166,7 +166,7 @@ Partial Module global1
         If num = 0 Then
             Return outVal.Trim
         ElseIf num < 20 Then
-            outVal &= " " & lessThanTwenty(CInt(num))
+            outVal &= " " & lessThanTwenty(num)
         Else
             place = num \ 10
             num = num Mod 10
@@ -176,7 +176,7 @@ Partial Module global1
             outVal &= " " & lessThanHundred(place - 2)
 
             If num > 0 Then
-                outVal &= " " & lessThanTwenty(CInt(num))
+                outVal &= " " & lessThanTwenty(num)
             End If
         End If
 

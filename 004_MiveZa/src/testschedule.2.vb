@@ -355,8 +355,7 @@ Partial Public Class testschedule
                 End If
             Next
 
-            Dim vsaveq = savenow()
-            If InStr(vsaveq, "Error") > 0 Then
+            If InStr(savenow(), "Error") > 0 Then
                 MsgBox("Error  in saving.")
                 Exit Sub
             End If

@@ -255,8 +255,8 @@ Partial Public Class testschedule
             ' 9 (SovUser). Fill matches sheet headers to these names and converts values to the
             ' declared types. A Seatno above 32767 or a non-date Testdate fails the fill.
             dt.Columns.AddRange(New DataColumn() {New DataColumn("Slno", GetType(Int32)), New DataColumn("Testcentre", GetType(String)), New DataColumn("Testdate", GetType(DateTime)), New DataColumn("Regno", GetType(String)), New DataColumn("Roomname", GetType(String)), New DataColumn("Seatno", GetType(Int16)), New DataColumn("Session1OMR", GetType(String)), New DataColumn("Session2OMR", GetType(String)), New DataColumn("Regcentre", GetType(String)), New DataColumn("SovUser", GetType(String))})
-            Using great As New OleDbDataAdapter(Convert.ToString("SELECT * FROM [") & sheetName & "]", connExcel)
-                great.Fill(dt)
+            Using adapter As New OleDbDataAdapter("SELECT * FROM [" & sheetName & "]", connExcel)
+                adapter.Fill(dt)
                 For i As Integer = 0 To dt.Rows.Count - 1
                     ' Every row takes this centre code and user, replacing whatever the sheet held
                     ' in those columns.
