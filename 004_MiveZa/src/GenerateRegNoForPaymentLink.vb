@@ -110,15 +110,15 @@ Public Class GenerateRegNoForPaymentLink
         cmd.CommandType = CommandType.StoredProcedure
         cmd.Parameters.Clear()
 
-        Dim Scenter As SqlParameter = New SqlParameter("@Option", SqlDbType.VarChar, 50)
-        Scenter.Direction = ParameterDirection.Input
-        Scenter.Value = "Select"
-        cmd.Parameters.Add(Scenter)
+        Dim pOption As SqlParameter = New SqlParameter("@Option", SqlDbType.VarChar, 50)
+        pOption.Direction = ParameterDirection.Input
+        pOption.Value = "Select"
+        cmd.Parameters.Add(pOption)
 
-        Dim Sstudentname As SqlParameter = New SqlParameter("@RegCentre", SqlDbType.VarChar, 50)
-        Sstudentname.Direction = ParameterDirection.Input
-        Sstudentname.Value = DEFAULTRCCODE
-        cmd.Parameters.Add(Sstudentname)
+        Dim pRegCentre As SqlParameter = New SqlParameter("@RegCentre", SqlDbType.VarChar, 50)
+        pRegCentre.Direction = ParameterDirection.Input
+        pRegCentre.Value = DEFAULTRCCODE
+        cmd.Parameters.Add(pRegCentre)
 
         Dim da As SqlDataAdapter = New SqlDataAdapter(cmd)
         cmd.Connection = OpenConnection()

@@ -15,21 +15,21 @@ Partial Public Class Home
     ''' </summary>
     Private Sub adjustscreen()
         Dim screens() As Screen = Screen.AllScreens
-        Dim range As Integer
+        Dim screenHeight As Integer
 
         ' Sizes are taken from the first entry of Screen.AllScreens, not from the screen the form
         ' is shown on.
-        range = screens(0).Bounds.Height
-        Dim huegr As Integer = screens(0).Bounds.Width
+        screenHeight = screens(0).Bounds.Height
+        Dim screenWidth As Integer = screens(0).Bounds.Width
 
         ' Height zero collapses the top panel entirely.
         Panel1.Height = 0
         ' For a 1080-pixel height, 1080 × 0.016 = 17.28, and CInt rounds that to 17.
-        Panel2.Height = CInt(range * 0.016)
+        Panel2.Height = CInt(screenHeight * 0.016)
         ' For a 1920-pixel width, 1920 × 0.008 = 15.36, which rounds to 15. Panel4 gets the same
         ' width.
-        Panel3.Width = CInt(huegr * 0.008)
-        Panel4.Width = CInt(huegr * 0.008)
+        Panel3.Width = CInt(screenWidth * 0.008)
+        Panel4.Width = CInt(screenWidth * 0.008)
 
         Me.BackColor = Color.FromArgb(255, 204, 1)
 

@@ -329,7 +329,7 @@ Public Class ImportAndSendEMail
     End Sub
     Private Sub btnSendWhatsApp_Click(sender As Object, e As EventArgs) Handles btnSendWhatsApp.Click
         Dim obj As New SendWhatsAppDLL.SendWhatsApp
-        Dim sesult As String
+        Dim result As String
         Dim CountMesg As Integer
         ' Reading and updating the queue go through Conn, while staging and the insert procedure
         ' use CN1.
@@ -358,10 +358,10 @@ Public Class ImportAndSendEMail
                         P3 = dt.Rows(i)(6)
                         Msg = dt.Rows(i)(7)
                         AutoID = dt.Rows(i)(8)
-                        sesult = obj.SendWhatsAppMsg(template_name, channel, mobile, Language, P1, P2, P3, Msg)
+                        result = obj.SendWhatsAppMsg(template_name, channel, mobile, Language, P1, P2, P3, Msg)
                         ' Only the exact string "1" counts as delivered. Every other result is
                         ' recorded as Fail.
-                        If sesult = "1" Then
+                        If result = "1" Then
                             UpdateTable(mobile, ENo, AutoID, "Success")
                             CountMesg += 1
                         Else

@@ -212,7 +212,7 @@ Partial Public Class RegNrlT
     ''' <summary>
     ''' This handler is wired to GotFocus, so it clears the box when focus arrives.
     ''' </summary>
-    Private Sub txtLN_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLN.GotFocus
+    Private Sub txtLN_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLN.GotFocus
         If Trim(txtLN.Text) = "Last Name" Then
             txtLN.Text = ""
         End If

@@ -481,14 +481,14 @@ Partial Public Class RegNrlT
         End If
 
         If txtTD.Text <> "ddMMyyyy" Then
-            Dim dob As String
+            Dim testDate As String
             Try
                 d = DateTime.ParseExact(Trim(txtTD.Text), "ddMMyyyy", System.Globalization.CultureInfo.InvariantCulture)
 
 
                 Dim dte = Convert.ToDateTime(d)
 
-                dob = (dte.ToString("yyyy-MM-dd"))
+                testDate = (dte.ToString("yyyy-MM-dd"))
 
                 ' Test dates up to 30 days in the past still go to the eligibility check; anything
                 ' older is rejected with EC-3 without querying the database.

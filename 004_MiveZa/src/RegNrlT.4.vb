@@ -187,13 +187,13 @@ Partial Public Class RegNrlT
                                 txtEnrOrRegNo.Text = ""
                             End If
                             If String.IsNullOrEmpty(dtvaluesFetched.Rows(0).Item(23).ToString()) = False Then
-                                Dim vnotd = dtvaluesFetched.Rows(0).Item(23).ToString()
+                                Dim category = dtvaluesFetched.Rows(0).Item(23).ToString()
                                 ' The stored category is added to the list so the combo can show
                                 ' it even if it is not in the loaded set. btnGo reloads the list
                                 ' through getCasteCategory before every lookup, so added items do
                                 ' not pile up across searches.
-                                cmbCategory.Items.Add(vnotd)
-                                cmbCategory.Text = vnotd
+                                cmbCategory.Items.Add(category)
+                                cmbCategory.Text = category
                                 cmbCategory.Enabled = False
                             Else
                                 cmbCategory.Text = ""

@@ -330,8 +330,8 @@ Partial Public Class RegNrlT
         ' is taken from the first-name box. "Aa Bb" becomes first "Aa " and last "Bb". "Aa Bb Cc"
         ' becomes first "Aa Bb " and last "Cc". A single word leaves both boxes as they are.
         If txtFN.Text <> "First Name" And txtLN.Text = "Last Name" Then
-            Dim Fname As String = ""
-            Dim Lname As String = ""
+            Dim lastName As String = ""
+            Dim firstName As String = ""
             Dim x As Integer = 1
 
             Dim yourString As String = txtFN.Text.ToString
@@ -344,25 +344,25 @@ Partial Public Class RegNrlT
             ' still advance x.
             For Each word In words
                 If x = 2 Then
-                    Fname = ""
-                    Fname = Fname + Replace(word, " ", "")
+                    lastName = ""
+                    lastName = lastName + Replace(word, " ", "")
                 End If
                 If x = 3 Then
-                    Fname = ""
-                    Fname = Fname + Replace(word, " ", "")
+                    lastName = ""
+                    lastName = lastName + Replace(word, " ", "")
                 End If
                 If x = 4 Then
-                    Fname = ""
-                    Fname = Fname + Replace(word, " ", "")
+                    lastName = ""
+                    lastName = lastName + Replace(word, " ", "")
                 End If
                 x = x + 1
             Next
-            If Fname <> "" Then
+            If lastName <> "" Then
                 ' Replace removes every occurrence of the chosen word, not only the last one. The
                 ' removed text's surrounding space is left behind.
-                Lname = txtFN.Text.ToString.Replace(Fname, "")
-                txtFN.Text = Lname
-                txtLN.Text = Fname
+                firstName = txtFN.Text.ToString.Replace(lastName, "")
+                txtFN.Text = firstName
+                txtLN.Text = lastName
             End If
 
         End If

@@ -409,13 +409,13 @@ Partial Public Class RegNrlT
         ' The placeholder means no collected date, so nothing is validated.
         If txtBD.Text <> "ddMMyyyy" Then
             Try
-                Dim birthDate As Date = Date.ParseExact(Trim(txtBD.Text), "ddMMyyyy", System.Globalization.CultureInfo.InvariantCulture)
-                Dim varbirthDate1 = Convert.ToDateTime(birthDate)
+                Dim backDate As Date = Date.ParseExact(Trim(txtBD.Text), "ddMMyyyy", System.Globalization.CultureInfo.InvariantCulture)
+                Dim varbirthDate1 = Convert.ToDateTime(backDate)
                 Dim varbirthdate As String = varbirthDate1.ToString("yyyy-MM-dd")
                 ' With back-dating on, the date may be at most 7 days back: 7 days ago passes, 8
                 ' days ago is rejected.
                 If chkBD.Checked = True Then
-                    If birthDate >= Today.AddDays(-7) Then
+                    If backDate >= Today.AddDays(-7) Then
 
                     Else
                         MsgBox("Backdated allowed only for last 7 days")
@@ -424,7 +424,7 @@ Partial Public Class RegNrlT
                 End If
                 ' Today or any later date is always rejected; without back-dating any past date
                 ' passes. These checks only warn, and the text is left as typed.
-                If birthDate >= Today Then
+                If backDate >= Today Then
                     MsgBox("Collected date is Invalid")
                     Exit Sub
                 End If

@@ -126,7 +126,7 @@ Partial Public Class enrapp
         Dim registrationId As String
         Dim studentid As String
         Dim DattaRegistrationId As DataTable
-        Dim upare As Integer
+        Dim rowIndex As Integer
 
 
         Dim sqlParams(0) As SqlClient.SqlParameter
@@ -145,14 +145,14 @@ Partial Public Class enrapp
                 MsgBox("Error - EnrollmentSync..." & DattaRegistrationId.Rows(0).Item(0).ToString)
                 Exit Function
             End If
-            For upare = 0 To DattaRegistrationId.Rows.Count - 1
+            For rowIndex = 0 To DattaRegistrationId.Rows.Count - 1
                 ' The procedure's column order is a contract: 0 registration id, 1 student id sent
                 ' as the enrollment number, 2 and 3 dates, 6 to 16 the remaining fields; columns 4
                 ' and 5 are not read. A DBNull in any read column fails the string conversion and
                 ' stops the loop.
-                registrationId = DattaRegistrationId.Rows(upare).Item(0)
-                studentid = DattaRegistrationId.Rows(upare).Item(1)
-                enrollmentdate = DattaRegistrationId.Rows(upare).Item(2)
+                registrationId = DattaRegistrationId.Rows(rowIndex).Item(0)
+                studentid = DattaRegistrationId.Rows(rowIndex).Item(1)
+                enrollmentdate = DattaRegistrationId.Rows(rowIndex).Item(2)
                 ' Only an empty string skips the conversion. The text is parsed with the current
                 ' culture and resent as yyyy-MM-dd; text that does not parse throws, and since
                 ' this method has no Try the remaining rows are not sent.
@@ -162,7 +162,7 @@ Partial Public Class enrapp
                 Else
                     enrollmentdate = ""
                 End If
-                Commencedate = DattaRegistrationId.Rows(upare).Item(3)
+                Commencedate = DattaRegistrationId.Rows(rowIndex).Item(3)
                 If Not String.IsNullOrEmpty(Commencedate) Then
                     Dim dt As DateTime = Convert.ToDateTime(Commencedate)
                     Commencedate = dt.ToString("yyyy-MM-dd")
@@ -170,23 +170,23 @@ Partial Public Class enrapp
                     Commencedate = ""
                 End If
 
-                sid = DattaRegistrationId.Rows(upare).Item(6)
-                feeplancode = DattaRegistrationId.Rows(upare).Item(7)
-                enrolledby = DattaRegistrationId.Rows(upare).Item(8)
-                cautiondeposit = DattaRegistrationId.Rows(upare).Item(9)
-                pstudycentre = DattaRegistrationId.Rows(upare).Item(10)
-                cstudycentre = DattaRegistrationId.Rows(upare).Item(11)
-                pprogram = DattaRegistrationId.Rows(upare).Item(12)
-                cprogram = DattaRegistrationId.Rows(upare).Item(13)
-                transdate = DattaRegistrationId.Rows(upare).Item(14)
+                sid = DattaRegistrationId.Rows(rowIndex).Item(6)
+                feeplancode = DattaRegistrationId.Rows(rowIndex).Item(7)
+                enrolledby = DattaRegistrationId.Rows(rowIndex).Item(8)
+                cautiondeposit = DattaRegistrationId.Rows(rowIndex).Item(9)
+                pstudycentre = DattaRegistrationId.Rows(rowIndex).Item(10)
+                cstudycentre = DattaRegistrationId.Rows(rowIndex).Item(11)
+                pprogram = DattaRegistrationId.Rows(rowIndex).Item(12)
+                cprogram = DattaRegistrationId.Rows(rowIndex).Item(13)
+                transdate = DattaRegistrationId.Rows(rowIndex).Item(14)
                 If Not String.IsNullOrEmpty(transdate) Then
                     Dim dt As DateTime = Convert.ToDateTime(transdate)
                     transdate = dt.ToString("yyyy-MM-dd")
                 Else
                     transdate = ""
                 End If
-                admissionbatch = DattaRegistrationId.Rows(upare).Item(15)
-                Remarks = DattaRegistrationId.Rows(upare).Item(16)
+                admissionbatch = DattaRegistrationId.Rows(rowIndex).Item(15)
+                Remarks = DattaRegistrationId.Rows(rowIndex).Item(16)
 
                 EnrollmentSync(registrationId, studentid, sid, feeplancode, enrollmentdate, enrolledby, cautiondeposit, pstudycentre, cstudycentre, pprogram, cprogram, Commencedate, transdate, admissionbatch, Remarks, "Sovereign -> Enrollment Finalization")
             Next

@@ -27,7 +27,7 @@ Partial Public Class feecalc5
     ''' date against the due date and today.
     ''' </summary>
     Private Sub dgschol1_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgschol1.CellEndEdit
-        Dim tsalary As Integer
+        Dim totalCollected As Integer
         Dim i As Integer
         Dim colidx As Integer
         ' Per-edit values are reset so a previous wallet id or order id cannot carry into this
@@ -43,7 +43,7 @@ Partial Public Class feecalc5
         Button2.Enabled = True
         Select Case colidx
             Case 5
-                tsalary = 0
+                totalCollected = 0
                 ' The total is recomputed over every row on each amount edit, not adjusted by the
                 ' changed cell.
                 For i = 0 To dgschol1.RowCount - 1
@@ -53,12 +53,12 @@ Partial Public Class feecalc5
 
                             ' Val reads the leading number and gives 0 for text that does not
                             ' start with one, so blank or non-numeric amounts add nothing.
-                            tsalary = tsalary + Val(dgschol1(5, i).Value.ToString)
+                            totalCollected = totalCollected + Val(dgschol1(5, i).Value.ToString)
                         End If
                     End If
 
                 Next
-                lstat3.Text = "Total amount collected " & tsalary.ToString
+                lstat3.Text = "Total amount collected " & totalCollected.ToString
             Case 6
                 ' Clears the previous mode's amount, date, instrument and gateway cells before the
                 ' new mode fills them, so switching modes leaves no stale values.
@@ -312,26 +312,26 @@ Partial Public Class feecalc5
                     If Microsoft.VisualBasic.Trim(wcode) <> "" Then
 
                         Dim dres As New DataTable
-                        Dim wres As SqlCommand
-                        wres = New SqlCommand("sp_getwalletN")
-                        wres.CommandType = CommandType.StoredProcedure
-                        wres.Parameters.Clear()
+                        Dim cmdWallet As SqlCommand
+                        cmdWallet = New SqlCommand("sp_getwalletN")
+                        cmdWallet.CommandType = CommandType.StoredProcedure
+                        cmdWallet.Parameters.Clear()
                         ' @wcode is BigInt, so a non-numeric wallet id fails when the procedure
                         ' runs. That failure becomes an "Error" row through the Catch below.
                         Dim wcode1 As New SqlParameter("@wcode", SqlDbType.BigInt)
                         wcode1.Direction = ParameterDirection.Input
                         wcode1.Value = Microsoft.VisualBasic.Trim(wcode)
-                        wres.Parameters.Add(wcode1)
+                        cmdWallet.Parameters.Add(wcode1)
 
                         Dim amt As New SqlParameter("@amt", SqlDbType.BigInt)
                         amt.Direction = ParameterDirection.Input
                         amt.Value = dgschol1(1, rowval).Value
-                        wres.Parameters.Add(amt)
+                        cmdWallet.Parameters.Add(amt)
 
                         Dim trantype As New SqlParameter("@trantype", SqlDbType.NVarChar, 50)
                         trantype.Direction = ParameterDirection.Input
                         trantype.Value = "Enrollment"
-                        wres.Parameters.Add(trantype)
+                        cmdWallet.Parameters.Add(trantype)
 
                         Dim user As New SqlParameter("@user", SqlDbType.NVarChar, 50)
                         user.Direction = ParameterDirection.Input
@@ -341,12 +341,12 @@ Partial Public Class feecalc5
                         If auser.Length > 0 Then
                             user.Value = auser(0)
                         End If
-                        wres.Parameters.Add(user)
+                        cmdWallet.Parameters.Add(user)
 
                         Dim rno As New SqlParameter("@rno", SqlDbType.NVarChar, 50)
                         rno.Direction = ParameterDirection.Input
                         rno.Value = ""
-                        wres.Parameters.Add(rno)
+                        cmdWallet.Parameters.Add(rno)
 
                         Dim tdate As New SqlParameter("@tdate", SqlDbType.NVarChar, 10)
                         tdate.Direction = ParameterDirection.Input
@@ -354,20 +354,20 @@ Partial Public Class feecalc5
                         ' parameter.
                         tdate.Value = Convert.ToDateTime(Today).ToString("yyyy-MM-dd")
 
-                        wres.Parameters.Add(tdate)
+                        cmdWallet.Parameters.Add(tdate)
 
                         Dim infavor As New SqlParameter("@Infavour", SqlDbType.NVarChar, 250)
                         infavor.Direction = ParameterDirection.Input
                         infavor.Value = dgschol1(4, rowval).Value
-                        wres.Parameters.Add(infavor)
+                        cmdWallet.Parameters.Add(infavor)
 
                         Dim duedate As New SqlParameter("@duedate", SqlDbType.NVarChar, 25)
                         duedate.Direction = ParameterDirection.Input
                         duedate.Value = dgschol1(3, rowval).Value
-                        wres.Parameters.Add(duedate)
+                        cmdWallet.Parameters.Add(duedate)
 
-                        Dim da1 As New SqlDataAdapter(wres)
-                        wres.Connection = OpenConnection4()
+                        Dim da1 As New SqlDataAdapter(cmdWallet)
+                        cmdWallet.Connection = OpenConnection4()
                         Try
 
                             da1.Fill(dres)
@@ -378,7 +378,7 @@ Partial Public Class feecalc5
                             dres.Columns.Add("desc", Type.GetType("System.String"))
                             dres.Rows.Add(New Object() {"Error " + ex.ToString})
                         End Try
-                        CloseConnection(wres.Connection)
+                        CloseConnection(cmdWallet.Connection)
                         If dres.Rows.Count > 0 Then
                             If InStr(dres.Rows(0).Item(0).ToString, "Error") > 0 Then
                                 MsgBox(dres.Rows(0).Item(0).ToString)

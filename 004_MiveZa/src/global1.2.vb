@@ -158,13 +158,13 @@ Partial Module global1
                                     ' Each stored split adds one row: column 1 gets field 0 and
                                     ' column 2 gets field 2.
                                     dgschol.RowCount = dgschol.RowCount + 1
-                                    Dim south As Object = dgschol.RowCount - 1
-                                    dgschol.Item(1, south).Value = dt.Rows(f)(0).ToString
-                                    dgschol.Item(2, south).Value = dt.Rows(f)(2).ToString
+                                    Dim newRow As Object = dgschol.RowCount - 1
+                                    dgschol.Item(1, newRow).Value = dt.Rows(f)(0).ToString
+                                    dgschol.Item(2, newRow).Value = dt.Rows(f)(2).ToString
 
                                     ' Every new split line takes the amount in column 3 of the
                                     ' ticked row.
-                                    dgschol.Item(3, south).Value = dgschol.Item(3, l).Value
+                                    dgschol.Item(3, newRow).Value = dgschol.Item(3, l).Value
                                     il = il + 1
                                 Next
                             End If

@@ -10,7 +10,7 @@ Partial Module global1
     ''' </summary>
     Function updatesplit(ByRef dgschol As Object) As String
         Dim k As String = ""
-        Dim sur As Integer = 0
+        Dim splitId As Integer = 0
         Dim scid As Integer = 0
 
         If splitok = True Then
@@ -25,8 +25,8 @@ Partial Module global1
                     End If
 
                     If (dgschol.Item(9, i).Value.ToString <> "") Then
-                        If sur < dgschol.Item(9, i).Value Then
-                            sur = dgschol.Item(9, i).Value
+                        If splitId < dgschol.Item(9, i).Value Then
+                            splitId = dgschol.Item(9, i).Value
                         End If
                     End If
 
@@ -38,14 +38,14 @@ Partial Module global1
             ' The new group and split numbers are one above the highest in the grid, e.g. highest
             ' 4 gives 5.
             scid = scid + 1
-            sur = sur + 1
+            splitId = splitId + 1
             Dim j As Integer = 0
             Dim row As Object
             ' The bound is read once, so rows appended below are never visited.
             For row = dgschol.RowCount - 1 To 0 Step -1
                 If dgschol.Item(0, row).Value = True Then
                     ' Every ticked row gets the new split number, not only the first.
-                    dgschol.Item(9, row).Value = sur
+                    dgschol.Item(9, row).Value = splitId
 
                     ' The instalments are fetched and added only once. Columns 1, 2, 5 and 7 come
                     ' from the last ticked row.
@@ -69,24 +69,24 @@ Partial Module global1
 
                             Dim k1 As Integer = 0
                             For k1 = 0 To myDataTable8.Rows.Count - 1
-                                Dim arrl As Object
+                                Dim newRow As Object
                                 dgschol.RowCount = dgschol.RowCount + 1
-                                arrl = dgschol.RowCount - 1
+                                newRow = dgschol.RowCount - 1
 
-                                dgschol.Item(1, arrl).Value = dgschol.Item(1, row).Value
-                                dgschol.Item(2, arrl).Value = dgschol.Item(2, row).Value
-                                dgschol.Item(3, arrl).Value = myDataTable8.Rows(k1).Item(0).ToString
-                                dgschol.Item(4, arrl).Value = myDataTable8.Rows(k1).Item(1).ToString
+                                dgschol.Item(1, newRow).Value = dgschol.Item(1, row).Value
+                                dgschol.Item(2, newRow).Value = dgschol.Item(2, row).Value
+                                dgschol.Item(3, newRow).Value = myDataTable8.Rows(k1).Item(0).ToString
+                                dgschol.Item(4, newRow).Value = myDataTable8.Rows(k1).Item(1).ToString
 
-                                dgschol.Item(5, arrl).Value = dgschol.Item(5, row).Value
+                                dgschol.Item(5, newRow).Value = dgschol.Item(5, row).Value
                                 ' Removes the column 5 percentage and rounds to a whole number,
                                 ' e.g. 1180 at 18 gives 1000. Exact halves round to even.
-                                dgschol.Item(6, arrl).Value = Math.Round(Val(myDataTable8.Rows(k1).Item(2).ToString) / (1 + (dgschol.Item(5, row).Value / 100)), 0)
-                                dgschol.Item(7, arrl).Value = dgschol.Item(7, row).Value
+                                dgschol.Item(6, newRow).Value = Math.Round(Val(myDataTable8.Rows(k1).Item(2).ToString) / (1 + (dgschol.Item(5, row).Value / 100)), 0)
+                                dgschol.Item(7, newRow).Value = dgschol.Item(7, row).Value
 
-                                dgschol.Item(8, arrl).Value = scid
-                                dgschol.Item(9, arrl).Value = sur
-                                dgschol.Item(10, arrl).Value = myDataTable8.Rows(k1).Item(2).ToString
+                                dgschol.Item(8, newRow).Value = scid
+                                dgschol.Item(9, newRow).Value = splitId
+                                dgschol.Item(10, newRow).Value = myDataTable8.Rows(k1).Item(2).ToString
                                 Dim param3(5) As SqlParameter
                                 param3(0) = New SqlParameter("@eno", SqlDbType.VarChar, 25)
                                 param3(0).Direction = ParameterDirection.Input
@@ -94,7 +94,7 @@ Partial Module global1
 
                                 param3(1) = New SqlParameter("@splitid", SqlDbType.VarChar, 25)
                                 param3(1).Direction = ParameterDirection.Input
-                                param3(1).Value = sur
+                                param3(1).Value = splitId
                                 param3(2) = New SqlParameter("@ClubidNew", SqlDbType.VarChar, 25)
                                 param3(2).Direction = ParameterDirection.Input
                                 param3(2).Value = scid
@@ -117,7 +117,7 @@ Partial Module global1
                                     ' A reply such as "OK17" puts "17" into column 8 in place of
                                     ' scid.
                                     If InStr(myDataTable9.Rows(0).Item(0).ToString, "OK") > 0 Then
-                                        dgschol.Item(8, arrl).Value = myDataTable9.Rows(0).Item(0).ToString.Substring(2)
+                                        dgschol.Item(8, newRow).Value = myDataTable9.Rows(0).Item(0).ToString.Substring(2)
                                     End If
                                 End If
                             Next

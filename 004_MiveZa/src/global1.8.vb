@@ -13,7 +13,7 @@ Partial Module global1
     Private Sub printdemand1(ByVal eno As String, ByRef doc1 As Object, ByVal cl As String, ByRef wri As Object, ByVal cc As String, ByVal ins As String)
 
         Dim sname As String, mname As String, prog As String, batch As String, sc As String
-        Dim docter2 As String
+        Dim instCode As String
 
         sname = ""
         mname = ""
@@ -58,7 +58,7 @@ Partial Module global1
         sparam(0).Direction = ParameterDirection.Input
         sparam(0).Value = sc
         Dim dt1 As New DataTable
-        docter2 = ""
+        instCode = ""
         dt1 = enrcheck("sp_getstudy", sparam)
         If dt1.Rows.Count > 0 Then
             If InStr(dt1.Rows(0).Item(0).ToString, "Error") > 0 Then
@@ -66,8 +66,8 @@ Partial Module global1
                 Exit Sub
             End If
             eidno = dt1.Rows(0).Item(0).ToString
-            ' docter2 selects the centre name for "For ..." and is passed to addfooter.
-            docter2 = dt1.Rows(0).Item(1).ToString
+            ' instCode selects the centre name for "For ..." and is passed to addfooter.
+            instCode = dt1.Rows(0).Item(1).ToString
             cp = dt1.Rows(0).Item(2).ToString
         End If
 
@@ -334,11 +334,11 @@ Partial Module global1
 
         Dim sqpar(0) As SqlParameter
 
-        ' The value is sent with a size of 5, so a longer docter2 is cut to five characters before
+        ' The value is sent with a size of 5, so a longer instCode is cut to five characters before
         ' sp_getcname sees it.
         sqpar(0) = New SqlParameter("@code", SqlDbType.NVarChar, 5)
         sqpar(0).Direction = ParameterDirection.Input
-        sqpar(0).Value = docter2
+        sqpar(0).Value = instCode
         Dim dt8 As New DataTable
         dt8 = enrcheck("sp_getcname", sqpar)
         Dim dname As String = ""
@@ -399,7 +399,7 @@ Partial Module global1
         ' placed on the current page.
         doc1.Add(heading)
 
-        addfooter(wri, cl, docter2)
+        addfooter(wri, cl, instCode)
         Dim temp As String
         temp = IO.Path.GetTempPath()
         ' Only the first "file:\" is removed. GetTempPath ends with a separator, so appending

@@ -654,33 +654,33 @@ Partial Module global1
     ''' error row. An unset CN1 fails the same way.
     ''' </summary>
     Function OpenConnection() As SqlConnection
-        Dim cn5 As New SqlConnection(CN1)
+        Dim conn As New SqlConnection(CN1)
         Try
-            cn5.Open()
+            conn.Open()
         Catch ex As Exception
         End Try
-        Return cn5
+        Return conn
     End Function
 
     ''' <summary>
     ''' Same quiet-open rule as OpenConnection, for ConDelhi.
     ''' </summary>
     Function OpenConnectionDel() As SqlConnection
-        Dim cn5 As New SqlConnection(ConDelhi)
+        Dim conn As New SqlConnection(ConDelhi)
         Try
-            cn5.Open()
+            conn.Open()
         Catch ex As Exception
         End Try
-        Return cn5
+        Return conn
     End Function
 
     Function OpenConnectionR() As SqlConnection
-        Dim cn5 As New SqlConnection(CNR)
+        Dim conn As New SqlConnection(CNR)
         Try
-            cn5.Open()
+            conn.Open()
         Catch ex As Exception
         End Try
-        Return cn5
+        Return conn
     End Function
 
 
@@ -688,41 +688,39 @@ Partial Module global1
     ''' Same quiet-open rule as OpenConnection, for CN2.
     ''' </summary>
     Function OpenConnection2() As SqlConnection
-        Dim cn5 As New SqlConnection(CN2)
+        Dim conn As New SqlConnection(CN2)
         Try
-            cn5.Open()
+            conn.Open()
         Catch ex As Exception
         End Try
-        Return cn5
+        Return conn
     End Function
 
     Function OpenConnection3() As SqlConnection
-        Dim cn5 As New SqlConnection(CN3)
+        Dim conn As New SqlConnection(CN3)
         Try
-            cn5.Open()
+            conn.Open()
         Catch ex As Exception
         End Try
-        Return cn5
+        Return conn
     End Function
 
     Function OpenConnection3N() As SqlConnection
-        Dim cn5 As New SqlConnection(CN3N)
+        Dim conn As New SqlConnection(CN3N)
         Try
-            cn5.Open()
+            conn.Open()
         Catch ex As Exception
         End Try
-        Return cn5
+        Return conn
     End Function
 
     Function OpenConnection5() As SqlConnection
-        ' VB names ignore case, so the local cn5 hides the module field CN5. The global1 qualifier
-        ' makes this read the connection string and not the new local.
-        Dim cn5 As New SqlConnection(global1.CN5)
+        Dim conn As New SqlConnection(global1.CN5)
         Try
-            cn5.Open()
+            conn.Open()
         Catch ex As Exception
         End Try
-        Return cn5
+        Return conn
     End Function
 
 

@@ -1,4 +1,4 @@
-' The program's access to the sovereign database: part 001's DBClass.Sovereign (getSovereignSData,
+' The program's access to the sovereign database: the DBClass library's Sovereign (getSovereignSData,
 ' getSovereignSDataP) called in the form the code uses, and the academic year.
 Module sovereign
     Function getsdata(ByVal spname As String) As DataTable

@@ -30,7 +30,7 @@ Partial Public Class testschedule
             ' The date box must hold exactly dd-MM-yyyy; any other text makes ParseExact throw
             ' here, before anything is saved.
             Dim datee = DateTime.ParseExact(cmbtdate.Text.ToString, "dd-MM-yyyy", System.Globalization.CultureInfo.InvariantCulture)
-            Dim strsql = datee.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
+            Dim testDate = datee.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
             Dim dt2 As New DataTable
 
             Dim sqlparam1(3) As SqlClient.SqlParameter
@@ -43,7 +43,7 @@ Partial Public Class testschedule
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
                 sqlparam1(0).Value = cmbtdate.Text.Substring(6, 4).ToString + "-" + cmbtdate.Text.Substring(3, 2).ToString + "-" + cmbtdate.Text.Substring(0, 2).ToString
             Else
-                sqlparam1(0).Value = strsql
+                sqlparam1(0).Value = testDate
             End If
 
             sqlparam1(1) = New SqlClient.SqlParameter("@testcentre", SqlDbType.NVarChar, 20)
@@ -220,7 +220,7 @@ Partial Public Class testschedule
                 If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
                     sqlparam(16).Value = cmbtdate.Text.Substring(6, 4).ToString + "-" + cmbtdate.Text.Substring(3, 2).ToString + "-" + cmbtdate.Text.Substring(0, 2).ToString
                 Else
-                    sqlparam(16).Value = strsql
+                    sqlparam(16).Value = testDate
                 End If
 
                 sqlparam(17) = New SqlClient.SqlParameter("@testcentre", SqlDbType.NVarChar, 10)
@@ -364,7 +364,7 @@ Partial Public Class testschedule
             ' branch turn it back on.
             Me.Enabled = False
             Dim datee = DateTime.ParseExact(cmbtdate.Text.ToString, "dd-MM-yyyy", System.Globalization.CultureInfo.InvariantCulture)
-            Dim strsql = datee.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
+            Dim testDate = datee.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
             Dim dt2 As New DataTable
             Dim sqlparam1(3) As SqlClient.SqlParameter
 
@@ -374,7 +374,7 @@ Partial Public Class testschedule
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
                 sqlparam1(0).Value = cmbtdate.Text.Substring(6, 4).ToString + "-" + cmbtdate.Text.Substring(3, 2).ToString + "-" + cmbtdate.Text.Substring(0, 2).ToString
             Else
-                sqlparam1(0).Value = strsql
+                sqlparam1(0).Value = testDate
             End If
             sqlparam1(1) = New SqlClient.SqlParameter("@testcentre", SqlDbType.NVarChar, 20)
             sqlparam1(1).Direction = ParameterDirection.Input
