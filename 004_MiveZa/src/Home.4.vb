@@ -340,8 +340,8 @@ Partial Public Class Home
                     ' therefore sit in the hallticketModule subfolder beside it, or the "can not
                     ' find" message is shown.
                     If File.Exists(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe")) Then
-                        Dim ed = 6
-                        If ed = 6 Then
+                        Dim ed = MsgBoxResult.Yes
+                        If ed = MsgBoxResult.Yes Then
                             ' Process.Start returns at once. Home does not wait for the module or
                             ' watch its exit, so several copies can be started by repeated clicks.
                             Process.Start(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe"))

@@ -366,8 +366,8 @@ Partial Public Class RegNrlT
                                     Try
 
                                         If System.IO.File.Exists(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe")) Then
-                                            Dim count As Integer = 6
-                                            If count = 6 Then
+                                            Dim count As Integer = MsgBoxResult.Yes
+                                            If count = MsgBoxResult.Yes Then
                                                 ' The module is started without arguments. This form
                                                 ' does not wait for it or check its result.
                                                 Process.Start(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe"))

@@ -240,8 +240,8 @@ Partial Public Class RegNrlT
                 Try
                     If System.IO.File.Exists(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe")) Then
                         Dim app As Integer
-                        app = 6
-                        If app = 6 Then
+                        app = MsgBoxResult.Yes
+                        If app = MsgBoxResult.Yes Then
                             ' Started with no arguments and not waited on; this form carries on at
                             ' once.
                             System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "hallticketModule", "SovHallTicketNew.exe"))
