@@ -36,11 +36,13 @@ status=0
 for dir in CsTests VbTests; do
   for class in $(sed -nE 's/^\s*(public|Public) (sealed |NotInheritable )?(class|Class) (\w+Tests)\b.*/\4/p' tests/$dir/*.cs tests/$dir/*.vb 2>/dev/null); do
     # Mono at times hangs when a runner shuts down after its tests (the timer thread aborted on unload):
-    # such a runner is stopped and its class run once more.
+    # such a runner is stopped and its class run once more, on a fresh database (its first run saved rows).
     for try in 1 2; do
       (cd tests/$dir/bin/Debug/net48 && timeout -k 10 300 mono "$runner" $dir.dll -noshadow -parallel none -class "$dir.$class" -xml "$out/$class.xml")
       rc=$?
-      if { [ $rc -eq 124 ] || [ $rc -eq 137 ]; } && [ $try -eq 1 ]; then echo "$class: runner hung, run again"; continue; fi
+      if { [ $rc -eq 124 ] || [ $rc -eq 137 ]; } && [ $try -eq 1 ]; then
+        echo "$class: runner hung, run again"; bash stubs/SqlServer/stop.sh >/dev/null; bash stubs/SqlServer/start.sh >/dev/null; continue
+      fi
       [ $rc -eq 0 ] || status=1
       break
     done
