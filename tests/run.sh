@@ -24,10 +24,11 @@ bash stubs/SqlServer/start.sh || exit 1
 bash stubs/WebServer/stop.sh >/dev/null
 bash stubs/WebServer/start.sh || exit 1
 
-# Files the programs open (PDFs, workbooks) go to an xdg-open that only records them, not to a viewer.
+# Files the programs open (PDFs, workbooks) go to an xdg-open that only records them in OPENED_LOG, which
+# the tests read, not to a viewer.
 shim=$(mktemp -d)
 printf '#!/bin/sh\necho "$@" >> %s/opened.log\n' "$shim" > "$shim/xdg-open" && chmod +x "$shim/xdg-open"
-export PATH="$shim:$PATH"
+export PATH="$shim:$PATH" OPENED_LOG="$shim/opened.log"
 
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 out=$(mktemp -d)

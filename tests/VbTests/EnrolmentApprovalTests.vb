@@ -11,7 +11,6 @@ Public Class EnrolmentApprovalTests
     Private ReadOnly HomeForm As MiveZa.Home
 
     Public Sub New()
-        RecordOpenedFiles()
         HomeForm = SignIn("13983", "sunita123")
     End Sub
 

@@ -9,7 +9,6 @@ Public Class EnrolmentJobsTests
     Private ReadOnly Box As New Dialogs() With {.Fill = Sub(f) f.Close()}
 
     Public Sub New()
-        RecordOpenedFiles()
         ' Signs in as the seeded approver 12001 (centres DL01, DL02) through login, then closes Home.
         SignIn("12001", "ravi123").Close()
         Box.Shown.Clear()

@@ -37,16 +37,8 @@ Friend Module MiveZaProgram
         Return t
     End Function
 
-    ' Files the program opens go to an xdg-open of the tests' own that only records them, in Opened.
-    Friend ReadOnly Opened As String = IO.Path.Combine(IO.Path.GetTempPath(), "enrol-tests-opened.txt")
-
-    Friend Sub RecordOpenedFiles()
-        Dim bin = IO.Path.Combine(IO.Path.GetTempPath(), "enrol-tests-bin")
-        IO.Directory.CreateDirectory(bin)
-        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & Opened & vbLf)
-        Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
-        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(bin) Then Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
-    End Sub
+    ' The files the program opened, one a line, as the test script's recording xdg-open logs them.
+    Friend ReadOnly Opened As String = Environment.GetEnvironmentVariable("OPENED_LOG")
 
     ' Eform1's pane n (1 or 2) of its split container split, where the enrolment screens dock.
     Friend Function Pane(split As String, n As Integer) As Control
