@@ -33,7 +33,8 @@ Public Class SovHallTicket
                 TestCentre = RegNo.Substring(6, 4)
             End If
             ' The substring value above must already be set, because GetTestCentre sends it as
-            ' @TC; its result then replaces it ("NA" on error or no rows).
+            ' @TC; its result then replaces it ("NA" when no row comes back; a failed lookup shows
+            ' the error and ends the program, as a failed print does).
             TestCentre = GetTestCentre(RegNo)
             ' Only these program codes at these centres take the insta path; this check runs
             ' before the proctored lookup.
@@ -63,6 +64,11 @@ Public Class SovHallTicket
                 GetTestCentre = dr(0).ToString
             End While
         Catch ex As Exception
+            MsgBox("Exc:" + ex.Message.ToString)
+            End
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            SqlCon.Close()
         End Try
     End Function
     Private Function CheckProctoredTest(ByVal TestCentre) As String
@@ -78,7 +84,11 @@ Public Class SovHallTicket
                 CheckProctoredTest = dr(0).ToString
             End While
         Catch ex As Exception
-
+            MsgBox("Exc:" + ex.Message.ToString)
+            End
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            SqlCon.Close()
         End Try
     End Function
     Private Sub GetInstaHallTicketTest(ByVal RegNo)
