@@ -258,10 +258,12 @@ Public Class Eform2
         If dtrNeft.Rows.Count > 0 Then
 
             lblNeft.Text = ""
-            ' For this option an error row is neither shown nor bound, and the export button stays
-            ' enabled.
+            ' For this option an error row is shown, the grid is cleared and the export button is
+            ' turned off.
             If InStr(dtrNeft.Rows(0).Item(0).ToString, "Error") > 0 Then
-
+                MsgBox(dtrNeft.Rows(0).Item(0).ToString)
+                dgNeftConfirm.DataSource = Nothing
+                btnNeft.Enabled = False
             Else
                 dgNeftConfirm.DataSource = dtrNeft
                 dgNeftConfirm.Columns(0).Visible = False
@@ -290,7 +292,9 @@ Public Class Eform2
         If dtrAxis.Rows.Count > 0 Then
             lblAxisbtxn.Text = ""
             If InStr(dtrAxis.Rows(0).Item(0).ToString, "Error") > 0 Then
-
+                MsgBox(dtrAxis.Rows(0).Item(0).ToString)
+                dgAxisBtxn.DataSource = Nothing
+                btnAxisBtxn.Enabled = False
             Else
                 dgAxisBtxn.DataSource = dtrAxis
                 dgAxisBtxn.Columns(0).Visible = False
@@ -435,7 +439,7 @@ Public Class Eform2
 
         dsbatch.Tables.Add(dtrBatch)
 
-        ExportDataToExcel(dsbatch, "neftpayment")
+        ExportDataToExcel(dsbatch, "BatchInfo")
     End Sub
 
     Private Sub loadbatchinfo()
@@ -455,7 +459,9 @@ Public Class Eform2
         If dtrBatch.Rows.Count > 0 Then
             lblBatch.Text = ""
             If InStr(dtrBatch.Rows(0).Item(0).ToString, "Error") > 0 Then
-
+                MsgBox(dtrBatch.Rows(0).Item(0).ToString)
+                dgBatchInfo.DataSource = Nothing
+                btnBatchInfo.Enabled = False
             Else
                 dgBatchInfo.DataSource = dtrBatch
                 dgBatchInfo.Columns(0).Visible = False
