@@ -113,6 +113,8 @@ Public Class ExportEnrStatus
             Me.UseWaitCursor = False
 
         Else
+            Cursor = Cursors.Arrow
+            Me.UseWaitCursor = False
             MsgBox("No data is available for your request parameters", MsgBoxStyle.Information)
             Return
         End If
@@ -120,9 +122,10 @@ Public Class ExportEnrStatus
     End Sub
 
     Public Sub ExportToExcel(dataSet As DataSet, outputPath As String, ByVal FileName As String)
+        Dim excelApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             ' Create the Excel Application object
-            Dim excelApp As New Microsoft.Office.Interop.Excel.Application
+            excelApp = New Microsoft.Office.Interop.Excel.Application
 
             ' Add a new Excel Workbook 
             Dim excelWorkBook As Microsoft.Office.Interop.Excel.Workbook = excelApp.Workbooks.Add()
@@ -198,6 +201,18 @@ Public Class ExportEnrStatus
             Me.UseWaitCursor = False
 
         Catch ex As Exception
+            MsgBox("Exc:" & ex.Message.ToString)
+        Finally
+            If excelApp IsNot Nothing Then
+                Try
+                    excelApp.DisplayAlerts = False
+                    excelApp.Quit()
+                Catch
+                End Try
+                excelApp = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            End If
         End Try
     End Sub
 

@@ -20,6 +20,8 @@ namespace Microsoft.Office.Interop.Excel
         public int SheetsInNewWorkbook { get; set; } = 1;
         // No window here: the flag is only kept.
         public bool Visible { get; set; }
+        // No dialogs here either: the flag is only kept.
+        public bool DisplayAlerts { get; set; } = true;
         public Workbook ActiveWorkbook { get { return Workbooks.Active; } }
         public object ActiveSheet { get { return ActiveWorkbook.ActiveSheet; } }
         public Sheets Worksheets { get { return ActiveWorkbook.Worksheets; } }
