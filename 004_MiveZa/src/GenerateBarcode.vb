@@ -23,7 +23,7 @@ Public Class GenerateBarcode
         Dim tmp As String = System.IO.Path.GetTempPath
         tmp = Replace(tmp, "file:\", "", 1)
 
-        ' The file is named after the two bounds, e.g. 1_17.pdf, so rerunning a range overwrites
+        ' The file is named after the two bounds, e.g. 1_16.pdf, so rerunning a range overwrites
         ' it.
         Dim FName As Object = tmp & StartBC & "_" & EndBC & ".pdf"
 
@@ -70,11 +70,12 @@ Public Class GenerateBarcode
         Dim x As Integer = 0
         Dim y As Integer = 0
 
-        ' Codes run inclusive and y drops 54 per code, so an odd code and the next even one share
-        ' a row. Starting at 1, code 1 sits at (75, 770) and code 2 at (390, 824 - 54 = 770). m is
+        ' Codes run inclusive and y drops 54 per code, so a code at an even offset from StartBC
+        ' and the next one share a row. Starting at 1, code 1 sits at (75, 770) and code 2 at
+        ' (390, 824 - 54 = 770). m is
         ' an Integer, so a bound above 2147483647 throws OverflowException.
         For m = StartBC To EndBC
-            If m Mod 2 = 0 Then
+            If (m - StartBC) Mod 2 = 1 Then
                 Dim jimg As Image = CreateBarcodeImageT(m)
                 Dim jpg As Object = Image.GetInstance(jimg)
                 jpg.ScalePercent(150.0F)
@@ -158,18 +159,18 @@ Public Class GenerateBarcode
             ' Val reads the leading digits and gives 0 for text that does not start with a number.
             StartBC = Val(txtSBC.Text)
             TotBC = Val(txtTNBC.Text)
-            ' Runs are cut in steps of 16. The first file holds 17 codes, later files start one
-            ' past the previous end, and a remainder under 16 gets no file. Start 1, count 40
-            ' gives files 1_17 and 18_33 only.
-            EndBC = StartBC + TotBC
+            ' Runs are cut in steps of 16. Each file holds up to 16 codes, and a remainder under
+            ' 16 gets its own file. Start 1, count 40
+            ' gives files 1_16, 17_32 and 33_40.
+            EndBC = StartBC + TotBC - 1
             Dim i As Int64 = 1
             For j As Int64 = StartBC To EndBC Step 16
-                Dim k As Int64 = j + 16
+                Dim k As Int64 = Math.Min(j + 15, EndBC)
                 If k <= EndBC Then
                     If i = 1 Then
                         createBarCodes(j, k)
                     Else
-                        createBarCodes(j + 1, k)
+                        createBarCodes(j, k)
                     End If
                 End If
                 i = i + 1
@@ -245,10 +246,13 @@ Public Class GenerateBarcode
         Dim gStateDirect As New PdfGState()
         Dim direct As Object = pdfWrite.DirectContentUnder
 
-        ' All codes go in one column on a single page. y is 22 at the 13th code and negative from
-        ' the 14th.
+        ' All codes go in one column, 13 to a page. y is 22 at the 13th code and a new page
+        ' starts with the 14th.
         For Each barcd In barcodeArr
             If seq = 1 Then
+                y = 790
+            ElseIf y - 64 < 0 Then
+                nDoc.NewPage()
                 y = 790
             Else
                 y = y - 64

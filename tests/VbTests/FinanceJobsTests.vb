@@ -236,7 +236,7 @@ Public Class FinanceJobsTests
     Public Sub GenerateBarcodeWritesPdfsWithTheCodesImages()
         Dim f As New MiveZa.GenerateBarcode()
         f.Show()
-        Dim pdf = IO.Path.GetTempPath() & "101_117.pdf"
+        Dim pdf = IO.Path.GetTempPath() & "101_116.pdf"
         IO.File.Delete(pdf)
         Ctl(f, "txtSBC").Text = "101" : Ctl(f, "txtTNBC").Text = "16"
         Handler(f, "cmdBarcode_Click")
@@ -244,7 +244,7 @@ Public Class FinanceJobsTests
         GC.WaitForPendingFinalizers()
         Dim content = System.Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(pdf))
         Xunit.Assert.Contains("%%EOF", content)
-        Xunit.Assert.Equal(17, System.Text.RegularExpressions.Regex.Matches(content, "/Subtype\s*/Image").Count)
+        Xunit.Assert.Equal(16, System.Text.RegularExpressions.Regex.Matches(content, "/Subtype\s*/Image").Count)
         f.Close()
     End Sub
 
