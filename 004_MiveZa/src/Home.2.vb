@@ -122,9 +122,9 @@ Partial Public Class Home
         axxs(0).Value = DEFAULTUSER
         Dim dtss As New DataTable
         dtss = enrcheck("sp_checkfin", axxs)
-        If dtss.Rows(0)(0).ToString = "Yes" Then
+        If dtss.Rows.Count > 0 AndAlso dtss.Rows(0)(0).ToString = "Yes" Then
             finalcheck = "Yes"
-        ElseIf dtss.Rows(0)(0).ToString = "YesOnlyFew" Then
+        ElseIf dtss.Rows.Count > 0 AndAlso dtss.Rows(0)(0).ToString = "YesOnlyFew" Then
             finalcheck = "YesOnlyFew"
         End If
 
