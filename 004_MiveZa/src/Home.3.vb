@@ -164,9 +164,9 @@ Partial Public Class Home
                 current_centre = dt.Rows(0).Item(6).ToString
                 ' The centre list is fetched again on every edit, not cached from login.
                 GetCentre()
-                ' "*" grants every centre. Otherwise the enrollment's centre must appear in the
-                ' CENTRES string returned for the current login.
-                If Not CENTRES = "*" And Not InStr(CENTRES, current_centre) > 0 Then
+                ' "*" grants every centre. Otherwise the enrollment's centre must be one of the
+                ' comma-separated centres returned for the current login.
+                If Not CENTRES = "*" And Not InStr("," & CENTRES & ",", "," & current_centre & ",") > 0 Then
                     MsgBox("Sorry You can't edit this enrollment number.")
                     Exit Sub
                 End If
