@@ -72,6 +72,9 @@ Public Class ImportAndSendEMail
                 Exit Sub
             End If
         Catch ex As Exception
+            MsgBox("Unable to check rights: " + ex.Message.ToString)
+            cmbNoOfVariable.Enabled = False
+            btnGoNext.Enabled = False
         Finally
             sqlCon.Close()
             sqlCon.Dispose()
@@ -214,6 +217,7 @@ Public Class ImportAndSendEMail
             Next
             If VB.InStr(UCase(TABLE_NAME), UCase("sheet1")) = 0 Then
                 MsgBox("Incorrect Sheet name.")
+                conClientt.Close()
                 Exit Sub
             End If
             Dim Strline1 As String
@@ -286,7 +290,8 @@ Public Class ImportAndSendEMail
                         SqlBulk.WriteToServer(dataset)
 
                     Catch ex As Exception
-
+                        MsgBox("Import failed: " + ex.Message.ToString, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     Finally
                         con.Close()
                     End Try
