@@ -85,7 +85,9 @@ Public Class ImportAndSendWhatsApp
         Catch ex As Exception
 
         Finally
-
+            sqlCon.Close()
+            sqlCon.Dispose()
+            cmd.Dispose()
         End Try
     End Sub
 
@@ -124,7 +126,10 @@ Public Class ImportAndSendWhatsApp
                 Exit Sub
             End If
         Catch ex As Exception
-
+            EligibleCenters = "NA"
+            cmbTemp.Enabled = False
+            btnGoNext.Enabled = False
+            MsgBox("Exc: " & ex.Message.ToString)
         Finally
             sqlCon.Close()
             sqlCon.Dispose()
@@ -312,6 +317,7 @@ Public Class ImportAndSendWhatsApp
 
             If InStr(UCase(sheetname), UCase("sheet1")) = 0 Then
                 MsgBox("Incorrect Sheet name.")
+                conClientt.Close()
                 Exit Sub
             End If
             Dim dt1 As New DataTable
@@ -341,7 +347,9 @@ Public Class ImportAndSendWhatsApp
                     Try
                         sqlBulkCopy.WriteToServer(dt1)
                     Catch ex As Exception
-
+                        MsgBox("Exc: " & ex.Message.ToString)
+                        btnProceed.Enabled = False
+                        Exit Sub
                     Finally
                         con.Close()
                     End Try
@@ -467,7 +475,7 @@ Public Class ImportAndSendWhatsApp
             sqlCon1.Open()
             sqlCom1.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
             sqlCon1.Close()
             sqlCon1.Dispose()
