@@ -155,11 +155,13 @@ Public Class LinkPay
     ''' held back.
     ''' </summary>
     Private Sub btnProceed_Click(sender As Object, e As EventArgs) Handles btnProceed.Click
-        For Each ctrl As Control In Eform1.SplitContainer2.Panel2.Controls
+        For Each ctrl As Control In Eform1.SplitContainer2.Panel2.Controls.OfType(Of Control)().ToList()
             Eform1.SplitContainer2.Panel2.Controls.Remove(ctrl)
+            ctrl.Dispose()
         Next
-        For Each ctrl As Control In Eform1.SplitContainer2.Panel1.Controls
+        For Each ctrl As Control In Eform1.SplitContainer2.Panel1.Controls.OfType(Of Control)().ToList()
             Eform1.SplitContainer2.Panel1.Controls.Remove(ctrl)
+            ctrl.Dispose()
         Next
         Dim param(5) As SqlParameter
         param(0) = New SqlParameter("@RegNo", SqlDbType.VarChar, 30)
@@ -302,8 +304,9 @@ Public Class LinkPay
     ''' Only Panel2 is cleared here, so a calculator already shown in Panel1 stays in place.
     ''' </summary>
     Private Sub btnMoreSchol_Click(sender As Object, e As EventArgs) Handles btnMoreSchol.Click
-        For Each ctrl As Control In Eform1.SplitContainer2.Panel2.Controls
+        For Each ctrl As Control In Eform1.SplitContainer2.Panel2.Controls.OfType(Of Control)().ToList()
             Eform1.SplitContainer2.Panel2.Controls.Remove(ctrl)
+            ctrl.Dispose()
         Next
         tr = txtRNo
         Dim Fform6 As New feecalc2A
@@ -321,7 +324,7 @@ Public Class LinkPay
 
     Private Function ClearAll()
         cmbFeePlan.Text = ""
-        cmbMega.SelectedText = ""
-        cmbEdfora.SelectedText = ""
+        cmbMega.Text = ""
+        cmbEdfora.Text = ""
     End Function
 End Class
