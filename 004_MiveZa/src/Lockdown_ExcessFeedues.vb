@@ -75,8 +75,8 @@ Public Class Lockdown_ExcessFeedues
     End Sub
 
     Private Sub btnSaveExcessDue_Click(sender As System.Object, e As System.EventArgs) Handles btnSaveExcessDue.Click
-        ' Only emptiness is checked, so an amount of 0 passes.
-        If cmbMode.Text <> "" And txtExcessAmt.Text <> "" And cmbAccCat.Text <> "" And cmbAcName.Text <> "" And cmbSTax.Text <> "" Then
+        ' Every field must be filled and the amount must be above zero.
+        If cmbMode.Text <> "" And txtExcessAmt.Text <> "" And Val(txtExcessAmt.Text) > 0 And cmbAccCat.Text <> "" And cmbAcName.Text <> "" And cmbSTax.Text <> "" Then
             Dim prm(6) As SqlParameter
             prm(0) = New SqlParameter("@eno", SqlDbType.VarChar, 25)
             prm(0).Direction = ParameterDirection.Input
@@ -116,8 +116,7 @@ Public Class Lockdown_ExcessFeedues
                     With dg
                         Dim RCount As Integer = 0
                         RCount = dg.RowCount
-                        ' A row is added only for an amount above zero, but the success message
-                        ' still shows when it is zero.
+                        ' A row is added only for an amount above zero.
                         If Val(txtExcessAmt.Text) > 0 Then
                             ' RCount is the row count before the insert, so the new row always
                             ' goes at the end of the shared grid.
