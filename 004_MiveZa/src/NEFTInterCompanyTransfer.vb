@@ -58,6 +58,7 @@ Public Class NEFTInterCompanyTransfer
                     DataGridView1.Visible = False
                     DataGridView2.Visible = False
                     Panel9.Visible = False
+                    CloseConnection(cmd.Connection)
                     Exit Sub
                 End If
                 loadneftdetails(dtr)
@@ -67,12 +68,17 @@ Public Class NEFTInterCompanyTransfer
 
             Catch ex As Exception
                 MsgBox("Error in finding details")
+                CurrentCompany = ""
+                DataGridView1.Visible = False
+                DataGridView2.Visible = False
+                Panel9.Visible = False
+                btnSave.Enabled = False
             End Try
             ' This also runs after the catch, so a failed Fill still closes the connection.
             CloseConnection(cmd.Connection)
             Try
-                ' CurrentCompany is empty only until the first successful lookup, because nothing
-                ' here resets it.
+                ' CurrentCompany is empty until the first successful lookup, and is reset when a
+                ' lookup fails.
                 If CurrentCompany <> "" Then
                     LoadOtherCompanies(CurrentCompany)
                 End If
@@ -315,14 +321,15 @@ Public Class NEFTInterCompanyTransfer
         Next
         'TO get the balance amount
         costsum = CurrentCompanyAmount
-        ' The balance counts the amount in every row, selected or not. Example:
+        ' The balance counts the amount in every selected row. Example:
         ' CurrentCompanyAmount 10000 with amounts 4000 and 3500 gives 2500. With 7000 and 4000 it
         ' reaches -1000, which disables Save.
         For RC = 0 To DataGridView2.RowCount - 1 Step +1
-            If DataGridView2.Item(3, RC).Value <> Nothing Then
+            If DataGridView2.Item(0, RC).Value = True And DataGridView2.Item(3, RC).Value <> Nothing Then
                 If DataGridView2.Item(3, RC).Value.ToString <> "" Then
                     If Not IsNumeric(DataGridView2.Item(3, RC).Value) Then
                         DataGridView2.Item(3, RC).Value = ""
+                        btnSave.Enabled = False
                         MsgBox("Enter the Amount in Numeric")
                         Exit Sub
                     End If
