@@ -17,8 +17,8 @@ Public Class OnSpotTestResult
             Exit Sub
         End If
 
-        ' Both scores must lie from 0 to 90 inclusive, matching the Max Marks labels.
-        If (Val(txtMathsScore.Text) >= 0 And Val(txtMathsScore.Text) <= 90 And Val(txtMATScore.Text) >= 0 And Val(txtMATScore.Text) <= 90) = False Then
+        ' Both scores must be numeric and lie from 0 to 90 inclusive, matching the Max Marks labels.
+        If (IsNumeric(txtMathsScore.Text) AndAlso IsNumeric(txtMATScore.Text) AndAlso Val(txtMathsScore.Text) >= 0 And Val(txtMathsScore.Text) <= 90 And Val(txtMATScore.Text) >= 0 And Val(txtMATScore.Text) <= 90) = False Then
             MsgBox("Subject's Score should be in between 0 and 90")
             Exit Sub
         End If
