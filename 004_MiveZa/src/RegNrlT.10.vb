@@ -29,6 +29,7 @@ Partial Public Class RegNrlT
                 End If
                 ' The "Mobile" placeholder is 6 characters, so a field still showing it never adds
                 ' to the list.
+                MobNos = MobNos.TrimStart(","c)
                 If MobNos = "" Then
                     MsgBox("You cannot use paytm as your mobile number is invalid")
                     Exit Sub
@@ -253,7 +254,7 @@ Partial Public Class RegNrlT
             Else
 
             End If
-        Else
+        ElseIf optQRCode.Checked = True Then
             MsgBox("Payment to be paid is ZERO. QR Code payment is not required.")
         End If
     End Sub
@@ -365,7 +366,7 @@ Partial Public Class RegNrlT
                 End If
             Else
             End If
-        Else
+        ElseIf optPaymentLink.Checked = True Then
             MsgBox("Payment to be paid is ZERO. No need to click this link.")
         End If
     End Sub
