@@ -183,7 +183,11 @@ Partial Public Class RegNrlT
         If dts.Rows.Count > 0 Then
             If dts.Rows.Count = 1 Then
                 ' A single match fills txtSchID from column index 1; with no rows nothing changes.
-                txtSchID.Text = dts.Rows(0).Item(1).ToString
+                If dts.Columns.Count > 1 Then
+                    txtSchID.Text = dts.Rows(0).Item(1).ToString
+                Else
+                    MsgBox(dts.Rows(0).Item(0).ToString)
+                End If
             Else
                 ' With several matches SchoolsN is shown and txtSchID is not filled here.
                 SchoolsN.Show()
@@ -523,10 +527,12 @@ Partial Public Class RegNrlT
                     End If
                 Else
                     MsgBox("EC-3: Invalid Test date. Please check under Registration -> Check Schedule. Contact Corporate Admissions if test is closed are not available")
+                    btnRID.Enabled = False
                     Exit Sub
                 End If
             Catch ex As Exception
                 MsgBox("Invalid Test Date")
+                btnRID.Enabled = False
                 Exit Sub
             End Try
         End If
