@@ -212,7 +212,7 @@ Partial Public Class RegNrlT
                     MsgBox("Invalid Registration number. Please check your Registration Number")
                 ElseIf optENo.Checked = True Then
                     MsgBox("Invalid Enrollment number. Please check your 13 digits Enrollment Number")
-                ElseIf optSID.Checked = True Or ((optMobile.Checked = True Or optEMail.Checked = True) And txtTempSID.Text <> "") Then
+                ElseIf optSID.Checked = True Or optMobile.Checked = True Or optEMail.Checked = True Then
                     If optSID.Checked = True Then
                         MsgBox("Invalid SID. Please check your SID")
 
