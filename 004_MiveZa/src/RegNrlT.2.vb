@@ -126,9 +126,9 @@ Partial Public Class RegNrlT
             If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9) And e.KeyCode <> Keys.Apps Then
                 e.SuppressKeyPress = True
             End If
-            ' Runs after the digit filter so that Ctrl, C and V presses are never blocked, which
-            ' lets Ctrl+C and Ctrl+V reach the box.
-            If e.KeyCode = Keys.C Or e.KeyCode = Keys.ControlKey Or e.KeyCode = Keys.V Then
+            ' Runs after the digit filter so that Ctrl, Ctrl+C and Ctrl+V presses are never blocked,
+            ' which lets Ctrl+C and Ctrl+V reach the box.
+            If (e.Control And (e.KeyCode = Keys.C Or e.KeyCode = Keys.V)) Or e.KeyCode = Keys.ControlKey Then
                 e.SuppressKeyPress = False
             End If
         ElseIf optENo.Checked = True Then
@@ -136,7 +136,7 @@ Partial Public Class RegNrlT
             If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9) And e.KeyCode <> Keys.Apps Then
                 e.SuppressKeyPress = True
             End If
-            If e.KeyCode = Keys.C Or e.KeyCode = Keys.ControlKey Or e.KeyCode = Keys.V Then
+            If (e.Control And (e.KeyCode = Keys.C Or e.KeyCode = Keys.V)) Or e.KeyCode = Keys.ControlKey Then
                 e.SuppressKeyPress = False
             End If
         ElseIf optMobile.Checked = True Then
@@ -144,7 +144,7 @@ Partial Public Class RegNrlT
             If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9) And e.KeyCode <> Keys.Apps Then
                 e.SuppressKeyPress = True
             End If
-            If e.KeyCode = Keys.C Or e.KeyCode = Keys.ControlKey Or e.KeyCode = Keys.V Then
+            If (e.Control And (e.KeyCode = Keys.C Or e.KeyCode = Keys.V)) Or e.KeyCode = Keys.ControlKey Then
                 e.SuppressKeyPress = False
             End If
         ElseIf optEMail.Checked = True Then

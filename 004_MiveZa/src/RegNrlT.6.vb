@@ -323,9 +323,9 @@ Partial Public Class RegNrlT
         ' numeric keypad, Backspace and Delete. The test uses the key code alone, so Shift+digit
         ' also passes.
         If Not IsNumeric(Chr(e.KeyCode)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9) Then e.SuppressKeyPress = True
-        ' This re-allows C, V and Ctrl so that Ctrl+C and Ctrl+V reach the box. It tests only the
-        ' key, not the modifier.
-        If e.KeyCode = Keys.C Or e.KeyCode = Keys.ControlKey Or e.KeyCode = Keys.V Then
+        ' This re-allows C, V and Ctrl so that Ctrl+C and Ctrl+V reach the box. C and V pass only
+        ' while Ctrl is held.
+        If (e.Control And (e.KeyCode = Keys.C Or e.KeyCode = Keys.V)) Or e.KeyCode = Keys.ControlKey Then
             e.SuppressKeyPress = False
         End If
     End Sub
@@ -342,7 +342,7 @@ Partial Public Class RegNrlT
         ' always runs; the placeholder set just above keeps the text non-empty, so Substring(0, 1)
         ' cannot throw.
         If Len(txtPrefMob.Text) <> 10 Or Trim(txtPrefMob.Text) = "Preferred Mobile" Or txtPrefMob.Text.ToString.Substring(0, 1) <> "6" And txtPrefMob.Text.ToString.Substring(0, 1) <> "7" And txtPrefMob.Text.ToString.Substring(0, 1) <> "8" And txtPrefMob.Text.ToString.Substring(0, 1) <> "9" Then
-            MsgBox("Enter a valid 10 digits mobile number", MsgBoxStyle.Information, MsgBoxStyle.YesNoCancel)
+            MsgBox("Enter a valid 10 digits mobile number", MsgBoxStyle.Information)
             txtPrefMob.Focus()
         End If
     End Sub
