@@ -59,9 +59,12 @@ Partial Public Class RegNrlT
 
         params(1) = New System.Data.SqlClient.SqlParameter("@cDate", SqlDbType.NVarChar, 20)
         If txtBD.Text <> "ddMMyyyy" And (chkBD.Checked) Then
-            ' ParseExact throws FormatException unless the trimmed text is exactly eight digits in
-            ' ddMMyyyy order.
-            Dim datefrom As Date = DateTime.ParseExact(Trim(txtBD.Text), "ddMMyyyy", CultureInfo.InvariantCulture)
+            ' The trimmed text must be exactly eight digits in ddMMyyyy order.
+            Dim datefrom As Date
+            If Not DateTime.TryParseExact(Trim(txtBD.Text), "ddMMyyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, datefrom) Then
+                MsgBox("Check your Back Date", MsgBoxStyle.Information)
+                Exit Function
+            End If
             Dim DT1 As New Date
             DT1 = Convert.ToDateTime(datefrom)
             Dim stDF As String = DT1.ToString("yyyy-MM-dd")
@@ -112,11 +115,15 @@ Partial Public Class RegNrlT
         End If
 
         params(4) = New System.Data.SqlClient.SqlParameter("@Testdate", SqlDbType.NVarChar, 20)
-        ' btnRID_Click already rejects an empty or placeholder test date before calling, so that
-        ' path always parses here.
+        ' btnRID_Click already rejects an empty or placeholder test date before calling. Text
+        ' not in ddMMyyyy order stops the call here.
         If txtTD.Text <> "ddMMyyyy" Then
 
-            Dim dateto As Date = DateTime.ParseExact(Trim(txtTD.Text), "ddMMyyyy", CultureInfo.InvariantCulture)
+            Dim dateto As Date
+            If Not DateTime.TryParseExact(Trim(txtTD.Text), "ddMMyyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, dateto) Then
+                MsgBox("Check your Test Date", MsgBoxStyle.Information)
+                Exit Function
+            End If
             Dim DT2 As New Date
             DT2 = Convert.ToDateTime(dateto)
             Dim stDT As String = DT2.ToString("yyyy-MM-dd")
@@ -222,7 +229,7 @@ Partial Public Class RegNrlT
                 MsgBox("Check your Program", MsgBoxStyle.Information)
                 txtPrg.Focus()
                 Exit Sub
-            ElseIf txtTC.Text = "" And (Len(txtTC.Text) < 3 Or Len(txtTC.Text) > 4) Then
+            ElseIf txtTC.Text = "" Or (Len(txtTC.Text) < 3 Or Len(txtTC.Text) > 4) Then
                 MsgBox("Check your Test centre", MsgBoxStyle.Information)
                 txtTC.Focus()
                 Exit Sub
