@@ -226,8 +226,13 @@ Partial Public Class RegNrlT
     End Sub
 
     Private Sub txtTC_LostFocus(sender As Object, e As EventArgs) Handles txtTC.LostFocus
-        ' The test mode is recomputed whenever the centre field loses focus.
-        TMode = CheckTestCentre(txtTC.Text)
+        ' The test mode is recomputed whenever the centre field loses focus. A failed look-up
+        ' leaves it empty, and Generate RegNo looks it up again.
+        Try
+            TMode = CheckTestCentre(txtTC.Text)
+        Catch ex As Exception
+            TMode = ""
+        End Try
     End Sub
 
     Private Sub optQRCode_CheckedChanged(sender As Object, e As EventArgs) Handles optQRCode.CheckedChanged

@@ -121,6 +121,17 @@ Partial Public Class RegNrlT
         If ((optFresh.Checked = True Or optRNo.Checked = True Or optENo.Checked = True Or optSID.Checked = True Or
                 (optMobile.Checked = True Or optEMail.Checked = True) And txtTempSID.Text <> "" And Not String.IsNullOrEmpty(txtTempSID.Text.ToString()) Or optRID.Checked = True) And Not String.IsNullOrEmpty(cmbCategory.Text.ToString())) Then
             Dim INO As String = "false"
+            ' The test mode is sent with the registration, so a failed look-up stops here, before
+            ' the registration is saved.
+            Dim CentreMode As String = TMode
+            If String.IsNullOrEmpty(CentreMode) Then
+                Try
+                    CentreMode = CheckTestCentre(txtTC.Text)
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                    Exit Sub
+                End Try
+            End If
             Dim DTgenRegNoAndInvoice As New DataTable()
             DTgenRegNoAndInvoice = GenerateRegNoAndInvoice()
 
@@ -166,6 +177,7 @@ Partial Public Class RegNrlT
                     MN = txtMN.Text.ToString.Replace("Middle Name", "")
                     If Not txtMN.Text.ToString = "Middle Name" And txtLN.Text.ToString = "Last Name" Then
                         LN = txtMN.Text.ToString
+                        MN = ""
                     Else
                         If Not txtFN.Text.ToString = "First Name" And txtLN.Text.ToString = "Last Name" Then
                             LN = txtFN.Text.ToString
@@ -265,11 +277,7 @@ Partial Public Class RegNrlT
                     Else
                         CMS = Now.ToString("yyyy-MM-dd HH:mm")
                     End If
-                    If (Not String.IsNullOrEmpty(TMode)) Then
-                        tch = TMode
-                    Else
-                        tch = CheckTestCentre(txtTC.Text)
-                    End If
+                    tch = CentreMode
                     FSD = ""
                     If optENo.Checked = True Then
                         GEM = "Enrolled"
@@ -317,6 +325,7 @@ Partial Public Class RegNrlT
             End If
 
         Catch
+            Throw
         Finally
             sqlCon.Close()
             sqlCon.Dispose()
