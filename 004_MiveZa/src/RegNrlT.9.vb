@@ -81,11 +81,11 @@ Partial Public Class RegNrlT
         param(4) = New SqlParameter("@Insdated", SqlDbType.NVarChar, 20)
         param(4).Direction = ParameterDirection.Input
         ' "ddMMyyyy" is the placeholder text, so it counts as no instrument date.
-        If Not txtInsDate.Text = "" And Not txtInsDate.Text = "ddMMyyyy" Then
+        Dim InstrumentDate As Date
+        If Not txtInsDate.Text = "" And Not txtInsDate.Text = "ddMMyyyy" And Date.TryParseExact(Trim(txtInsDate.Text), "ddMMyyyy", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, InstrumentDate) Then
 
-            ' ParseExact throws on any text that is not a real ddMMyyyy date, and checkinputs
-            ' checks this only when DD is selected. The value is sent as yyyy-MM-dd text.
-            Dim InstrumentDate As Date = Date.ParseExact(Trim(txtInsDate.Text), "ddMMyyyy", System.Globalization.CultureInfo.InvariantCulture)
+            ' Text that is not a real ddMMyyyy date is sent as null, as checkinputs checks it
+            ' only when DD is selected. A valid value is sent as yyyy-MM-dd text.
             Dim VarInstrumentDate1 = Convert.ToDateTime(InstrumentDate)
             Dim VarInstrumentDate As String = VarInstrumentDate1.ToString("yyyy-MM-dd")
             param(4).Value = VarInstrumentDate
@@ -509,6 +509,15 @@ Partial Public Class RegNrlT
             Else
                 wallmode = ""
                 optWallet.Checked = False
+            End If
+            If Not optWallet.Checked Then
+                optCash.Enabled = True
+                optQRCode.Enabled = True
+                optPaymentLink.Enabled = True
+                optDD.Enabled = True
+                txtInsNo.Enabled = True
+                txtInsDate.Enabled = True
+                cmbBank.Enabled = True
             End If
         Else
             optCash.Enabled = True
