@@ -9,6 +9,11 @@ Public Class VirtualNumberCentreCodeMap
     Private Sub cmdUpdate_Click(sender As Object, e As EventArgs) Handles cmdUpdate.Click
         Dim params(1) As SqlClient.SqlParameter
 
+        If txtNumbers.Text.Length > 1000 Then
+            MsgBox("Enter at most 1000 characters of comma separated numbers")
+            Exit Sub
+        End If
+
         params(0) = New SqlClient.SqlParameter("@Option", SqlDbType.VarChar, 25)
         params(0).Direction = ParameterDirection.Input
         If optNew.Checked = True Then
