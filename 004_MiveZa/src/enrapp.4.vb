@@ -43,7 +43,7 @@ Partial Public Class enrapp
             approvalcrtl.Show()
             approvalcrtl1.Show()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
