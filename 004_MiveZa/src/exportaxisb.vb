@@ -151,6 +151,8 @@ Public Class exportaxisb
         Catch ex As Exception
             MsgBox("Fill Table Error")
             Exit Sub
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
     ''' <summary>
