@@ -233,8 +233,11 @@ Public Class feecalc2A
 
                     Catch ex As Exception
                         SiblingENo = ""
+                        Button4.Enabled = False
                         dt.Columns.Add("desc", GetType(System.String))
                         dt.Rows.Add("Error " & ex.ToString)
+                        MsgBox("Error " & ex.ToString)
+                        Exit Sub
                     Finally
                         CloseConnection(sqlComm.Connection)
                     End Try
@@ -326,12 +329,14 @@ Public Class feecalc2A
                     If dt11.Rows(i).Item(3).ToString = "*" Or InStr(dt11.Rows(i).Item(3).ToString, current_program) > 0 Then
                     Else
                         MsgBox("Selected Schol/Waiver/Concession not eligible for current program.")
+                        Button4.Enabled = False
                         Exit Sub
                     End If
 
                     If dt11.Rows(i).Item(4).ToString = "*" Or InStr(dt11.Rows(i).Item(4).ToString, current_centre) > 0 Then
                     Else
                         MsgBox("Selected Schol/Waiver/Concession not eligible for current study centre.")
+                        Button4.Enabled = False
                         Exit Sub
                     End If
 
@@ -414,8 +419,9 @@ Public Class feecalc2A
 
         Dim adp As New SqlDataAdapter(sqlComm)
         sqlComm.Connection = OpenConnection4()
-        ' Gender and OutMsg are fields, so if the fill throws they keep their values from the
-        ' previous call.
+        ' Gender and OutMsg are fields; they are reset here so a failed fill gives "NA".
+        Gender = "NA"
+        OutMsg = "NA"
         Try
             adp.Fill(dt)
             Gender = dt.Rows(0).Item(0).ToString
@@ -465,14 +471,14 @@ Public Class feecalc2A
         ' For a male student a BETI name passes the male branch above as an ordinary scholarship,
         ' so its counts are taken back here.
         If Gender = "M" And cmbScholName.SelectedItem.ToString.ToUpper.Contains("BETI") Then
-            RetVal = "Not Beti"
-            If ScholarshipCnt > 0 Then
+            If RetVal = "OK" And ScholarshipCnt > 0 Then
                 ScholarshipCnt = ScholarshipCnt - 1
             End If
-            If MoreScholarshipCnt > 0 Then
+            If RetVal = "OK" And MoreScholarshipCnt > 0 Then
                 MoreScholarshipCnt = MoreScholarshipCnt - 1
             End If
-        ElseIf RetVal = "OK" Or OutMsg = "Ok" Then
+            RetVal = "Not Beti"
+        ElseIf RetVal = "OK" Then
             If lblScholNames.Text = "" Then
                 lblScholNames.Text = cmbScholName.Text
             Else
