@@ -39,8 +39,9 @@ Partial Public Class feecalc5
         colidx = dgschol1.CurrentCell.ColumnIndex
         ' rowval is Shared, so the forms opened below can see which row started the edit.
         rowval = dgschol1.CurrentCell.RowIndex
-        ' Re-enabled on every edit. Only a gateway-check error in the PG branch disables it again.
-        Button2.Enabled = True
+        ' Re-enabled when the payment mode changes. Only a gateway-check error in the PG branch
+        ' disables it again.
+        If colidx = 6 Then Button2.Enabled = True
         Select Case colidx
             Case 5
                 totalCollected = 0
@@ -193,6 +194,10 @@ Partial Public Class feecalc5
                             End If
                         End If
                     Catch ex As Exception
+                        MsgBox("Error " + ex.Message)
+                        Button2.Enabled = False
+                    Finally
+                        CloseConnection(Cmd_PG.Connection)
                     End Try
                 ElseIf dgschol1(6, rowval).Value = "PaymentGateway" Then
                     dgschol1(5, rowval).Value = ""
@@ -270,6 +275,7 @@ Partial Public Class feecalc5
                             PaymentGatewayName = ""
                             dt_check_Orderid.Columns.Add("desc", Type.GetType("System.String"))
                             dt_check_Orderid.Rows.Add(New Object() {"Error " + ex.ToString})
+                            MsgBox("Error " + ex.Message)
                         Finally
                             ' Runs on every path, including the Exit Sub returns above.
                             CloseConnection(cmd_check_Orderid.Connection)
