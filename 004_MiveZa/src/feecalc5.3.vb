@@ -149,8 +149,8 @@ Partial Public Class feecalc5
     End Function
 
     ''' <summary>
-    ''' The result table, including any error row, is dropped, so the caller gets no sign of success
-    ''' or failure.
+    ''' The result table is dropped; a failure is rethrown to the caller once the connection is
+    ''' closed.
     ''' </summary>
     Private Sub NEFT_updatefindmahindra(accno As String, eno As String)
         Dim dt As DataTable = New DataTable()
@@ -174,8 +174,10 @@ Partial Public Class feecalc5
         Catch ex As Exception
             dt.Columns.Add("desc", Type.[GetType]("System.String"))
             dt.Rows.Add("Error " & ex.ToString())
+            Throw
+        Finally
+            CloseConnection(cmd.Connection)
         End Try
-        CloseConnection(cmd.Connection)
     End Sub
 
     ''' <summary>
