@@ -118,6 +118,7 @@ Partial Public Class feecalc5
             ' "Error". The message is shown and nothing more is added to the sheet.
             If (InStr(dtEnrCk.Rows(0).Item(0).ToString(), "Error")) > 0 Then
                 MsgBox(dtEnrCk.Rows(0).Item(0).ToString())
+                doc.Close()
                 Exit Sub
             Else
                 flt = dtEnrCk.Rows(0).Item(9)
@@ -128,6 +129,9 @@ Partial Public Class feecalc5
                 Str(3) = dtEnrCk.Rows(0).Item(3).ToString()
                 Str(4) = dtEnrCk.Rows(0).Item(4).ToString()
             End If
+        Else
+            doc.Close()
+            Exit Sub
         End If
         SqlParams(0) = New SqlParameter
         SqlParams(0) = New SqlParameter("@sc", SqlDbType.NVarChar, 20)
@@ -228,7 +232,7 @@ Partial Public Class feecalc5
         sampletable.LockedWidth = True
         sampletable.HorizontalAlignment = 2
 
-        Dim connstring As New SqlConnection("Server=sqlserver01.example;Database=Solrenor_azure;User ID=sqladmin;Password=<password>;Trusted_connection=false;")
+        Dim connstring As New SqlConnection()
         ' This finds the photo through a chain of lookups: registration sid to usermaster username
         ' to userpersonaldetails photo.
         Dim cmd As New SqlCommand("select photo from [solrenor_azure].[dbo].userpersonaldetails where  username in (select username from [solrenor_azure].[dbo].usermaster where  sid in (select sid from sovereign.dbo.registration where regno=@regno))", connstring)
@@ -258,6 +262,7 @@ Partial Public Class feecalc5
                     Dim image As Object
                     image = imagepath & current_regno & ".jpg"
                     bitmap.Save(image)
+                    bitmap.Dispose()
                     Dim gif As Object
                     Try
                         gif = iTextSharp.text.Image.GetInstance(image)
@@ -287,7 +292,7 @@ Partial Public Class feecalc5
 
         Else
             ' Placeholder photo of the user 'dummy', used when the student has none. Any failure
-            ' in this branch is swallowed, and the header stays empty.
+            ' in this branch is swallowed, and the details print without a photo.
             cmd = New SqlCommand("select photo from [solrenor_azure].[dbo].userpersonaldetails where  username='dummy'", connstring)
             cmd.Connection = OpenConnection()
             Dim image_bin2() As Byte = Nothing
@@ -305,6 +310,7 @@ Partial Public Class feecalc5
                     Dim image As Object
                     image = IO.Path.Combine(imagepath, current_regno & ".jpg")
                     bitmap.Save(image)
+                    bitmap.Dispose()
                     Dim gif As Object
                     gif = iTextSharp.text.Image.GetInstance(image)
                     Dim image11 As New PdfPCell(gif, True)
@@ -327,7 +333,10 @@ Partial Public Class feecalc5
                     headertable.AddCell(sampletable)
                 End Using
             Catch ex As Exception
-
+                headertable.DefaultCell.Border = 0
+                headertable.DefaultCell.BorderWidth = 0
+                headertable.AddCell(maintable)
+                headertable.AddCell("")
             End Try
 
         End If
