@@ -354,12 +354,12 @@ Partial Public Class feecalc5
                     dgschol1.Item(14, rowNo).Value = dg(8, rowNo).Value
                     dgschol1.Item(15, rowNo).Value = dg(9, rowNo).Value
                 Next
-                lstat1.Text = "Total number of instruments " & dgschol1.RowCount
-                lstat2.Text = "Total amount to be collected " & values_tocollect.ToString
-                lstat3.Text = "Total amount collected " & values_collected.ToString
                 ' Stops the grid from offering a blank row, so only the instalments loaded from dg
                 ' can be filled in.
                 dgschol1.AllowUserToAddRows = False
+                lstat1.Text = "Total number of instruments " & dgschol1.RowCount
+                lstat2.Text = "Total amount to be collected " & values_tocollect.ToString
+                lstat3.Text = "Total amount collected " & values_collected.ToString
 
                 ' Columns 0 to 4 show what is due and stay fixed. Columns 5 to 10 hold the payment
                 ' details staff enter.
