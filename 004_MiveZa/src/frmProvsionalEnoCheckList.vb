@@ -33,7 +33,7 @@ Public Class frmProvsionalEnoCheckList
         ' Saves only when txtRegNo is non-empty and at least one of the boxes tested here is
         ' ticked. txtRegNo is read-only, so staff cannot type the number in on this form.
         If (Me.txtRegNo.Text <> "" And (Me.chkAcHolder.Checked = True Or Me.chkAdmission.Checked = True Or Me.chkBoard.Checked = True _
-                                     Or Me.chkBonafide.Checked = True Or Me.chkCategory.Checked = True Or Me.chkDD.Checked = True Or Me.chkDefence.Checked = True Or Me.chkHallTicket.Checked = True Or Me.chkLocalCheque.Checked = True _
+                                     Or Me.chkBonafide.Checked = True Or Me.chkCategory.Checked = True Or Me.chkDD.Checked = True Or Me.chkDefence.Checked = True Or Me.chkENoForm.Checked = True Or Me.chkHallTicket.Checked = True Or Me.chkLocalCheque.Checked = True _
                                      Or Me.chkPassphoto.Checked = True Or Me.chkPhysical.Checked = True Or Me.chkPutri.Checked = True Or Me.chkSchoolID.Checked = True Or Me.chkSibling.Checked = True Or Me.chkStamp.Checked = True _
                                      Or Me.chkTC.Checked = True Or Me.chkTeacher.Checked = True Or Me.chkWar.Checked = True)) Then
             ' Dim arrParam(21) gives 22 slots, 0 to 21: the registration number, 19 document
