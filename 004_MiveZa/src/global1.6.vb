@@ -27,6 +27,7 @@ Partial Module global1
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Return New DataTable
         End Try
     End Function
     Function ExportdataCorp(ByVal CentCodes, ByVal spname) As DataTable
@@ -42,6 +43,7 @@ Partial Module global1
             Return upd
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Return New DataTable
         End Try
     End Function
 
@@ -72,6 +74,7 @@ Partial Module global1
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Return New DataTable
         End Try
     End Function
 
@@ -97,6 +100,7 @@ Partial Module global1
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Return New DataTable
         End Try
     End Function
     Function fnExportNEFTModifyDetails(ByVal td1, ByVal td2, ByVal Options, ByVal spname) As DataTable
@@ -123,6 +127,7 @@ Partial Module global1
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Return New DataTable
         End Try
     End Function
     Function ExportFullDataCor(ByVal td1, ByVal spname) As DataTable
@@ -175,8 +180,8 @@ Partial Module global1
         Return dt1
     End Function
     ''' <summary>
-    ''' Returns "" when the procedure ran, or a time-out message for the user when its first cell
-    ''' reports one.
+    ''' Returns "" when the procedure ran, a time-out message for the user when its first cell
+    ''' reports one, or the error message when the call fails.
     ''' </summary>
     Function prepareexportcp(ByVal td1, ByVal td2, ByVal pname, ByVal spname) As String
         Dim str1 As String = ""
@@ -217,6 +222,7 @@ Partial Module global1
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            str1 = ex.Message
         End Try
         Return str1
 
