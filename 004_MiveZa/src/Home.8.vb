@@ -192,7 +192,6 @@ Partial Public Class Home
             Exit Sub
         End If
         Dim ins As String = Trim(InputBox("Please enter the instrument id(s), use , for multiple", "Tax Revision"))
-        ' printdemand1 prints, and reads the instruments of, current_eno.
         current_eno = cno
         printstack(cno, ins)
     End Sub

@@ -188,9 +188,9 @@ Partial Module global1
         ph = New Phrase(10, "                Received with thanks from Mr./Ms.", FontFactory.GetFont("calibri", 12, iTextSharp.text.Font.NORMAL, iTextSharp.text.Color.BLACK))
         ph.Add(New Chunk(sname.ToString, font1))
         ph.Add(New Chunk(" Enrollment Number (", font2))
-        ' The printed enrollment number and the one sent to spn_strdetail5 come from current_eno.
-        ' The student lookup above used the eno parameter.
-        ph.Add(New Chunk(current_eno.ToString, font1))
+        ' The printed enrollment number and the one sent to spn_strdetail5 come from eno,
+        ' the same parameter the student lookup above used.
+        ph.Add(New Chunk(eno.ToString, font1))
         ph.Add(New Chunk("), S/o Mr/Ms.", font2))
         ph.Add(New Chunk(mname.ToString, font1))
         ph.Add(New Chunk(" a sum of Rs. ", font2))
@@ -270,7 +270,7 @@ Partial Module global1
 
         sqpin(0) = New SqlParameter("@eno", SqlDbType.NVarChar, 20)
         sqpin(0).Direction = ParameterDirection.Input
-        sqpin(0).Value = current_eno
+        sqpin(0).Value = eno
         sqpin(1) = New SqlParameter("@insid", SqlDbType.NVarChar, 200)
         sqpin(1).Direction = ParameterDirection.Input
         sqpin(1).Value = ins
@@ -441,6 +441,9 @@ Partial Module global1
                 ' falls back to PNG otherwise. The .png name does not force PNG; GetInstance
                 ' detects the format from the content.
                 img1.Save(fname)
+                img1.Dispose()
+                pic.Dispose()
+                mstream.Dispose()
             End If
             img = iTextSharp.text.Image.GetInstance(fname)
             ' 30% of natural size: a 200-pixel-wide logo at 72 dpi is drawn 60 points wide.
@@ -472,6 +475,9 @@ Partial Module global1
                 pic.Image = System.Drawing.Image.FromStream(mstream)
                 img1 = pic.Image
                 img1.Save(fname)
+                img1.Dispose()
+                pic.Dispose()
+                mstream.Dispose()
             End If
             img = iTextSharp.text.Image.GetInstance(fname)
             img.ScalePercent(30)
@@ -499,6 +505,9 @@ Partial Module global1
                 pic.Image = System.Drawing.Image.FromStream(mstream)
                 img1 = pic.Image
                 img1.Save(fname)
+                img1.Dispose()
+                pic.Dispose()
+                mstream.Dispose()
             End If
             img = iTextSharp.text.Image.GetInstance(fname)
             img.ScalePercent(30)
@@ -526,6 +535,9 @@ Partial Module global1
                 pic.Image = System.Drawing.Image.FromStream(mstream)
                 img1 = pic.Image
                 img1.Save(fname)
+                img1.Dispose()
+                pic.Dispose()
+                mstream.Dispose()
             End If
             img = iTextSharp.text.Image.GetInstance(fname)
             img.ScalePercent(30)
@@ -555,6 +567,9 @@ Partial Module global1
                 pic.Image = System.Drawing.Image.FromStream(mstream)
                 img1 = pic.Image
                 img1.Save(fname)
+                img1.Dispose()
+                pic.Dispose()
+                mstream.Dispose()
             End If
             img = iTextSharp.text.Image.GetInstance(fname)
             img.ScalePercent(30)
