@@ -47,6 +47,7 @@ Partial Module global1
             ' column.
             ds.Columns.Add("desc", Type.GetType("System.String"))
             ds.Rows.Add("Error " & ex.ToString)
+        Finally
             CloseConnection(cmd.Connection)
         End Try
 
@@ -75,6 +76,7 @@ Partial Module global1
         Catch ex As Exception
             ds.Columns.Add("desc", Type.GetType("System.String"))
             ds.Rows.Add("Error " & ex.ToString)
+        Finally
             CloseConnection(cmd.Connection)
         End Try
 
@@ -103,6 +105,7 @@ Partial Module global1
         Catch ex As Exception
             ds.Columns.Add("desc", Type.GetType("System.String"))
             ds.Rows.Add("Error " & ex.ToString)
+        Finally
             CloseConnection(cmd.Connection)
         End Try
 
@@ -133,6 +136,7 @@ Partial Module global1
         Catch ex As Exception
             ds.Columns.Add("desc", Type.GetType("System.String"))
             ds.Rows.Add("Error " & ex.ToString)
+        Finally
             CloseConnection(cmd.Connection)
             cmd.Dispose()
         End Try
