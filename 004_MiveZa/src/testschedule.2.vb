@@ -360,9 +360,6 @@ Partial Public Class testschedule
                 Exit Sub
             End If
 
-            ' The form stays disabled while the call below runs. Both the success and the failure
-            ' branch turn it back on.
-            Me.Enabled = False
             Dim datee = DateTime.ParseExact(cmbtdate.Text.ToString, "dd-MM-yyyy", System.Globalization.CultureInfo.InvariantCulture)
             Dim testDate = datee.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
             Dim dt2 As New DataTable
@@ -395,6 +392,9 @@ Partial Public Class testschedule
                 sqlparam1(3).Value = "Enrolled"
             End If
 
+            ' The form stays disabled while the call below runs. Both the success and the failure
+            ' branch turn it back on.
+            Me.Enabled = False
             Try
                 dt2 = enrcheck("sp_plan2", sqlparam1)
                 MsgBox("Finalised.")
