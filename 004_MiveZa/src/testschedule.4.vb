@@ -21,8 +21,8 @@ Partial Public Class testschedule
                 Flength = board.Item(16, y).Value.ToString().Length()
                 ' Non-digits are gathered to the front as the prefix and the digits form the
                 ' number. For example "AB0042" gives prefix "AB", value 42 and a width of 4
-                ' digits. A text with no digits cannot be parsed here.
-                FValue = Integer.Parse(System.Text.RegularExpressions.Regex.Replace(board.Item(16, y).Value.ToString(), "[^\d]", ""))
+                ' digits. A text with no digits gives a value of 0.
+                FValue = Val(System.Text.RegularExpressions.Regex.Replace(board.Item(16, y).Value.ToString(), "[^\d]", ""))
                 Fspacer = System.Text.RegularExpressions.Regex.Replace(board.Item(16, y).Value.ToString(), "[\d]", "")
                 Flength = Flength - Fspacer.ToString().Length()
             End If
@@ -30,7 +30,7 @@ Partial Public Class testschedule
         If Not IsNothing(board.Item(17, y).Value) Then
             If Not board.Item(17, y).Value = "" Then
                 Tolength = board.Item(17, y).Value.ToString().Length()
-                TOValue = Integer.Parse(System.Text.RegularExpressions.Regex.Replace(board.Item(17, y).Value.ToString(), "[^\d]", ""))
+                TOValue = Val(System.Text.RegularExpressions.Regex.Replace(board.Item(17, y).Value.ToString(), "[^\d]", ""))
                 TOspacer = System.Text.RegularExpressions.Regex.Replace(board.Item(17, y).Value.ToString(), "[\d]", "")
                 Tolength = Tolength - TOspacer.ToString().Length()
             End If
@@ -61,7 +61,7 @@ Partial Public Class testschedule
             Case 1, 3, 4, 5, 6, 7, 8, 9, 10, 11
                 ' Column 12 holds the row total of the category columns 3 to 11. Val turns a blank
                 ' or non-numeric cell into 0.
-                board.Item(12, y).Value = Val(board.Item(3, y).Value) + Val(board.Item(4, y).Value) + Val(board.Item(5, y).Value) + Val(board.Item(6, y).Value) + Val(board.Item(7, y).Value) + Val(board.Item(8, y).Value) + Val(board.Item(9, y).Value) + Val(board.Item(10, y).Value + Val(board.Item(11, y).Value))
+                board.Item(12, y).Value = Val(board.Item(3, y).Value) + Val(board.Item(4, y).Value) + Val(board.Item(5, y).Value) + Val(board.Item(6, y).Value) + Val(board.Item(7, y).Value) + Val(board.Item(8, y).Value) + Val(board.Item(9, y).Value) + Val(board.Item(10, y).Value) + Val(board.Item(11, y).Value)
 
                 ' Column 13 is the row's quota in column 1 minus its total. Green means seats are
                 ' left, blue means exactly full and red means over quota.
@@ -104,10 +104,6 @@ Partial Public Class testschedule
                 End If
         End Select
         Dim current_testdate As DateTime
-        ' This runs on every cell edit, so the date box must hold a dd-MM-yyyy date, or ParseExact
-        ' throws.
-        current_testdate = DateTime.ParseExact(cmbtdate.Text.ToString(), "dd-MM-yyyy", System.Globalization.CultureInfo.InvariantCulture)
-        Dim current_dates = current_testdate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
         If x = 14 Then
             'Enrollment Number Check 
 
@@ -118,6 +114,9 @@ Partial Public Class testschedule
                 ' entry leaves the row unchanged.
                 Select Case UCase(Trim(board.Item(14, y).Value))
                     Case "MATRIC"
+                        ' The date box must hold a dd-MM-yyyy date here, or ParseExact throws.
+                        current_testdate = DateTime.ParseExact(cmbtdate.Text.ToString(), "dd-MM-yyyy", System.Globalization.CultureInfo.InvariantCulture)
+                        Dim current_dates = current_testdate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
                         Dim enrmtable As New DataTable
                         Dim parameters(1) As SqlParameter
                         parameters(0) = New SqlParameter("@testdate", SqlDbType.NVarChar, 20)
@@ -170,12 +169,12 @@ Partial Public Class testschedule
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim current_testdate As DateTime
-        ' The date is parsed before the emptiness check, so it must already be a valid dd-MM-yyyy
+        ' The date is parsed after the emptiness check, and must then be a valid dd-MM-yyyy
         ' date.
-        current_testdate = DateTime.ParseExact(cmbtdate.Text.ToString(), "dd-MM-yyyy", System.Globalization.CultureInfo.InvariantCulture)
-        Dim current_dates = current_testdate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
-        ' The centre text needs at least three characters, or Substring throws.
-        If cmbtdate.Text.ToString() <> "" And cmbtest.Text.ToString().Substring(0, 3) <> "" Then
+        ' The centre text needs at least three characters.
+        If cmbtdate.Text.ToString() <> "" AndAlso cmbtest.Text.ToString().Length >= 3 Then
+            current_testdate = DateTime.ParseExact(cmbtdate.Text.ToString(), "dd-MM-yyyy", System.Globalization.CultureInfo.InvariantCulture)
+            Dim current_dates = current_testdate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
                 viewrepl.current_testdate = cmbtdate.Text.Substring(6, 4).ToString() & "-" & cmbtdate.Text.Substring(3, 2).ToString() & "-" & cmbtdate.Text.Substring(0, 2).ToString()
             Else
@@ -207,7 +206,7 @@ Partial Public Class testschedule
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim current_testdate As DateTime
         Dim current_dates As String
-        If cmbtdate.Text.ToString() <> "" And cmbtest.Text.ToString().Substring(0, 3) <> "" Then
+        If cmbtdate.Text.ToString() <> "" AndAlso cmbtest.Text.ToString().Length >= 3 Then
             current_testdate = DateTime.ParseExact(cmbtdate.Text.ToString(), "dd-MM-yyyy", System.Globalization.CultureInfo.InvariantCulture)
             current_dates = current_testdate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
@@ -239,9 +238,9 @@ Partial Public Class testschedule
 
 
         Dim current_testdate As DateTime
-        current_testdate = DateTime.ParseExact(cmbtdate.Text.ToString(), "dd-MM-yyyy", System.Globalization.CultureInfo.InvariantCulture)
-        Dim current_dates = current_testdate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
-        If cmbtdate.Text.ToString() <> "" And cmbtest.Text.ToString().Substring(0, 3) <> "" Then
+        If cmbtdate.Text.ToString() <> "" AndAlso cmbtest.Text.ToString().Length >= 3 Then
+            current_testdate = DateTime.ParseExact(cmbtdate.Text.ToString(), "dd-MM-yyyy", System.Globalization.CultureInfo.InvariantCulture)
+            Dim current_dates = current_testdate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
                 viewrepl.current_testdate = cmbtdate.Text.Substring(6, 4).ToString() & "-" & cmbtdate.Text.Substring(3, 2).ToString() & "-" & cmbtdate.Text.Substring(0, 2).ToString()
             Else

@@ -7,13 +7,12 @@ Partial Public Class testschedule
     Inherits System.Windows.Forms.Form
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        ' The date text must be in dd-MM-yyyy form, or ParseExact throws a FormatException before
-        ' any check below runs. For example, 05-03-2024 becomes 2024-03-05.
-        Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
-        Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
-        ' VB's And evaluates both sides. The test-centre text must therefore have at least three
-        ' characters, or Substring throws even when the date is empty.
-        If (Not (Me.cmbtdate.Text.ToString() = "")) And (Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "")) Then
+        ' An empty date or a test-centre text under three characters does nothing.
+        If (Not (Me.cmbtdate.Text.ToString() = "")) AndAlso Me.cmbtest.Text.ToString.Length >= 3 Then
+            ' The date text must be in dd-MM-yyyy form, or ParseExact throws a FormatException.
+            ' For example, 05-03-2024 becomes 2024-03-05.
+            Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
+            Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
        
             'running report
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
@@ -57,9 +56,9 @@ Partial Public Class testschedule
  
     End Sub
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
-        Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
-        If (Not (Me.cmbtdate.Text.ToString() = "")) And (Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "")) Then
+        If (Not (Me.cmbtdate.Text.ToString() = "")) AndAlso Me.cmbtest.Text.ToString.Length >= 3 Then
+            Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
+            Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
            
             'running report
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
@@ -90,9 +89,9 @@ Partial Public Class testschedule
         End If
     End Sub
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
-        Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
-        Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
-        If (Not (Me.cmbtdate.Text.ToString() = "")) And (Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "")) Then
+        If (Not (Me.cmbtdate.Text.ToString() = "")) AndAlso Me.cmbtest.Text.ToString.Length >= 3 Then
+            Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
+            Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
 
             'running report
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
@@ -124,11 +123,10 @@ Partial Public Class testschedule
         End If
     End Sub
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
-        Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
-        ' This handler also requires the centre text to have at least four characters, or
-        ' Substring(0, 4) throws.
-        If (Not (Me.cmbtdate.Text.ToString() = "")) And (Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "")) And (Not (Me.cmbtest.Text.ToString.Substring(0, 4) = "")) Then
+        ' This handler also requires the centre text to have at least four characters.
+        If (Not (Me.cmbtdate.Text.ToString() = "")) AndAlso Me.cmbtest.Text.ToString.Length >= 4 Then
+            Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
+            Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
            
             'running report
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
@@ -158,9 +156,9 @@ Partial Public Class testschedule
         End If
     End Sub
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
-        Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
-        Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
-        If (Not (Me.cmbtdate.Text.ToString() = "")) And (Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "")) Then
+        If (Not (Me.cmbtdate.Text.ToString() = "")) AndAlso Me.cmbtest.Text.ToString.Length >= 3 Then
+            Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
+            Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
 
             'running report
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
@@ -190,9 +188,9 @@ Partial Public Class testschedule
         End If
     End Sub
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
-        ' The date text must be dd-MM-yyyy, or ParseExact stops the handler with an exception.
-        Dim testdate As Date = DateTime.ParseExact(Me.cmbtdate.Text, "dd-MM-yyyy", CultureInfo.InvariantCulture)
-        If Not (testdate.ToString("yyyy-MM-dd") = "") And Not (Me.cmbtest.Text.ToString.Substring(0, 3) = "") Then
+        ' The date text must be empty or dd-MM-yyyy, or ParseExact stops the handler with an
+        ' exception.
+        If Not (Me.cmbtdate.Text = "") AndAlso Me.cmbtest.Text.ToString.Length >= 3 Then
             Dim dtt As DateTime = DateTime.ParseExact(Me.cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
             Dim cmbtdates As String = dtt.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
             If DEFAULTRCCODE = "24" Or DEFAULTRCCODE = "11" Then
