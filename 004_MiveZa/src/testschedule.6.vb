@@ -8,8 +8,8 @@ Partial Public Class testschedule
     Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
         Dim convtdate As Date
         ' cmbtdate must hold dd-MM-yyyy text, which becomes yyyy-MM-dd; any other text, including
-        ' empty, makes ParseExact throw.
-        convtdate = Date.ParseExact(cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture)
+        ' empty, makes the handler return without doing anything.
+        If Not Date.TryParseExact(cmbtdate.Text.ToString, "dd-MM-yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, convtdate) Then Exit Sub
         Dim dtConDate As String = convtdate.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
         If cmbtdate.Text <> "" And cmbtest.Text <> "" Then
                 Dim dt As DataTable = New DataTable
