@@ -84,7 +84,7 @@ Class ConceptCode
         For Each Fieldval In clclass.SelectedItems
             ' One-character classes also match by a LIKE prefix. Their parameters get lower
             ' numbers than the CONTAINS parameter. For a single selected class 5 this gives
-            ' "contains((class),@p1) OR class like @p0", with @p0 = 5%.
+            ' "(contains((class),@p1) OR class like @p0)", with @p0 = 5%.
             If (Fieldval.Length = 1) Then
                 classparam = classparam & " OR class like @p" & searchValues.Count
                 searchValues.Add(Fieldval + "%")
@@ -103,9 +103,9 @@ Class ConceptCode
         param += ""
 
         If param <> "" Then
-            xquery = xquery & "contains((class),@p" & searchValues.Count & ")"
+            xquery = xquery & "(contains((class),@p" & searchValues.Count & ")"
             searchValues.Add(Chr(34) & param)
-            xquery = xquery & classparam
+            xquery = xquery & classparam & ")"
             param = ""
             classparam = ""
         End If
@@ -188,18 +188,20 @@ Class ConceptCode
         Catch ex As Exception
             MsgBox("Error in retrieving concepts.")
         End Try
+        cn4.Close()
 
     End Sub
 
     Private Sub DataGrid1_RowEditEnding(sender As Object, e As Microsoft.Windows.Controls.DataGridRowEditEndingEventArgs) Handles DataGrid1.RowEditEnding
+        If e.EditAction = Microsoft.Windows.Controls.DataGridEditAction.Cancel Then Exit Sub
         Dim cn2 As New SqlClient.SqlConnection(ScienceConnection)
         Dim cmd As New SqlClient.SqlCommand
         cmd.CommandType = CommandType.StoredProcedure
         cmd.CommandText = "update_concept"
         Dim param As New SqlClient.SqlParameter("@qpcode", SqlDbType.VarChar)
         cmd.Parameters.Add(param)
-        Dim rowView As DataRowView = DataGrid1.SelectedItem
-        param.Value = Trim(TextBox1.Text)
+        Dim rowView As DataRowView = e.Row.Item
+        param.Value = rowView(0).ToString
 
         Dim param2 As New SqlClient.SqlParameter("@qno", SqlDbType.VarChar)
         cmd.Parameters.Add(param2)
@@ -219,6 +221,7 @@ Class ConceptCode
             i = cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("Error in connection. Please check the network connection or try again.")
+            cn2.Close()
             Exit Sub
         End Try
 

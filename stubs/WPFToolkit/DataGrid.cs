@@ -1,7 +1,8 @@
 // Stand-in for the WPF Toolkit (2008) DataGrid (assembly WPFToolkit, namespace
 // Microsoft.Windows.Controls), written for part 007's windows: WPF's own DataGrid does the work;
 // this class adds the toolkit's RowEditEnding and CellEditEnding events with the toolkit's own
-// event-argument types, which 007's handlers are declared with.
+// event-argument types, which 007's handlers are declared with; a row edit's arguments carry the
+// edited row and whether the edit is committed or cancelled, handed on from WPF's own.
 using System;
 using System.Windows.Markup;
 
@@ -9,8 +10,22 @@ using System.Windows.Markup;
 
 namespace Microsoft.Windows.Controls
 {
+    public enum DataGridEditAction
+    {
+        Cancel,
+        Commit
+    }
+
     public class DataGridRowEditEndingEventArgs : EventArgs
     {
+        public DataGridRowEditEndingEventArgs(System.Windows.Controls.DataGridRow row, DataGridEditAction editAction)
+        {
+            Row = row;
+            EditAction = editAction;
+        }
+
+        public System.Windows.Controls.DataGridRow Row { get; }
+        public DataGridEditAction EditAction { get; }
     }
 
     public class DataGridCellEditEndingEventArgs : EventArgs
@@ -25,7 +40,7 @@ namespace Microsoft.Windows.Controls
         protected override void OnRowEditEnding(System.Windows.Controls.DataGridRowEditEndingEventArgs e)
         {
             base.OnRowEditEnding(e);
-            RowEditEnding?.Invoke(this, new DataGridRowEditEndingEventArgs());
+            RowEditEnding?.Invoke(this, new DataGridRowEditEndingEventArgs(e.Row, (DataGridEditAction)e.EditAction));
         }
 
         protected override void OnCellEditEnding(System.Windows.Controls.DataGridCellEditEndingEventArgs e)
