@@ -39,6 +39,7 @@ Partial Public Class Copymarkingscheme
         result = dt.Rows.Count > 0
         If result Then
         Else
+            cn.Close()
             MsgBox("Sorry! The source marking scheme is not existing.")
             Exit Sub
         End If
@@ -54,6 +55,7 @@ Partial Public Class Copymarkingscheme
         da.SelectCommand.CommandType = CommandType.Text
         da.SelectCommand.Parameters.AddWithValue("@qpcode", Trim(Textbox2.Text))
         da.Fill(dt)
+        cn.Close()
         result = dt.Rows.Count > 0
         If result Then
             MsgBox("Sorry! The destination marking scheme is already existing.")
@@ -80,12 +82,17 @@ Partial Public Class Copymarkingscheme
 
 
             cmd.Connection = cn2
-            cn2.Open()
-            ' The scalar result is not examined. The success message shows whenever the call does
-            ' not throw.
-            retValue = cmd.ExecuteScalar()
-            cn2.Close()
-            MsgBox("Marking scheme Copied...", , "Copy Existing Marking Scheme.")
+            Try
+                cn2.Open()
+                ' The scalar result is not examined. The success message shows whenever the call does
+                ' not throw.
+                retValue = cmd.ExecuteScalar()
+                MsgBox("Marking scheme Copied...", , "Copy Existing Marking Scheme.")
+            Catch e2 As Exception
+                MsgBox("Error in copying the marking scheme. Please try again.")
+            Finally
+                cn2.Close()
+            End Try
         End If
 
 
