@@ -65,6 +65,7 @@ Public Partial Class Editconcept
         Da1.Fill(dtg)
         ' rowcnt bounds Previous and Next; with 3 sections, icount runs from 0 to 2.
         rowcnt = dtg.Rows.Count
+        icount = 0
         If dtg.Rows.Count > 0 Then
             Dim dtu As New DataTable
             Dim dau As New SqlDataAdapter
@@ -78,6 +79,7 @@ Public Partial Class Editconcept
             ' is not loaded.
             If dtu.Rows.Count = 0 Then
                 MsgBox("Concept code for this test not available.")
+                CN3.Close()
                 Exit Sub
             End If
 
@@ -109,6 +111,7 @@ Public Partial Class Editconcept
         Else
             MsgBox("Please enter marking scheme first.")
         End If
+        CN3.Close()
 
     End Sub
 
@@ -143,6 +146,7 @@ Public Partial Class Editconcept
             DatagridView1.ItemsSource = dte.DefaultView
             DatagridView1.Columns(0).Visibility = System.Windows.Visibility.Hidden
             DatagridView1.Columns(1).IsReadOnly = True
+            CN3.Close()
         Else
             MsgBox("Already in first section.")
         End If
@@ -177,6 +181,7 @@ Public Partial Class Editconcept
             DatagridView1.ItemsSource = dte.DefaultView
             DatagridView1.Columns(0).Visibility = System.Windows.Visibility.Hidden
             DatagridView1.Columns(1).IsReadOnly = True
+            CN3.Close()
         Else
             MsgBox("Already in final section.")
         End If
@@ -187,6 +192,9 @@ Public Partial Class Editconcept
     End Sub
 
     Private Sub DatagridView1_RowEditEnding(ByVal sender As Object, ByVal e As Microsoft.Windows.Controls.DataGridRowEditEndingEventArgs) Handles DatagridView1.RowEditEnding
+        If e.EditAction = Microsoft.Windows.Controls.DataGridEditAction.Cancel Then
+            Exit Sub
+        End If
         Dim l As Integer
         Dim CN3 As New SqlConnection(ScienceConnection)
         Dim cmd As New SqlCommand
@@ -194,14 +202,14 @@ Public Partial Class Editconcept
         cmd.CommandType = CommandType.StoredProcedure
         cmd.CommandText = "update_concept"
 
-        ' The row is read by position: 1 is Qno and 2 is cons, following the column order of the
-        ' section query.
-        Dim drv As DataRowView = CType(DatagridView1.SelectedItem, DataRowView)
+        ' The edited row is read by position: 0 is Qpcode, 1 is Qno and 2 is cons, following the
+        ' column order of the section query.
+        Dim drv As DataRowView = CType(e.Row.Item, DataRowView)
 
 
         ' A code is saved only if its first letter matches the first letter of the section header,
         ' ignoring case and surrounding spaces.
-        If UCase(Trim(Groupbox1.Header.ToString).Substring(0, 1)) = UCase(Trim(drv(2).ToString).Substring(0, 1)) Then
+        If UCase(Microsoft.VisualBasic.Left(Trim(Groupbox1.Header.ToString), 1)) = UCase(Microsoft.VisualBasic.Left(Trim(drv(2).ToString), 1)) Then
 
             Dim CN31 As New SqlConnection(ScienceConnection)
             Try
@@ -216,6 +224,7 @@ Public Partial Class Editconcept
             dae.SelectCommand.Parameters.AddWithValue("@cons", drv(2).ToString)
             dae.SelectCommand.CommandType = CommandType.Text
             dae.Fill(dte)
+            CN31.Close()
             ' A first cell equal to 1 means fn_concepts knows the code; any other value stops
             ' here, so nothing is saved.
             If dte.Rows(0).Item(0) = 1 Then
@@ -226,7 +235,7 @@ Public Partial Class Editconcept
 
             Dim pqpcode As New SqlParameter("@qpcode", SqlDbType.VarChar)
             cmd.Parameters.Add(pqpcode)
-            pqpcode.Value = Trim(Textbox1.Text)
+            pqpcode.Value = drv(0).ToString
             Dim pqno As New SqlParameter("@qno", SqlDbType.VarChar)
             cmd.Parameters.Add(pqno)
             pqno.Value = drv(1).ToString
