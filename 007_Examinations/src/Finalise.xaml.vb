@@ -26,6 +26,7 @@ Partial Public Class Finalise
         End If
         adpCENTRENAME.SelectCommand.CommandType = CommandType.Text
         adpCENTRENAME.Fill(rsCENTRENAME)
+        CN3.Close()
         clcentres.Items.Clear()
 
         For Each row As System.Data.DataRow In rsCENTRENAME.Rows
@@ -77,6 +78,7 @@ Partial Public Class Finalise
         da.SelectCommand.Parameters.AddWithValue("@subjcode", subjcode)
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(rs1)
+        CN3.Close()
         Dim papertype As String = ""
         ' If several rows come back, the last one decides. No rows leaves papertype empty, which
         ' leads to the papertype error message.
@@ -107,10 +109,16 @@ Partial Public Class Finalise
                 Return
             End If
             cmd.Connection = CN4
-            CN4.Open()
-            Dim returnvalue As Object
-            returnvalue = cmd.ExecuteScalar()
-            CN4.Close()
+            Try
+                CN4.Open()
+                Dim returnvalue As Object
+                returnvalue = cmd.ExecuteScalar()
+            Catch ex As Exception
+                MsgBox("Error in finalising Qpcode. Please try again.")
+                Return
+            Finally
+                CN4.Close()
+            End Try
             MsgBox("Selected Qpcode finalised...", 0 + 0, "Finalise Qpcode.")
         ElseIf InStr(UCase(papertype), "OBJECTIVE") > 0 Then
             Dim CN4 As New SqlConnection(ScienceConnection)
@@ -126,10 +134,16 @@ Partial Public Class Finalise
             cmd.Parameters.Add(param2)
             param2.Value = Trim(textbox1.Text)
             cmd.Connection = CN4
-            CN4.Open()
-            Dim returnvalue As Object
-            returnvalue = cmd.ExecuteScalar()
-            CN4.Close()
+            Try
+                CN4.Open()
+                Dim returnvalue As Object
+                returnvalue = cmd.ExecuteScalar()
+            Catch ex As Exception
+                MsgBox("Error in finalising Qpcode. Please try again.")
+                Return
+            Finally
+                CN4.Close()
+            End Try
             MsgBox("Selected Qpcode finalised...", 0 + 0, "Finalise Qpcode.")
         Else
             MsgBox("Error in identifying Papertype.")
