@@ -210,6 +210,7 @@ Partial Public Class ImageDetails
         End If
         selcmd.SelectCommand.CommandType = CommandType.Text
         selcmd.Fill(dtx)
+        CONN.Close()
 
         clcentres.Items.Clear()
         Dim drow As DataRow
@@ -224,15 +225,16 @@ Partial Public Class ImageDetails
 
     Private Sub Image_button1_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles Image_button1.Click
 
+        If bw.IsBusy Then Exit Sub
         Picturebox1.Source = Nothing
         datagrid1.ItemsSource = Nothing
         centres = ""
         batches = ""
         qpcodes = ""
         If clcentres.SelectedItems.Count = 0 Then
-            ' With no centre selected, defaultsccode is used wrapped in single quotes. A single
+            ' With no centre selected, defaultsccode is used as it is. A single
             ' selected centre gives its bare two-character code.
-            centres = "'" & defaultsccode & "'"
+            centres = defaultsccode
         ElseIf clcentres.SelectedItems.Count = 1 Then
             For Each sitem In clcentres.SelectedItems
                 Dim st As String = CType(sitem, String)
@@ -270,8 +272,7 @@ Partial Public Class ImageDetails
 
 
         ' Assigning a new instance to the WithEvents field moves the Handles bindings to it. A
-        ' click during a running search therefore starts a second worker instead of raising a busy
-        ' error.
+        ' click during a running search is ignored at the start of this handler.
         bw = New System.ComponentModel.BackgroundWorker
         ' The indicator is cleared only in bw_RunWorkerCompleted.
         busybar.IsBusy = True
@@ -304,6 +305,7 @@ Partial Public Class ImageDetails
         selcmd.SelectCommand.Parameters.AddWithValue("@centres", str3)
         selcmd.SelectCommand.CommandType = CommandType.Text
         selcmd.Fill(dtx)
+        CONN.Close()
 
         clbatch.Items.Clear()
         Dim drow As DataRow
@@ -366,7 +368,11 @@ Partial Public Class ImageDetails
         ' Quotes the value and appends *, making a full-text prefix term, e.g. B1 becomes "B1*".
         selcmd.SelectCommand.Parameters.AddWithValue("@batches", """" & batches & "*""")
         selcmd.SelectCommand.CommandType = CommandType.Text
-        selcmd.Fill(dpt)
+        Try
+            selcmd.Fill(dpt)
+        Finally
+            CONN.Close()
+        End Try
 
         ' -1 means no matching rows; the label then reads "Record 0/0" and navigation stays
         ' disabled.
@@ -388,6 +394,11 @@ Partial Public Class ImageDetails
 
     Private Sub bw_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bw.RunWorkerCompleted
         'returned info: dpt contains the string for the image dt
+        If e.Error IsNot Nothing Then
+            currentcnt = -1
+            GroupBox1.IsEnabled = False
+            MsgBox("Error in search. Please try again.")
+        End If
         label3.Text = "Record " + (currentcnt + 1).ToString + "/" + dpt.Rows.Count.ToString
         If currentcnt = 0 Then
             GroupBox1.IsEnabled = True
@@ -499,8 +510,8 @@ Partial Public Class ImageDetails
             selcmd.SelectCommand.Parameters.AddWithValue("@enrollmentno", Trim(textbox1.Text))
             selcmd.SelectCommand.CommandType = CommandType.Text
             selcmd.Fill(dtx)
+            CONN.Close()
 
-            clcentres.Items.Clear()
             ' count(*) always returns exactly one row, so Rows(0) exists.
             If (dtx.Rows(0)(0)) > 0 Then
 
@@ -518,8 +529,11 @@ Partial Public Class ImageDetails
 
                 param.Value = Trim(textbox1.Text)
                 connection.Open()
-                cmd.ExecuteNonQuery()
-                connection.Close()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    connection.Close()
+                End Try
 
                 label3.Text = "Image for " & Trim(textbox1.Text) & " is deleted."
             Else
