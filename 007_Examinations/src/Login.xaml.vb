@@ -28,14 +28,17 @@ Public Class Login
         End Try
         Dim data As SqlDataReader
         Dim est As String = ""
-        data = cm.ExecuteReader
-        ' Only the first column of the last row returned is kept; no rows leaves est empty, which
-        ' counts as a failed sign-in.
-        While data.Read()
-            est = data.GetValue(0)
-        End While
-        data.Close()
-        cn.Close()
+        Try
+            data = cm.ExecuteReader
+            ' Only the first column of the last row returned is kept; no rows leaves est empty, which
+            ' counts as a failed sign-in.
+            While data.Read()
+                est = data.GetValue(0)
+            End While
+        Finally
+            If data IsNot Nothing Then data.Close()
+            cn.Close()
+        End Try
         ' loginstatus stays 0 here, as set in Button1_Click, so the completed handler shows the
         ' failure message.
         If est = "" Then
@@ -60,7 +63,8 @@ Public Class Login
             cn.Open()
         Catch ex As Exception
             MsgBox("Error in Connection. Please try again.")
-            Close()
+            loginstatus = 0
+            Dispatcher.Invoke(New Action(AddressOf Close))
             Exit Sub
         End Try
 
@@ -145,6 +149,11 @@ Public Class Login
 
     Private Sub bw_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bw.RunWorkerCompleted
         ' This handler runs on the UI thread, so the window and its controls can be used here.
+        If e.Error IsNot Nothing Then
+            MsgBox("An error occurred while signing in. Please try again.")
+            busybar.IsBusy = False
+            Exit Sub
+        End If
         If loginstatus = 1 Then
 
             Dim frm As New f
@@ -166,6 +175,7 @@ Public Class Login
             da.SelectCommand.CommandType = CommandType.Text
             da.SelectCommand.Parameters.AddWithValue("@code", defaultsccode)
             da.Fill(dt)
+            cn.Close()
             If dt.Rows.Count > 0 Then
                 For Each Row As DataRow In dt.Rows
                     ' With several matching rows, the last one wins; single quotes are stripped
