@@ -28,6 +28,7 @@ Partial Public Class Performancereport
         
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(dt)
+        newcon1.Close()
         clcentres.Items.Clear()
         For Each row As DataRow In dt.Rows
             clcentres.Items.Add(row(0).ToString())
@@ -69,6 +70,7 @@ finish:
 
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(dt)
+        newcon1.Close()
         clbatch.Items.Clear()
         For Each row As DataRow In dt.Rows
             clbatch.Items.Add(row(0).ToString())
