@@ -15,6 +15,7 @@ Partial Public Class Printsubjective
     ''' that moment.
     ''' </summary>
     Private centres = ""
+    Private centrelist = ""
     Private batches = ""
     Private qpcodes = ""
 
@@ -56,10 +57,13 @@ Partial Public Class Printsubjective
         ' characters of each selected item are joined, e.g. "01 North" and "07 East" give "0107".
         If clcentres.SelectedItems.Count = 0 Then
             centres = defaultsccode
+            centrelist = "'" & FormulaText(centres) & "'"
         Else
             centres = ""
+            centrelist = ""
             For Each item As String In clcentres.SelectedItems()
                 centres = centres & item.Substring(0, 2)
+                centrelist = centrelist & If(centrelist = "", "", ",") & "'" & FormulaText(item.Substring(0, 2)) & "'"
             Next
         End If
         Dim qpcode1 As String
@@ -121,11 +125,12 @@ Partial Public Class Printsubjective
 
             da1.SelectCommand.CommandType = Data.CommandType.Text
             da1.Fill(dttable1)
+            cn1.Close()
             Dim drow1 As DataRow
             ' Subjects are reloaded for every qpcode that passes the length check. A blank subject
             ' later means no subject filter.
             SubjectComboBox.Items.Clear()
-            Dim col(5) As String
+            Dim col(dttable1.Rows.Count - 1) As String
             Dim j As Integer = 0
             For Each drow1 In dttable1.Rows
                 SubjectComboBox.Items.Add(drow1(0).ToString)
@@ -158,9 +163,9 @@ Partial Public Class Printsubjective
         ' Items are plain strings with no SelectedValuePath, so SelectedValue is the selected text
         ' itself. The batch list allows one selection, so one batch is filtered.
         If SubjectComboBox.Text <> "" Then
-            report2.RecordSelectionFormula = "  {marks.qpcode} ='" & FormulaText(Textbox1.Text) & "' and {studentdetailst.cstudy} ='" & FormulaText(centres) & "'  and {studentdetailst.batchcode}='" & FormulaText(clbatch.SelectedValue) & "' and  {subjectv.subject}='" & FormulaText(SubjectComboBox.SelectedValue) & "'"
+            report2.RecordSelectionFormula = "  {marks.qpcode} ='" & FormulaText(Textbox1.Text) & "' and {studentdetailst.cstudy} in [" & centrelist & "]  and {studentdetailst.batchcode}='" & FormulaText(clbatch.SelectedValue) & "' and  {subjectv.subject}='" & FormulaText(SubjectComboBox.SelectedValue) & "'"
         Else
-            report2.RecordSelectionFormula = "  {marks.qpcode} ='" & FormulaText(Textbox1.Text) & "' and {studentdetailst.cstudy} ='" & FormulaText(centres) & "' and {studentdetailst.batchcode}='" & FormulaText(clbatch.SelectedValue) & "'"
+            report2.RecordSelectionFormula = "  {marks.qpcode} ='" & FormulaText(Textbox1.Text) & "' and {studentdetailst.cstudy} in [" & centrelist & "] and {studentdetailst.batchcode}='" & FormulaText(clbatch.SelectedValue) & "'"
         End If
         CrystalReportViewer1.ReportSource = report2
         CrystalReportViewer1.Refresh()
