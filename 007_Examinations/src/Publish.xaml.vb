@@ -35,6 +35,7 @@ Partial Public Class PublishWindow
         For Each drow1 In dttable1.Rows
             clcentres.Items.Add(drow1(0).ToString)
         Next
+        cn1.Close()
 
     End Sub
 
@@ -71,6 +72,7 @@ Partial Public Class PublishWindow
         For Each drow1 In dttable1.Rows
             clbatch.Items.Add(drow1(0).ToString)
         Next
+        cn1.Close()
 
     End Sub
 
@@ -102,8 +104,9 @@ Partial Public Class PublishWindow
             str2 = ""
         Else
             For Each item As String In clbatch.SelectedItems()
-                str2 = "'" & item & "''"
+                str2 = str2 & "'" & item & "',"
             Next
+            str2 = str2.TrimEnd(CChar(","))
         End If
 
         ' An 8-character entry is cut to its first 6 characters and a 6-character entry is used as
@@ -142,6 +145,7 @@ Partial Public Class PublishWindow
             MsgBox("Selected Qpcode Published.")
         Catch ex As Exception
             MsgBox("Error in connection. Please check the network connection or try again.")
+            cn.Close()
             Exit Sub
         End Try
         cn.Close()
