@@ -33,6 +33,7 @@ Partial Public Class SendMailWindow
         For Each rw In dta.Rows
             clcentres.Items.Add(rw(0).ToString)
         Next
+        conn3.Close()
     End Sub
 
     ''' <summary>
@@ -82,6 +83,7 @@ Partial Public Class SendMailWindow
         For Each rw In dta.Rows
             lqp.Items.Add(rw(0).ToString)
         Next
+        conn3.Close()
     End Sub
 
     Private Sub Sendmail_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles Sendmail.Click
@@ -178,6 +180,7 @@ Partial Public Class SendMailWindow
                 insertmails(studid, qpcodes)
             Catch ex As Exception
                 MsgBox(ex.ToString)
+                connection3.Close()
                 Exit Sub
             End Try
             connection3.Close()
@@ -263,6 +266,7 @@ Partial Public Class SendMailWindow
             MsgBox("Sending mails will take place at mid-night of everyday. Kindly check the status accordingly.")
         Catch ex As Exception
             MsgBox(ex.ToString)
+            connection3.Close()
             Exit Sub
         End Try
         connection3.Close()
