@@ -79,6 +79,7 @@ Partial Public Class Editcorrectanswers
         dn.SelectCommand.CommandType = CommandType.Text
         dn.Fill(dtg)
         rowcnt = dtg.Rows.Count
+        icount = 0
 
 
         If dtg.Rows.Count > 0 Then
@@ -99,6 +100,7 @@ Partial Public Class Editcorrectanswers
             ' before.
             If dtce.Rows.Count = 0 Then
                 MsgBox("Correct answers not available.")
+                cn.Close()
                 Exit Sub
             End If
 
@@ -135,6 +137,7 @@ Partial Public Class Editcorrectanswers
         Else
             MsgBox("Please enter marking scheme first.")
         End If
+        cn.Close()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles Button1.Click
@@ -180,6 +183,7 @@ Partial Public Class Editcorrectanswers
 
             DatagridView1.Columns(0).Visibility = Windows.Visibility.Hidden
             DatagridView1.Columns(1).IsReadOnly = True
+            cn.Close()
         Else
             MsgBox("Already in first section.")
         End If
@@ -226,6 +230,7 @@ Partial Public Class Editcorrectanswers
 
             DatagridView1.Columns(0).Visibility = Windows.Visibility.Hidden
             DatagridView1.Columns(1).IsReadOnly = True
+            cn.Close()
         Else
             MsgBox("Already in final section.")
         End If
@@ -237,23 +242,23 @@ Partial Public Class Editcorrectanswers
     End Sub
 
     ''' <summary>
-    ''' This runs each time a row edit ends. It saves that single row at once through
-    ''' update_correctanswer.
+    ''' This runs each time a row edit ends. A committed edit saves that single row at once
+    ''' through update_correctanswer; a cancelled one saves nothing.
     ''' </summary>
     Private Sub DatagridView1_RowEditEnding(ByVal sender As System.Object, ByVal e As Microsoft.Windows.Controls.DataGridRowEditEndingEventArgs) Handles DatagridView1.RowEditEnding
+        If e.EditAction = Microsoft.Windows.Controls.DataGridEditAction.Cancel Then Exit Sub
         editnow = True
         Dim cn As New SqlClient.SqlConnection(ScienceConnection)
         Dim cmd As New SqlClient.SqlCommand
         cmd.CommandType = CommandType.StoredProcedure
         cmd.CommandText = "update_correctanswer"
         Dim par1 As New SqlClient.SqlParameter("@qpcode", SqlDbType.VarChar)
-        ' The selected item is taken as the row being edited. Its Item(1) and Item(2) depend on
+        ' The edited row is taken from the event. Its Item(0), Item(1) and Item(2) depend on
         ' the order Qpcode, Qno, cans.
-        Dim lsv As DataRowView = DatagridView1.SelectedItem
+        Dim lsv As DataRowView = e.Row.Item
         cmd.Parameters.Add(par1)
-        ' The paper code is read from the textbox, not the row, so it must still match the loaded
-        ' paper.
-        par1.Value = Trim(Textbox1.Text)
+        ' The paper code is read from the row, so it matches the loaded paper.
+        par1.Value = lsv.Item(0).ToString
 
         Dim par2 As New SqlClient.SqlParameter("@qno", SqlDbType.Int)
         cmd.Parameters.Add(par2)
@@ -275,8 +280,13 @@ Partial Public Class Editcorrectanswers
             MsgBox("Error in connection. Please check the network connection or try again.")
             Exit Sub
         End Try
-        cmd.ExecuteNonQuery()
-        cn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MsgBox("Error in saving the answer. Please try again.")
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
 
