@@ -41,6 +41,7 @@ Public Module fmodule
         dad = New SqlDataAdapter("select criticalver,noncriticalver from releasev where softname='Examinations'", cn)
         dad.SelectCommand.CommandType = CommandType.Text
         dad.Fill(dat)
+        cn.Close()
         ' If no releasev row has softname 'Examinations', Rows(0) throws here. Only the Open call
         ' is inside the Try.
         criticalver = dat.Rows(0).Item("criticalver").ToString
