@@ -28,6 +28,7 @@ Partial Public Class Horizontal
 
         adapter.SelectCommand.CommandType = CommandType.Text
         adapter.Fill(chktbl)
+        connection1.Close()
         clcentres.Items.Clear()
         For Each dr As DataRow In chktbl.Rows
             ' Only the first column of each returned row is shown.
@@ -77,6 +78,7 @@ Partial Public Class Horizontal
         adap.SelectCommand.Parameters.AddWithValue("@centres", If(sc, ""))
         adap.SelectCommand.CommandType = CommandType.Text
         adap.Fill(chktbl)
+        conn.Close()
         lqp.Items.Clear()
         For Each dr As DataRow In chktbl.Rows
             lqp.Items.Add(dr.Item(0).ToString())
