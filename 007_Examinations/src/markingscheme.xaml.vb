@@ -16,8 +16,9 @@ Class Editmarkingscheme
         Dim cmd As New SqlClient.SqlCommand
         cmd.CommandType = CommandType.StoredProcedure
         cmd.CommandText = "update_marking"
+        If e.EditAction = Microsoft.Windows.Controls.DataGridEditAction.Cancel Then Exit Sub
         Dim r As DataRowView
-        r = datagridView1.SelectedItem
+        r = e.Row.Item
 
         Dim par1 = New SqlClient.SqlParameter("@mid", SqlDbType.VarChar)
         cmd.Parameters.Add(par1)
@@ -70,6 +71,7 @@ Class Editmarkingscheme
         Try
             i = cmd.ExecuteNonQuery()
         Catch ex As Exception
+            MsgBox("Error in sending, Please try again.")
         End Try
 
         CN3.Close()
@@ -96,7 +98,11 @@ Class Editmarkingscheme
             da.SelectCommand.Parameters.Add("@applicablecentres", SqlDbType.VarChar).Value = applicablecentres
         End If
         da.SelectCommand.CommandType = CommandType.Text
-        da.Fill(dt1)
+        Try
+            da.Fill(dt1)
+        Finally
+            CN1.Close()
+        End Try
         clcentres.Items.Clear()
         clcentres.ItemsSource = dt1.DefaultView
 
@@ -127,7 +133,11 @@ Class Editmarkingscheme
         da.SelectCommand.Parameters.Add("@qpcode", SqlDbType.VarChar).Value = Trim(Textbox1.Text)
 
         da.SelectCommand.CommandType = CommandType.Text
-        da.Fill(dt3)
+        Try
+            da.Fill(dt3)
+        Finally
+            CN3.Close()
+        End Try
 
 
         ' Both branches bind and lock the grid, so an empty result still replaces the previous
