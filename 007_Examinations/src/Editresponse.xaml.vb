@@ -190,9 +190,11 @@ Partial Public Class Editresponse
     End Sub
 
     ''' <summary>
-    ''' The same update runs when a row edit ends, but only while the current cell is valid.
+    ''' The same update runs for the edited row when a row edit ends uncancelled, but only while
+    ''' the current cell is valid.
     ''' </summary>
     Private Sub datagridview1_RowEditEnding(sender As Object, e As Microsoft.Windows.Controls.DataGridRowEditEndingEventArgs) Handles datagridview1.RowEditEnding
+        If e.EditAction = Microsoft.Windows.Controls.DataGridEditAction.Cancel Then Exit Sub
         If datagridview1.CurrentCell.IsValid = True Then
             Dim sqlconn As New SqlConnection(ScienceConnection)
             Dim cmd As New SqlCommand()
@@ -201,7 +203,7 @@ Partial Public Class Editresponse
 
 
             Dim pm1 As New SqlParameter("@slno", SqlDbType.VarChar)
-            Dim drv As DataRowView = datagridview1.SelectedItem
+            Dim drv As DataRowView = e.Row.Item
             cmd.Parameters.Add(pm1)
             pm1.Value = drv.Item(244).ToString
 
