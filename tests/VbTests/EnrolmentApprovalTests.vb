@@ -75,10 +75,12 @@ Public Class EnrolmentApprovalTests
         Xunit.Assert.Equal(1, dues.Rows.Count)
         Box.Fill = Sub(f)
                        CType(Ctl(f, "cmbMode"), ComboBox).SelectedItem = "DD"
-                       Ctl(f, "txtExcessAmt").Text = "5000"
+                       Ctl(f, "txtExcessAmt").Text = "0"
                        CType(Ctl(f, "cmbSTax"), ComboBox).SelectedItem = "18"
                        CType(Ctl(f, "cmbAccCat"), ComboBox).SelectedItem = "Tuition Fee"
                        CType(Ctl(f, "cmbAcName"), ComboBox).SelectedItem = "SOLRENOR Education Ltd"
+                       Handler(f, "btnSaveExcessDue_Click")
+                       Ctl(f, "txtExcessAmt").Text = "5000"
                        Handler(f, "btnSaveExcessDue_Click")
                    End Sub
         Try
@@ -87,6 +89,7 @@ Public Class EnrolmentApprovalTests
             ' The seeded enrolment's dues stay as the other tests read them.
             Sql("DELETE FROM enr_due WHERE eno = '1250000000090' AND eby IS NOT NULL")
         End Try
+        Xunit.Assert.Contains("All the fields are mandatory", Box.Shown)
         Xunit.Assert.Equal(2, dues.Rows.Count)
         Xunit.Assert.Equal("Total amount (WO tax) 40000", Ctl(en, "lstat2").Text)
 

@@ -185,7 +185,8 @@ Public Class FinanceJobsTests
         endEdit()
         Xunit.Assert.Equal("Invalid Account number. Please check your account number", Box.Shown.Last())
         Xunit.Assert.False(Ctl(f, "btnSave").Enabled)
-        g(2, 1).Value = ""
+        ' An amount typed in a row that is not selected is not taken from the balance.
+        g(2, 1).Value = "" : g(3, 1).Value = "3500"
         endEdit()
         Xunit.Assert.Equal("6000", Ctl(f, "lblBAmt").Text)
         Handler(f, "btnSave_Click")
@@ -245,6 +246,13 @@ Public Class FinanceJobsTests
         Dim content = System.Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(pdf))
         Xunit.Assert.Contains("%%EOF", content)
         Xunit.Assert.Equal(16, System.Text.RegularExpressions.Regex.Matches(content, "/Subtype\s*/Image").Count)
+        ' A count under 16 gets a file of its own.
+        Ctl(f, "txtSBC").Text = "201" : Ctl(f, "txtTNBC").Text = "5"
+        Handler(f, "cmdBarcode_Click")
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        content = System.Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(IO.Path.GetTempPath() & "201_205.pdf"))
+        Xunit.Assert.Equal(5, System.Text.RegularExpressions.Regex.Matches(content, "/Subtype\s*/Image").Count)
         f.Close()
     End Sub
 

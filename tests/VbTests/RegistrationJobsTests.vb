@@ -187,10 +187,12 @@ Public Class RegistrationJobsTests
         Ctl(f, "txtRegNo").Text = "3001061230107250001"
         Ctl(f, "txtMATScore").Text = "95"
         Handler(f, "binsert_Click")
+        Ctl(f, "txtMATScore").Text = "C"
+        Handler(f, "binsert_Click")
         Ctl(f, "txtMATScore").Text = "65"
         Handler(f, "binsert_Click")
         Xunit.Assert.Equal({"The Registration Number is not an On Spot Registration. Enter only On Spot Registration Number.",
-                            "Subject's Score should be in between 0 and 90",
+                            "Subject's Score should be in between 0 and 90", "Subject's Score should be in between 0 and 90",
                             "On spot test result saved for 3001061230107250001: Mathematics 70, MAT 65"}, Box.Shown.ToArray())
         f.Close()
     End Sub
@@ -269,11 +271,14 @@ Public Class RegistrationJobsTests
     <Xunit.Fact>
     Public Sub EnrollmentEditOpensAKnownEnrolmentOfTheUsersCentresOnly()
         Dim home = Application.OpenForms.OfType(Of MiveZa.Home)().Single()
-        For Each eno In {"2021DL01", "1250000000090", "1250000000091"}
+        ' Centre DL is part of the user's DL01 but not one of the user's centres.
+        Sql("INSERT INTO enr_registration (regno, centre, program, status, eno) VALUES ('25092', 'DL', 'JEE2Y', 'Enrolled', '1250000000092')")
+        For Each eno In {"2021DL01", "1250000000090", "1250000000092", "1250000000091"}
             Box.Input = eno
             home.GetType().GetMethod("EditToolStripMenuItem_Click", Flags).Invoke(home, {home, EventArgs.Empty})
         Next
         Xunit.Assert.Equal({"Enrollment Edit", "Invalid Enrollment Number", "Enrollment Edit",
+                            "Sorry You can't edit this enrollment number.", "Enrollment Edit",
                             "Sorry You can't edit this enrollment number.", "Enrollment Edit"}, Box.Shown.ToArray())
         Xunit.Assert.Equal("Enrollment - Edit - 1250000000091", CType(Ctl(MyForm("Eform1"), "ltitle"), Label).Text)
         Xunit.Assert.Equal("25091", Glob("current_regno"))
