@@ -81,7 +81,7 @@ finish:
 
         Dim centreFilter As String = ""
         Dim batchFilter As String = ""
-        Dim early_student As String = ""
+        Dim studentFilter As String = ""
         If clcentres.SelectedItems.Count = 0 Then
             ' When no centre is picked, the report is limited to defaultsccode rather than showing
             ' all centres.
@@ -142,7 +142,7 @@ finish:
 
         Dim centreFilter As String = ""
         Dim batchFilter As String = ""
-        Dim early_student As String = ""
+        Dim studentFilter As String = ""
         If clcentres.SelectedItems.Count = 0 Then
             centreFilter = "{performancetab61.centre} ='" & defaultsccode & "'"
         Else
