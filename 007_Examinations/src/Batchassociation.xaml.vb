@@ -35,16 +35,16 @@ Partial Public Class Batchassociation
     End Sub
 
     Private Sub batch_button_Click(ByVal sender As Object, ByVal e As System.Windows.RoutedEventArgs) Handles batch_button.Click
-        Dim purpose As String = ""
+        Dim studycode As String = ""
         Dim code As String = ""
         If clcentres.SelectedItems.Count = 0 Then
             ' With no centre chosen, the search falls back to the default study code.
-            purpose = defaultsccode
+            studycode = defaultsccode
         ElseIf clcentres.SelectedItems.Count = 1 Then
             For Each item As String In clcentres.SelectedItems
                 ' The first two characters of the chosen centre are its study code. This loop runs
                 ' exactly once.
-                purpose += item.Substring(0, 2)
+                studycode += item.Substring(0, 2)
             Next
         Else
             MsgBox("Please select only one centre.")
@@ -92,7 +92,7 @@ Partial Public Class Batchassociation
         Dim adapter As SqlDataAdapter = New SqlDataAdapter(query, connection)
         adapter.SelectCommand.CommandType = CommandType.Text
         adapter.SelectCommand.Parameters.AddWithValue("@code", code)
-        adapter.SelectCommand.Parameters.AddWithValue("@purpose", purpose)
+        adapter.SelectCommand.Parameters.AddWithValue("@purpose", studycode)
         adapter.Fill(batches)
 
         datagrid1.ItemsSource = batches.DefaultView
