@@ -315,7 +315,7 @@ Partial Public Class RegNrlT
 
     Private Sub optPaymentLink_CheckedChanged(sender As Object, e As EventArgs) Handles optPaymentLink.CheckedChanged
         Dim msgg, tomob, shtname As String
-        Dim cusname, URLCode, lbnk As String
+        Dim cusname, URLCode, templateId As String
         Dim dt As DataTable
         If txtTF.Text <> "0" And txtTF.Text <> "0.00" Then
             If optPaymentLink.Checked = True Then
@@ -344,13 +344,13 @@ Partial Public Class RegNrlT
                         msgg = "Dear " + cusname + " - We hope this message finds you well. To facilitate your registration, kindly make the payment by following the link provided: " + URLCode + ". SOLRENOR LTD"
                         tomob = txtPrefMob.Text.ToString()
                         shtname = "VALDERIX"
-                        lbnk = "YOUR_DLT_TEMPLATE_ID"
+                        templateId = "YOUR_DLT_TEMPLATE_ID"
                         ' The SMS goes out only after the procedure answers "Success". The same
                         ' text passed to it is the text sent.
                         dt = CheckRegIDFor_PaymentLink(txtPrefMob.Text.ToString(), txtTF.Text.ToString(), txtRegID.Text.ToString(), msgg)
                         If dt.Rows(0)(0).ToString() = "Success" Then
                             Dim tt As New InstantSendSMSC.InstantSendSMSC
-                            RetVal = tt.SMSURLTempSovC_VALDERIX(tomob, msgg, lbnk, "Sov - Registration - PaymentLink - Regid: " + txtRegID.Text.ToString())
+                            RetVal = tt.SMSURLTempSovC_VALDERIX(tomob, msgg, templateId, "Sov - Registration - PaymentLink - Regid: " + txtRegID.Text.ToString())
                             ' Only a return value of "2" is reported as sent. Any other value asks
                             ' staff to retry without closing the screen, so the RegID and fee stay
                             ' filled in.
