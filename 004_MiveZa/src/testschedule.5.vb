@@ -347,8 +347,8 @@ Partial Public Class testschedule
         CloseAllResidentExcels = False
         Try
             Dim localByName As Process() = Process.GetProcessesByName("EXCEL")
-            Dim wordProcess As Process = Process.GetProcessById(localByName(0).Id)
-            wordProcess.Kill()
+            Dim excelProcess As Process = Process.GetProcessById(localByName(0).Id)
+            excelProcess.Kill()
         Catch exception As Exception
             CloseAllResidentExcels = True
         End Try
