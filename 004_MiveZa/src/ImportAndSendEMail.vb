@@ -210,7 +210,7 @@ Public Class ImportAndSendEMail
             ' TABLE_NAME holds the last table name, or "" for a workbook with no tables, and the
             ' check below rejects it.
             For o As Int16 = 0 To conClientt.GetOleDbSchemaTable(OleDb.OleDbSchemaGuid.Tables, Nothing).Rows.Count - 1
-                TABLE_NAME = conClientt.GetOleDbSchemaTable(OleDb.OleDbSchemaGuid.Tables, Nothing).Rows(CInt(o))("TABLE_NAME").ToString()
+                TABLE_NAME = conClientt.GetOleDbSchemaTable(OleDb.OleDbSchemaGuid.Tables, Nothing).Rows(o)("TABLE_NAME").ToString()
                 If VB.InStr(UCase(TABLE_NAME), UCase("sheet1")) > 0 Then
                     Exit For
                 End If
