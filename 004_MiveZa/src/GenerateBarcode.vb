@@ -163,17 +163,8 @@ Public Class GenerateBarcode
             ' 16 gets its own file. Start 1, count 40
             ' gives files 1_16, 17_32 and 33_40.
             EndBC = StartBC + TotBC - 1
-            Dim i As Int64 = 1
             For j As Int64 = StartBC To EndBC Step 16
-                Dim k As Int64 = Math.Min(j + 15, EndBC)
-                If k <= EndBC Then
-                    If i = 1 Then
-                        createBarCodes(j, k)
-                    Else
-                        createBarCodes(j, k)
-                    End If
-                End If
-                i = i + 1
+                createBarCodes(j, Math.Min(j + 15, EndBC))
             Next
         Else
             MsgBox("Please check Starting Barcode value and Number of Barcodes required.")
