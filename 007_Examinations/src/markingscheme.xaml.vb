@@ -105,8 +105,6 @@ Class Editmarkingscheme
         End Try
         clcentres.Items.Clear()
         clcentres.ItemsSource = dt1.DefaultView
-
-        CN1.Close()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As RoutedEventArgs) Handles Button1.Click
