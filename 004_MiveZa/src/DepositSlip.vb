@@ -5,7 +5,7 @@ Imports System.IO
 ''' <summary>
 ''' Screen for listing instruments due for deposit, choosing them in the grid and saving them on a
 ''' deposit slip. It also prints an existing slip through the DepositslipRpt report. The selection
-''' state lives in InsNoArr and TotIns, which persist between grid loads.
+''' state lives in InsNoArr and TotIns, rebuilt from the checked rows at each cell edit.
 ''' </summary>
 Public Class DepositSlip
     Dim ds As DataSet = New DataSet
@@ -13,7 +13,7 @@ Public Class DepositSlip
     Dim tables As DataTableCollection = ds.Tables
     ''' <summary>
     ''' Keys take the form "column4_column1", built in dgins_CellEndEdit and split again in
-    ''' Bdeposit_Click. Valid indexes run from 0 to 300.
+    ''' Bdeposit_Click. dgins_CellEndEdit sizes it to the grid's rows.
     ''' </summary>
     Dim InsNoArr(300) As String
     ''' <summary>
@@ -482,34 +482,6 @@ Public Class DepositSlip
         If cmbBackAccount.SelectedItem IsNot Nothing AndAlso cmbBackAccount.SelectedItem.ToString <> "" Then
 
         Dim i As Integer
-            For i = 0 To TotIns - 1
-                Dim spars4(4) As SqlParameter
-                spars4(0) = New SqlParameter("@DepositSlipNo", SqlDbType.VarChar, 50)
-                spars4(0).Direction = ParameterDirection.Input
-                spars4(0).Value = t_slipno.Text.ToString
-
-                spars4(1) = New SqlParameter("@InsNo", SqlDbType.VarChar, 20)
-                spars4(1).Direction = ParameterDirection.Input
-                ' The key is split at its first "_". The part before it must therefore contain no
-                ' underscore, while the part after it may.
-                spars4(1).Value = InsNoArr(i).ToString.Substring(0, InsNoArr(i).ToString.IndexOf("_"))
-
-                spars4(2) = New SqlParameter("@Insid", SqlDbType.VarChar, 100)
-                spars4(2).Direction = ParameterDirection.Input
-                spars4(2).Value = InsNoArr(i).ToString.Substring(InsNoArr(i).ToString.IndexOf("_") + 1)
-
-            spars4(3) = New SqlParameter("@InsertedVia", SqlDbType.VarChar, 100)
-            spars4(3).Direction = ParameterDirection.Input
-            spars4(3).Value = "Sov DepositSlip"
-
-            spars4(4) = New SqlParameter("@BankAccount", SqlDbType.VarChar, 100)
-            spars4(4).Direction = ParameterDirection.Input
-            spars4(4).Value = cmbBackAccount.Text.ToString
-
-            Dim dr4 As DataTable
-                dr4 = New DataTable
-                dr4 = enrcheck("sp_Insert_DepositSlipEntry", spars4)
-            Next
 
         Dim depodate As String = ""
         Dim dtcan4 As DateTime
@@ -623,6 +595,35 @@ Public Class DepositSlip
                         Exit Sub
                     End If
 
+            For i = 0 To TotIns - 1
+                Dim spars4(4) As SqlParameter
+                spars4(0) = New SqlParameter("@DepositSlipNo", SqlDbType.VarChar, 50)
+                spars4(0).Direction = ParameterDirection.Input
+                spars4(0).Value = t_slipno.Text.ToString
+
+                spars4(1) = New SqlParameter("@InsNo", SqlDbType.VarChar, 20)
+                spars4(1).Direction = ParameterDirection.Input
+                ' The key is split at its first "_". The part before it must therefore contain no
+                ' underscore, while the part after it may.
+                spars4(1).Value = InsNoArr(i).ToString.Substring(0, InsNoArr(i).ToString.IndexOf("_"))
+
+                spars4(2) = New SqlParameter("@Insid", SqlDbType.VarChar, 100)
+                spars4(2).Direction = ParameterDirection.Input
+                spars4(2).Value = InsNoArr(i).ToString.Substring(InsNoArr(i).ToString.IndexOf("_") + 1)
+
+            spars4(3) = New SqlParameter("@InsertedVia", SqlDbType.VarChar, 100)
+            spars4(3).Direction = ParameterDirection.Input
+            spars4(3).Value = "Sov DepositSlip"
+
+            spars4(4) = New SqlParameter("@BankAccount", SqlDbType.VarChar, 100)
+            spars4(4).Direction = ParameterDirection.Input
+            spars4(4).Value = cmbBackAccount.Text.ToString
+
+            Dim dr4 As DataTable
+                dr4 = New DataTable
+                dr4 = enrcheck("sp_Insert_DepositSlipEntry", spars4)
+            Next
+
                     Dim ck As Object
                     For ck = 0 To dgins.Rows.Count - 1
                         ' A checked cell may hold True or 1. Unchecked cells may hold Nothing,
@@ -715,14 +716,16 @@ Public Class DepositSlip
     End Sub
 
     ''' <summary>
-    ''' Rescans every row whenever a cell edit ends. sl counts the rows currently checked. Keys for
-    ''' checked rows are appended to InsNoArr unless they are already there. Unchecking a row does
-    ''' not remove its key.
+    ''' Rescans every row whenever a cell edit ends. sl counts the rows currently checked. InsNoArr
+    ''' is emptied first, then keys for checked rows are appended unless they are already there, so
+    ''' an unchecked row loses its key.
     ''' </summary>
     Private Sub dgins_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgins.CellEndEdit
         Dim sl As Integer = 0
         Dim flg As Boolean = False
         Dim i As Integer
+        TotIns = 0
+        ReDim InsNoArr(dgins.Rows.Count)
         For i = 0 To dgins.Rows.Count - 1
             If dgins.Item(0, i).Value = True Then
                 If TotIns = 0 Then

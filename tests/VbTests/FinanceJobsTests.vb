@@ -68,13 +68,18 @@ Public Class FinanceJobsTests
         Dim slip = "DS" & Now.ToString("mmssfff")
         Xunit.Assert.Equal(3, CType(Ctl(f, "dgins"), DataGridView).RowCount)
         Xunit.Assert.Equal({"Books", "Course"}, CType(Ctl(f, "cmbfilter"), ComboBox).Items.Cast(Of String)().ToArray())
-        Tick(f, "TD1", "TD2")
+        Tick(f, "TD1", "TD2", "TD3")
+        ' TD3 unticked again: the next end of an edit drops its key.
+        CType(Ctl(f, "dgins"), DataGridView).Rows(2).Cells(0).Value = False
+        Tick(f, "TD1")
         Ctl(f, "cmbBackAccount").SelectedIndex = 0
         Ctl(f, "t_depodate").Text = Today.ToString("ddMMyyyy")
         Ctl(f, "t_slipno").Text = slip
         Handler(f, "Bdeposit_Click")
         Xunit.Assert.StartsWith("Deposit slip once generated can not be changed.", Box.Shown.Single())
         Dim rows = Sql("SELECT insid FROM fin_instruments WHERE slipno = '" & slip & "' ORDER BY insid")
+        Xunit.Assert.Equal({"TD1", "TD2"}, rows.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        rows = Sql("SELECT insid FROM fin_depositslip_entries WHERE slipno = '" & slip & "' ORDER BY insid")
         Xunit.Assert.Equal({"TD1", "TD2"}, rows.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
         Xunit.Assert.Contains("@slno = " & slip, Viewer(f).ReportText)
 
@@ -106,6 +111,19 @@ Public Class FinanceJobsTests
                             "You have not entered the Slip Number! Unable to Proceed", "Please select the instrument to Deposit",
                             "Please do not mixup different accounts on a single slip."}, Box.Shown.ToArray())
         Xunit.Assert.Equal(0, Sql("SELECT insid FROM fin_instruments WHERE slipno = 'DSR1'").Rows.Count)
+        Xunit.Assert.Equal(0, Sql("SELECT insid FROM fin_depositslip_entries WHERE slipno = 'DSR1'").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub DepositSlipCountsASelectAllOfMoreThan301Instruments()
+        Dim f = NewDepositSlip("L", "06")
+        Sql("INSERT INTO fin_instruments (insid, centre, eno, insno, insdate, bank, amount, studentname, feehead, accountname) VALUES " &
+            String.Join(",", Enumerable.Range(4, 300).Select(Function(n) "('TL" & n & "', '62', 'E62', '4" & n & "', '2024-06-11 00:00:00', 'SBI', 100, 'L', 'Course', 'Course')")))
+        Handler(f, "B_proceed_Click")
+        Ctl(f, "CheckBox1").Checked = True
+        Tick(f, "TL1")
+        Xunit.Assert.Equal("303 instruments selected.", Ctl(f, "Lstatus").Text)
         f.Close()
     End Sub
 
