@@ -130,8 +130,8 @@ Partial Module global1
             currentPlace = CInt(num - nextNum * 1000)
             num = nextNum
 
-            ' this is in reverse order
-            outVal = GroupToWords(currentPlace) & " " & placeLabels(placeIndex) & ", " & outVal
+            ' this is in reverse order; a zero group, as in 1000, adds neither words nor label
+            If currentPlace > 0 Then outVal = GroupToWords(currentPlace) & " " & placeLabels(placeIndex) & ", " & outVal
 
             placeIndex += 1
         End While
