@@ -27,7 +27,7 @@ Partial Public Class feecalc5
     ''' date against the due date and today.
     ''' </summary>
     Private Sub dgschol1_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgschol1.CellEndEdit
-        Dim totalCollected As Integer
+        Dim totalCollected As Double
         Dim i As Integer
         Dim colidx As Integer
         ' Per-edit values are reset so a previous wallet id or order id cannot carry into this

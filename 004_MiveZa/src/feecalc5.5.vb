@@ -88,12 +88,11 @@ Partial Public Class feecalc5
     End Sub
 
     Private Sub dgschol1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgschol1.CellValueChanged
-        Dim totalCollected As Integer = 0
+        Dim totalCollected As Double = 0
         For i As Integer = 0 To dgschol1.RowCount - 1
             If dgschol1.Item(5, i).Value <> Nothing Then
                 If dgschol1.Item(5, i).Value.ToString <> "" Then
-                    ' Non-numeric text counts as 0, and each running sum is rounded to Integer,
-                    ' e.g. 0 + 12.5 stores 12.
+                    ' Non-numeric text counts as 0; a fractional amount such as 12.5 is kept.
                     totalCollected = totalCollected + Val(dgschol1.Item(5, i).Value.ToString)
                 End If
 

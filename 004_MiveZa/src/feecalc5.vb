@@ -295,7 +295,7 @@ Partial Public Class feecalc5
                 Dim amt As Integer
                 amt = 0
                 Dim values_tocollect As Integer
-                Dim values_collected As Integer
+                Dim values_collected As Double
                 Dim rowNo
 
                 values_tocollect = 0

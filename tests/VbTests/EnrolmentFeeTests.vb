@@ -101,6 +101,8 @@ Public Class EnrolmentFeeTests
         Handler(Pane("SplitContainer2", 2).Controls.OfType(Of MiveZa.feecalcOnline)().Last(), "OK_Button_Click")
         Xunit.Assert.Equal({"7080", "Online", "5101", "Online ICICI Bank"}, {CStr(g(5, 4).Value), CStr(g(6, 4).Value), CStr(g(8, 4).Value), CStr(g(9, 4).Value)})
         Xunit.Assert.True(save.Enabled)
+        g(5, 0).Value = "1000.50"
+        Xunit.Assert.Equal("Total amount collected 8080.5", CType(Ctl(f5, "lstat3"), Label).Text)
     End Sub
 
     <Xunit.Fact>
