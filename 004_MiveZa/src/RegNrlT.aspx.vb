@@ -33,65 +33,65 @@ Partial Public Class RegNrlT
 
             strMsgbody = "[{ " +
                                        """directEnrolment"":  " + directEnrolment + " ," +
-                                       """RegistrationId"": """ + RegistrationId + """, " +
-                                       """TestCenter"": """ + TestCenter + """, " +
-                                       """StudyCenter"": """ + StudyCenter + """, " +
-                                       """School"": """ + School + """, " +
-                                       """TestDate"": """ + TestDate + """, " +
-                                       """FirstName"": """ + FirstName + """, " +
-                                       """MiddleName"": """ + MiddleName + """, " +
-                                       """LastName"": """ + LastName + """, " +
-                                       """DOB"": """ + DOB + """," +
-                                       """Gender"":""" + Gender + """, " +
-                                       """Nationality"": """ + Nationality + """, " +
-                                       """Phone"": """ + Phone + """, " +
-                                       """Email"": """ + Email + """," +
-                                       """schoolphone"": """ + schoolphone + """, " +
-                                       """schoolpin"": """ + schoolpin + """, " +
-                                       """schoolname"": """ + schoolname + """, " +
-                                       """schooladdress"": """ + schooladdress + """," +
-                                       """SchoolCity"": """ + SchoolCity + """, " +
-                                       """schoolcountry"": """ + schoolcountry + """, " +
-                                       """board"": """ + board + """, " +
-                                       """Program"": """ + Program + """, " +
-                                       """AddressLine1"": """ + AddressLine1 + """, " +
-                                       """AddressLine2"": """ + AddressLine2 + """," +
-                                       """City"": """ + City + """, " +
-                                       """State"": """ + State + """, " +
-                                       """Country"": """ + Country + """, " +
-                                       """PinCode"": """ + PinCode + """, " +
-                                       """tempaddress1"": """ + tempaddress1 + """," +
-                                       """tempaddress2"": """ + tempaddress2 + """, " +
-                                       """tempcity"": """ + tempcity + """, " +
-                                       """tempstate"": """ + tempstate + """, " +
-                                       """tempcountry"": """ + tempcountry + """, " +
-                                       """temppin"": """ + temppin + """, " +
-                                       """Category"": """ + Category + """," +
-                                       """sources"": """ + sources + """, " +
-                                       """fatheroccupation"": """ + fatheroccupation + """, " +
-                                       """fatherdesignation"": """ + fatherdesignation + """, " +
-                                       """ParentGuardianName"": """ + ParentGuardianName + """, " +
-                                       """ParentGuardianMobile"": """ + ParentGuardianMobile + """," +
-                                       """ParentGuardianEmail"": """ + ParentGuardianEmail + """, " +
-                                       """ParentGuardianRelation"": """ + ParentGuardianRelation + """, " +
-                                       """SecondaryParentGuardianMobile"": """ + SecondaryParentGuardianMobile + """, " +
-                                       """SecondaryParentGuardianName"": """ + SecondaryParentGuardianName + """, " +
-                                       """SecondaryParentGuardianEmail"": """ + SecondaryParentGuardianEmail + """, " +
-                                       """SecondaryParentGuardianRelation"": """ + SecondaryParentGuardianRelation + """," +
-                                       """dateregd"": """ + dateregd + """, " +
-                                       """StudentClass"": """ + StudentClass + """, " +
-                                       """amount"": """ + amount + """, " +
-                                       """mode"": """ + mode + """, " +
-                                        """billdate"": """ + billdate + """, " +
-                                       """TestMode"": """ + TestMode + """, " +
-                                       """remark"": """ + remark + """, " +
-                                       """status"": """ + status + """, " +
-                                       """HallticketUrl"": """ + HallticketUrl + """, " +
-                                       """studentId"": """ + studentId + """," +
-                                       """testType"": """ + testType + """, " +
-                                       """scheduleId"": """ + scheduleId + """, " +
-                                       """AcademicYear"": """ + SAY + """, " +
-                                       """ResultURL"": """ + strresult + """}]"
+                                       """RegistrationId"": """ + enrapp.JsonText(RegistrationId) + """, " +
+                                       """TestCenter"": """ + enrapp.JsonText(TestCenter) + """, " +
+                                       """StudyCenter"": """ + enrapp.JsonText(StudyCenter) + """, " +
+                                       """School"": """ + enrapp.JsonText(School) + """, " +
+                                       """TestDate"": """ + enrapp.JsonText(TestDate) + """, " +
+                                       """FirstName"": """ + enrapp.JsonText(FirstName) + """, " +
+                                       """MiddleName"": """ + enrapp.JsonText(MiddleName) + """, " +
+                                       """LastName"": """ + enrapp.JsonText(LastName) + """, " +
+                                       """DOB"": """ + enrapp.JsonText(DOB) + """," +
+                                       """Gender"":""" + enrapp.JsonText(Gender) + """, " +
+                                       """Nationality"": """ + enrapp.JsonText(Nationality) + """, " +
+                                       """Phone"": """ + enrapp.JsonText(Phone) + """, " +
+                                       """Email"": """ + enrapp.JsonText(Email) + """," +
+                                       """schoolphone"": """ + enrapp.JsonText(schoolphone) + """, " +
+                                       """schoolpin"": """ + enrapp.JsonText(schoolpin) + """, " +
+                                       """schoolname"": """ + enrapp.JsonText(schoolname) + """, " +
+                                       """schooladdress"": """ + enrapp.JsonText(schooladdress) + """," +
+                                       """SchoolCity"": """ + enrapp.JsonText(SchoolCity) + """, " +
+                                       """schoolcountry"": """ + enrapp.JsonText(schoolcountry) + """, " +
+                                       """board"": """ + enrapp.JsonText(board) + """, " +
+                                       """Program"": """ + enrapp.JsonText(Program) + """, " +
+                                       """AddressLine1"": """ + enrapp.JsonText(AddressLine1) + """, " +
+                                       """AddressLine2"": """ + enrapp.JsonText(AddressLine2) + """," +
+                                       """City"": """ + enrapp.JsonText(City) + """, " +
+                                       """State"": """ + enrapp.JsonText(State) + """, " +
+                                       """Country"": """ + enrapp.JsonText(Country) + """, " +
+                                       """PinCode"": """ + enrapp.JsonText(PinCode) + """, " +
+                                       """tempaddress1"": """ + enrapp.JsonText(tempaddress1) + """," +
+                                       """tempaddress2"": """ + enrapp.JsonText(tempaddress2) + """, " +
+                                       """tempcity"": """ + enrapp.JsonText(tempcity) + """, " +
+                                       """tempstate"": """ + enrapp.JsonText(tempstate) + """, " +
+                                       """tempcountry"": """ + enrapp.JsonText(tempcountry) + """, " +
+                                       """temppin"": """ + enrapp.JsonText(temppin) + """, " +
+                                       """Category"": """ + enrapp.JsonText(Category) + """," +
+                                       """sources"": """ + enrapp.JsonText(sources) + """, " +
+                                       """fatheroccupation"": """ + enrapp.JsonText(fatheroccupation) + """, " +
+                                       """fatherdesignation"": """ + enrapp.JsonText(fatherdesignation) + """, " +
+                                       """ParentGuardianName"": """ + enrapp.JsonText(ParentGuardianName) + """, " +
+                                       """ParentGuardianMobile"": """ + enrapp.JsonText(ParentGuardianMobile) + """," +
+                                       """ParentGuardianEmail"": """ + enrapp.JsonText(ParentGuardianEmail) + """, " +
+                                       """ParentGuardianRelation"": """ + enrapp.JsonText(ParentGuardianRelation) + """, " +
+                                       """SecondaryParentGuardianMobile"": """ + enrapp.JsonText(SecondaryParentGuardianMobile) + """, " +
+                                       """SecondaryParentGuardianName"": """ + enrapp.JsonText(SecondaryParentGuardianName) + """, " +
+                                       """SecondaryParentGuardianEmail"": """ + enrapp.JsonText(SecondaryParentGuardianEmail) + """, " +
+                                       """SecondaryParentGuardianRelation"": """ + enrapp.JsonText(SecondaryParentGuardianRelation) + """," +
+                                       """dateregd"": """ + enrapp.JsonText(dateregd) + """, " +
+                                       """StudentClass"": """ + enrapp.JsonText(StudentClass) + """, " +
+                                       """amount"": """ + enrapp.JsonText(amount) + """, " +
+                                       """mode"": """ + enrapp.JsonText(mode) + """, " +
+                                        """billdate"": """ + enrapp.JsonText(billdate) + """, " +
+                                       """TestMode"": """ + enrapp.JsonText(TestMode) + """, " +
+                                       """remark"": """ + enrapp.JsonText(remark) + """, " +
+                                       """status"": """ + enrapp.JsonText(status) + """, " +
+                                       """HallticketUrl"": """ + enrapp.JsonText(HallticketUrl) + """, " +
+                                       """studentId"": """ + enrapp.JsonText(studentId) + """," +
+                                       """testType"": """ + enrapp.JsonText(testType) + """, " +
+                                       """scheduleId"": """ + enrapp.JsonText(scheduleId) + """, " +
+                                       """AcademicYear"": """ + enrapp.JsonText(SAY) + """, " +
+                                       """ResultURL"": """ + enrapp.JsonText(strresult) + """}]"
 
             Request.AddParameter("application/json", strMsgbody, ParameterType.RequestBody)
 
@@ -101,11 +101,11 @@ Partial Public Class RegNrlT
             Dim Response As IRestResponse = Client.Execute(Request)
             JsonObj = Response.Content.ToString()
 
-            Dim jsonresponse = JsonConvert.DeserializeObject(Of Dictionary(Of String, Object))(JsonObj.Replace("[", "").Replace("]", ""))
             If String.IsNullOrEmpty(JsonObj) Then
                 JsonObj = "No Response"
             End If
             Try
+                Dim jsonresponse = JsonConvert.DeserializeObject(Of Dictionary(Of String, Object))(JsonObj.Replace("[", "").Replace("]", ""))
                 If Not String.IsNullOrEmpty(jsonresponse("status").ToString) Then
                     Response_Status = jsonresponse("status").ToString
                 Else

@@ -319,7 +319,7 @@ Partial Public Class enrapp
     ''' are cut off because every caller writes its own. Example: Ann "A" becomes "Ann \"A\"" and is
     ''' returned as Ann \"A\". Nothing becomes an empty string, so a missing field is sent as "".
     ''' </summary>
-    Private Shared Function JsonText(value As Object) As String
+    Friend Shared Function JsonText(value As Object) As String
         Dim quoted As String = JsonConvert.ToString(Convert.ToString(value))
         Return quoted.Substring(1, quoted.Length - 2)
     End Function

@@ -82,6 +82,7 @@ Public Class RegistrationJobsTests
         Handler(f, "btnRID_Click")
         Xunit.Assert.Equal("300", Ctl(f, "txtTF").Text)
         Ctl(f, "optCash").Checked = True
+        Ctl(f, "txtAddL2").Text = "Block ""C"""
         Handler(f, "btnRNo_Click")
         Dim regno As String = Ctl(f, "txtRegNo").Text
         Xunit.Assert.Equal("2001015001" & Today.AddDays(12).ToString("ddMMyy"), regno.Substring(0, 16))
