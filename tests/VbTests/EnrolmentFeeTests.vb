@@ -88,6 +88,7 @@ Public Class EnrolmentFeeTests
         Dim eno = CStr(Sql("SELECT eno FROM enr_registration WHERE regno = '26002' AND status = 'Enrolled'").Rows(0)(0))
         Dim pay = Sql("SELECT mode || ' ' || CAST(amount AS INTEGER) FROM enr_payment WHERE eno = '" & eno & "' AND mode <> 'PDC' ORDER BY id")
         Xunit.Assert.Equal({"NEFT 35300", "Wallet 12000"}, pay.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        Xunit.Assert.Contains("fatherEmail", SendSMSTransactionalTests.Recorded("fatherQualification"))
     End Sub
 
     <Xunit.Fact>
