@@ -256,6 +256,7 @@ Partial Module global1
         FTPSettings.Password = "<FTP_PASSWORD>"
 
         Dim responseStream As Stream = Nothing
+        Dim response As System.Net.FtpWebResponse = Nothing
 
         Dim request As System.Net.FtpWebRequest = Nothing
         Dim fs As System.IO.FileStream
@@ -279,7 +280,7 @@ Partial Module global1
             request.UseBinary = True
 
             request.Credentials = New System.Net.NetworkCredential(FTPSettings.UserID, FTPSettings.Password)
-            Dim response As System.Net.FtpWebResponse = request.GetResponse
+            response = request.GetResponse
 
 
             responseStream = response.GetResponseStream
@@ -315,6 +316,8 @@ Partial Module global1
                 responseStream.Close()
                 responseStream.Dispose()
             End If
+            If Not (response Is Nothing) Then response.Close()
+            If Not (fs Is Nothing) Then fs.Close()
 
             ' Only the message is passed on. Callers receive a plain Exception without the
             ' original type or stack trace.
