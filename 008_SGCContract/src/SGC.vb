@@ -76,6 +76,7 @@ Public Class SGC
         dapdf.SelectCommand.CommandType = CommandType.Text
         dapdf.SelectCommand.CommandTimeout = 500
         dapdf.Fill(dtpdf)
+        con.Close()
 
         ' An unknown regno stops here with strMsg set. The 'View' query below has the same
         ' guard.
