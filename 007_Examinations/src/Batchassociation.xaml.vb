@@ -128,6 +128,7 @@ Partial Public Class Batchassociation
         For Each row As DataRow In batchCodesTable.Rows
             clbatch.Items.Add(row.Item(0).ToString)
         Next
+        connection.Close()
 
     End Sub
 
