@@ -151,10 +151,11 @@ Partial Public Class Editresponse
     End Sub
 
     ''' <summary>
-    ''' Every cell edit is written straight to the database: row key, column header as the column
-    ''' name, and that column's value from the selected row.
+    ''' Every committed cell edit is written straight to the database: the edited row's key, the
+    ''' column header as the column name, and the value typed in the cell's editor.
     ''' </summary>
     Private Sub datagridview1_CellEditEnding(sender As Object, e As Microsoft.Windows.Controls.DataGridCellEditEndingEventArgs) Handles datagridview1.CellEditEnding
+        If e.EditAction = Microsoft.Windows.Controls.DataGridEditAction.Cancel Then Exit Sub
         editnow = True
 
         Dim sqlconn As New SqlConnection(ScienceConnection)
@@ -164,18 +165,18 @@ Partial Public Class Editresponse
 
 
         Dim pm1 As New SqlParameter("@slno", SqlDbType.VarChar)
-        Dim drv As DataRowView = datagridview1.SelectedItem
+        Dim drv As DataRowView = e.Row.Item
         cmd.Parameters.Add(pm1)
         pm1.Value = drv.Item(244).ToString
 
         Dim pm2a As New SqlParameter("@co", SqlDbType.NVarChar)
         cmd.Parameters.Add(pm2a)
         ' The header is used as the column name, so it must match the result column name.
-        pm2a.Value = datagridview1.CurrentColumn.Header
+        pm2a.Value = e.Column.Header
 
         Dim pm2 As New SqlParameter("@val", SqlDbType.VarChar)
         cmd.Parameters.Add(pm2)
-        pm2.Value = drv.Item(datagridview1.CurrentColumn.Header)
+        pm2.Value = CType(e.EditingElement, TextBox).Text
         cmd.Connection = sqlconn
         cmd.CommandTimeout = 5000
         Try

@@ -2,7 +2,8 @@
 // Microsoft.Windows.Controls), written for part 007's windows: WPF's own DataGrid does the work;
 // this class adds the toolkit's RowEditEnding and CellEditEnding events with the toolkit's own
 // event-argument types, which 007's handlers are declared with; a row edit's arguments carry the
-// edited row and whether the edit is committed or cancelled, handed on from WPF's own.
+// edited row and whether the edit is committed or cancelled, a cell edit's also the column and the
+// editing element, handed on from WPF's own.
 using System;
 using System.Windows.Markup;
 
@@ -30,6 +31,18 @@ namespace Microsoft.Windows.Controls
 
     public class DataGridCellEditEndingEventArgs : EventArgs
     {
+        public DataGridCellEditEndingEventArgs(System.Windows.Controls.DataGridCellEditEndingEventArgs e)
+        {
+            Row = e.Row;
+            Column = e.Column;
+            EditingElement = e.EditingElement;
+            EditAction = (DataGridEditAction)e.EditAction;
+        }
+
+        public System.Windows.Controls.DataGridRow Row { get; }
+        public System.Windows.Controls.DataGridColumn Column { get; }
+        public System.Windows.FrameworkElement EditingElement { get; }
+        public DataGridEditAction EditAction { get; }
     }
 
     public class DataGrid : System.Windows.Controls.DataGrid
@@ -46,7 +59,7 @@ namespace Microsoft.Windows.Controls
         protected override void OnCellEditEnding(System.Windows.Controls.DataGridCellEditEndingEventArgs e)
         {
             base.OnCellEditEnding(e);
-            CellEditEnding?.Invoke(this, new DataGridCellEditEndingEventArgs());
+            CellEditEnding?.Invoke(this, new DataGridCellEditEndingEventArgs(e));
         }
     }
 }
