@@ -74,8 +74,8 @@ Public Class HomeMenuTests
                 Xunit.Assert.Equal("", Click(home, "STDifferenceDemandToolStripMenuItem", "1250000000091", "I0012"))
                 Xunit.Assert.NotEmpty(Written("StrAck.pdf", start))
             Next
-            Dim pdf = Process.Start(New ProcessStartInfo("pdftotext", """" & Written("StrAck.pdf", Date.MinValue)(0) & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Xunit.Assert.Contains("Rs. 3000/-( Rupees Three Thousand Only)", Text.RegularExpressions.Regex.Replace(pdf.StandardOutput.ReadToEnd(), "\s+", " "))
+            Dim ack = SovHallTicketTests.Tool("pdftotext", Written("StrAck.pdf", Date.MinValue)(0))
+            Xunit.Assert.Contains("Rs. 3000/-( Rupees Three Thousand Only)", Text.RegularExpressions.Regex.Replace(ack, "\s+", " "))
             Xunit.Assert.Contains("Invalid Enrollment Number", Click(home, "STDifferenceDemandToolStripMenuItem", "125"))
         Finally
             home.Close()

@@ -18,7 +18,7 @@ Public Class SovHallTicketTests
         Return signed
     End Function
 
-    Private Shared Function Tool(name As String, pdf As String) As String
+    Friend Shared Function Tool(name As String, pdf As String) As String
         Dim psi As New ProcessStartInfo(name, """" & pdf & """" & If(name = "pdftotext", " -", "")) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using p = Process.Start(psi)
             Return p.StandardOutput.ReadToEnd()
