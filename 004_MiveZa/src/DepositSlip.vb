@@ -262,7 +262,7 @@ Public Class DepositSlip
     Private Sub B_proceed_Click(sender As Object, e As EventArgs) Handles B_proceed.Click
         lblNote.Text = ""
         If CmbSlip.Items.Count > 0 Then
-            If CmbSlip.SelectedItem.ToString <> "" Then
+            If CmbSlip.SelectedItem IsNot Nothing AndAlso CmbSlip.SelectedItem.ToString <> "" Then
                 Try
                     Dim crystalrptviewer As New CrystalDecisions.Windows.Forms.CrystalReportViewer
                     ' The viewer replaces the grid inside Panel9. Panel10 shrinks to 1 pixel,

@@ -88,6 +88,8 @@ Public Class FinanceJobsTests
         Ctl(f, "t_date1").Text = Today.ToString("ddMMyyyy")
         Ctl(f, "t_date2").Text = Today.ToString("ddMMyyyy")
         Handler(f, "CmbSlip_Click")
+        ' Proceed before a slip is chosen does nothing.
+        Handler(f, "B_proceed_Click")
         Ctl(f, "CmbSlip").SelectedItem = slip
         Handler(f, "B_proceed_Click")
         Xunit.Assert.Contains("@centre = 62", Viewer(f).ReportText)
