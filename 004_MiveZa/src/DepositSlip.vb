@@ -824,6 +824,10 @@ Public Class DepositSlip
     Private Sub cmdAddNew_Click(sender As Object, e As EventArgs) Handles cmdAddNew.Click
 
         If optAddNew.Checked = True Then
+            If CmbSlip.SelectedItem Is Nothing Or clstudy.CheckedItems.Count = 0 Then
+                MsgBox("Please select the Slip No. and the Studycentre.")
+                Exit Sub
+            End If
             Panel9.Controls.Clear()
             Panel10.Height = 90
             Panel9.Dock = DockStyle.Top

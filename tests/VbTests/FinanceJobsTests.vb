@@ -142,6 +142,8 @@ Public Class FinanceJobsTests
         Ctl(f, "t_date1").Text = "11052024"
         Ctl(f, "t_date2").Text = Today.ToString("ddMMyyyy")
         Handler(f, "CmbSlip_Click")
+        Handler(f, "cmdAddNew_Click")
+        Xunit.Assert.Equal("Please select the Slip No. and the Studycentre.", Box.Shown.Last())
         Ctl(f, "CmbSlip").SelectedItem = slip
         Handler(f, "cmdAddNew_Click")
         Xunit.Assert.Equal({slip, Today.ToString("ddMMyyyy")}, {Ctl(f, "t_slipno").Text, Ctl(f, "t_depodate").Text})
