@@ -828,6 +828,7 @@ Public Class DepositSlip
                 MsgBox("Please select the Slip No. and the Studycentre.")
                 Exit Sub
             End If
+            TotIns = 0
             Panel9.Controls.Clear()
             Panel10.Height = 90
             Panel9.Dock = DockStyle.Top
