@@ -462,7 +462,7 @@ Public Class DepositSlip
     End Sub
 
     ''' <summary>
-    ''' This sets the check values directly, without a cell edit.
+    ''' This sets the check values directly, then rescans them as the end of a cell edit does.
     ''' </summary>
     Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         Dim i As Short
@@ -475,6 +475,7 @@ Public Class DepositSlip
                 dgins.Item(0, i).Value = False
             Next
         End If
+        dgins_CellEndEdit(dgins, Nothing)
     End Sub
 
     Private Sub Bdeposit_Click(sender As Object, e As EventArgs) Handles Bdeposit.Click

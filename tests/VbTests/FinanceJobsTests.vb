@@ -153,7 +153,7 @@ Public Class FinanceJobsTests
         Dim rows = Sql("SELECT insid FROM fin_instruments WHERE slipno = '" & slip & "' ORDER BY insid")
         Xunit.Assert.Equal({"TA1", "TA2"}, rows.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
         Xunit.Assert.Equal(1L, Sql("SELECT COUNT(*) FROM fin_depositslips WHERE slipno = '" & slip & "'").Rows(0)(0))
-        ' The dues loaded again (TA3 only) and all selected: TA2's key, from the grid before, is not entered twice.
+        ' The dues loaded again (TA3 only) and all selected: TA3 is entered, and TA2's key, from the grid before, not twice.
         Handler(f, "CmbSlip_Click")
         Ctl(f, "CmbSlip").SelectedItem = slip
         Ctl(f, "t_date1").Text = "12052024"
@@ -162,7 +162,8 @@ Public Class FinanceJobsTests
         Ctl(f, "CheckBox1").Checked = True
         Ctl(f, "cmbBackAccount").SelectedIndex = 0
         Handler(f, "Bdeposit_Click")
-        Xunit.Assert.Equal(1L, Sql("SELECT COUNT(*) FROM fin_depositslip_entries WHERE slipno = '" & slip & "' AND insid = 'TA2'").Rows(0)(0))
+        rows = Sql("SELECT insid FROM fin_depositslip_entries WHERE slipno = '" & slip & "' ORDER BY insid")
+        Xunit.Assert.Equal({"TA1", "TA2", "TA3"}, rows.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
         f.Close()
     End Sub
 
