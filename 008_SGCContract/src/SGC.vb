@@ -301,9 +301,6 @@ Public Class SGC
         p1c.Add(phraseset)
 
         p1c.Add(New Chunk("           d)" & vbTab & "Attend 100% Test Analysis Sessions.", bold1))
-        Dim p10c = New Chunk
-        p10c.Append(" This is a test ")
-        p1c.Add(p10c)
         p1c.Add(phraseset)
 
         p1c.Add(New Chunk("                         •" & vbTab & "The student and the parents agree that the student will do a Proper Test analysis of every test taken and approach the respective teachers to plug the loop holes on conceptual misunderstanding. Student shall get the same verified by his/her subject teacher of SOLRENOR for this activity immediately but not later than 10 days from the completion of each and every test conducted by SOLRENOR.  Every student is required to complete 100% Test Analysis for each and every test taken.", subheading1))

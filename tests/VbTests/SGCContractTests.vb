@@ -22,6 +22,7 @@ Public Class SGCContractTests
         Xunit.Assert.Contains("1,500 3,000 4,000 7,000", text)
         Xunit.Assert.Contains("100% of Total Fee 75% of Total Fee", text)
         Xunit.Assert.DoesNotContain("subjected change", text)
+        Xunit.Assert.DoesNotContain("This is a test", text)
     End Sub
 
     <Xunit.Fact>
