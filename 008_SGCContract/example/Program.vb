@@ -2,12 +2,11 @@
 Module Program
     Sub Main(args As String())
         Dim regno = args(0)
-        Call New SGCContract.SGC().PrintSGCContract(regno)
-        Dim pdf = System.IO.Path.GetTempPath() & regno & "_SGCContractX.pdf"
-        If System.IO.File.Exists(pdf) AndAlso New System.IO.FileInfo(pdf).Length > 0 Then
-            Console.WriteLine("Contract written and opened: " & pdf)
+        Dim reason = New SGCContract.SGC().PrintSGCContract(regno)
+        If reason = "" Then
+            Console.WriteLine("Contract written and opened: " & System.IO.Path.GetTempPath() & regno & "_SGCContractX.pdf")
         Else
-            Console.WriteLine("No contract for " & regno)
+            Console.WriteLine("No contract for " & regno & ": " & reason)
         End If
     End Sub
 End Module

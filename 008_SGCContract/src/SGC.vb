@@ -23,9 +23,10 @@ Public Class SGC
 
     ''' <summary>
     ''' Writes regno's contract to the temp folder and opens it. The run stops at Enders if the
-    ''' file cannot be opened for writing or either query returns no rows.
+    ''' file cannot be opened for writing or either query returns no rows. Returns strMsg: the
+    ''' reason of such a stop, or "" once the contract is opened.
     ''' </summary>
-    Sub PrintSGCContract(ByVal regno As String)
+    Function PrintSGCContract(ByVal regno As String) As String
         Dim category As String = ""
         Dim strMsg As String = ""
 
@@ -833,8 +834,8 @@ Public Class SGC
 
 ' Every early exit lands here with strMsg holding the reason. No viewer is started in those cases.
 Enders:
-
-    End Sub
+        Return strMsg
+    End Function
 
 
     ''' <summary>

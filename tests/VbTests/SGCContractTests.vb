@@ -35,5 +35,6 @@ Public Class SGCContractTests
     <Xunit.Fact>
     Public Sub AnUnknownNumberWritesNoContract()
         Xunit.Assert.Null(Print("R9999"))
+        Xunit.Assert.Equal("Details not available.", New SGCContract.SGC().PrintSGCContract("R9999"))
     End Sub
 End Class
