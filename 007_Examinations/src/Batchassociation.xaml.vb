@@ -93,7 +93,13 @@ Partial Public Class Batchassociation
         adapter.SelectCommand.CommandType = CommandType.Text
         adapter.SelectCommand.Parameters.AddWithValue("@code", code)
         adapter.SelectCommand.Parameters.AddWithValue("@purpose", studycode)
-        adapter.Fill(batches)
+        Try
+            adapter.Fill(batches)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            connection.Close()
+            Exit Sub
+        End Try
 
         datagrid1.ItemsSource = batches.DefaultView
         label3.Text = "Displaying " & batches.Rows.Count & " records."
