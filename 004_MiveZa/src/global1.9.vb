@@ -69,10 +69,9 @@ Partial Module global1
                             image = Replace(image, image.Substring(0, InStr(image, "\")), "", 1, 1)
                         End While
 
-                        ' Drops the last four characters, assuming a dot and three-letter
-                        ' extension, so "C:\photos\12345.jpg" becomes the enrolment number
-                        ' "12345".
-                        image = image.Substring(0, image.Length - 4)
+                        ' Drops the extension, whatever its length, so "C:\photos\12345.jpg" becomes
+                        ' the enrolment number "12345".
+                        image = IO.Path.GetFileNameWithoutExtension(image)
 
                         cmd.Parameters.AddWithValue("@enrollmentno", image)
                         cmd.ExecuteNonQuery()

@@ -70,10 +70,9 @@ Partial Public Class ImageDetails
                             ' becomes "A1234.jpg".
                             enr = Replace(enr, enr.Substring(0, InStr(enr, "\")), "", 1, 1)
                         End While
-                        ' Drops the last four characters, so "A1234.jpg" gives "A1234". The file
-                        ' must be named as the enrolment number plus a dot and a three-letter
-                        ' extension.
-                        enr = enr.Substring(0, enr.Length - 4)
+                        ' Drops the extension, whatever its length, so "A1234.jpg" gives "A1234". The
+                        ' file must be named as the enrolment number.
+                        enr = System.IO.Path.GetFileNameWithoutExtension(enr)
 
                         cm.Parameters.AddWithValue("@enrollmentno", enr)
                         cm.ExecuteNonQuery()

@@ -46,6 +46,16 @@ Public Class HomeMenuTests
         End Try
     End Sub
 
+    ' Logo Upload's InsertImage: the company code is the file's name without its extension, of any length.
+    <Xunit.Fact>
+    Public Sub LogoUploadStoresTheLogoUnderTheFilesName()
+        SignIn("14044", "admin123").Close()
+        Dim file = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.GetTempPath() & "logos").FullName, "ZZ.jpeg")
+        IO.File.WriteAllBytes(file, {1, 2, 3})
+        Xunit.Assert.True(CBool(GetType(MiveZa.login).Assembly.GetType("MiveZa.global1").GetMethod("InsertImage").Invoke(Nothing, {file, "sp_LogoUpload"})))
+        Xunit.Assert.Equal(1L, Sql("SELECT COUNT(*) FROM companies WHERE companycode = 'ZZ'").Rows(0)(0))
+    End Sub
+
     Private Shared Function Written(pattern As String, since As Date) As String()
         Return IO.Directory.GetFiles(IO.Path.GetTempPath(), pattern).Where(Function(f) IO.File.GetLastWriteTime(f) >= since AndAlso New IO.FileInfo(f).Length > 0).ToArray()
     End Function
