@@ -52,7 +52,7 @@ Public Class HomeMenuTests
         SignIn("14044", "admin123").Close()
         Dim file = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.GetTempPath() & "logos").FullName, "ZZ.jpeg")
         IO.File.WriteAllBytes(file, {1, 2, 3})
-        Xunit.Assert.True(CBool(GetType(MiveZa.login).Assembly.GetType("MiveZa.global1").GetMethod("InsertImage").Invoke(Nothing, {file, "sp_LogoUpload"})))
+        Xunit.Assert.True(CBool(CallGlob("InsertImage", file, "sp_LogoUpload")))
         Xunit.Assert.Equal(1L, Sql("SELECT COUNT(*) FROM companies WHERE companycode = 'ZZ'").Rows(0)(0))
     End Sub
 

@@ -29,6 +29,10 @@ Friend Module MiveZaProgram
         Asm.GetType("MiveZa.global1").GetField(name).SetValue(Nothing, value)
     End Sub
 
+    Friend Function CallGlob(name As String, ParamArray args As Object()) As Object
+        Return Asm.GetType("MiveZa.global1").GetMethod(name).Invoke(Nothing, args)
+    End Function
+
     Friend Function Sql(text As String) As DataTable
         Dim t As New DataTable()
         Using c As New SqlClient.SqlConnection(CStr(Glob("CN1")))

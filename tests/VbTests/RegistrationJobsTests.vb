@@ -18,14 +18,10 @@ Public Class RegistrationJobsTests
         Box.Dispose()
     End Sub
 
-    Private Shared Function Call1(name As String, arg As String) As Object
-        Return GetType(MiveZa.login).Assembly.GetType("MiveZa.global1").GetMethod(name).Invoke(Nothing, {arg})
-    End Function
-
     ' A new candidate's Aadhaar number: 11 digits of the clock and its Verhoeff check digit.
     Private Shared Function NewAadhaar() As String
         Dim n = "2" & Now.ToString("ddHHmmssff")
-        Return n & CStr(Call1("generateVerhoeff", n))
+        Return n & CStr(CallGlob("generateVerhoeff", n))
     End Function
 
     ' Registration > New, Fresh: GO, the profile of a new candidate, ready for Generate SID.
@@ -57,9 +53,9 @@ Public Class RegistrationJobsTests
 
     <Xunit.Fact>
     Public Sub VerhoeffChecksTheAadhaarNumber()
-        Xunit.Assert.True(CBool(Call1("validateAdhaar", "499118665246")))
-        Xunit.Assert.False(CBool(Call1("validateAdhaar", "499118665247")))
-        Xunit.Assert.Equal("6", Call1("generateVerhoeff", "49911866524"))
+        Xunit.Assert.True(CBool(CallGlob("validateAdhaar", "499118665246")))
+        Xunit.Assert.False(CBool(CallGlob("validateAdhaar", "499118665247")))
+        Xunit.Assert.Equal("6", CallGlob("generateVerhoeff", "49911866524"))
     End Sub
 
     <Xunit.Fact>
